@@ -1,0 +1,6 @@
+''' <summary>
+''' Grid style helpers of the larger program. RventasNew.3.vb only imports this type
+''' (`Imports Restaurant.Estilos`) and calls none of its members, so it holds none.
+''' </summary>
+Public Class Estilos
+End Class
