@@ -19,3 +19,5 @@ mariadb -e "CREATE USER IF NOT EXISTS 'restaurant'@'127.0.0.1' IDENTIFIED BY 're
   GRANT ALL ON restaurant.* TO 'restaurant'@'127.0.0.1'; GRANT ALL ON restaurant_test.* TO 'restaurant'@'127.0.0.1';
   GRANT ALL ON restaurant.* TO 'restaurant'@'localhost'; GRANT ALL ON restaurant_test.* TO 'restaurant'@'localhost';
   GRANT RELOAD, PROCESS, LOCK TABLES ON *.* TO 'restaurant'@'127.0.0.1'; FLUSH PRIVILEGES;"
+# The scales' ticket database (stand-in, stubs/casreport).
+mariadb < "$here/stubs/casreport/casreport.sql"

@@ -1,7 +1,7 @@
 Partial Public Class BalStreCon
     Inherits System.Windows.Forms.Form
 
-    Private Sub BalStreCon_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub BalStreCon_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If (Db1.Rows.Count > 1) Then
             GuardarPlantilla(Val(LblProfile.Tag))
         End If
@@ -11,7 +11,7 @@ Partial Public Class BalStreCon
     ''' LblProfile.Tag must be set before RecargarAll, because every load in RecargarAll reads the
     ''' profile number from Tag.
     ''' </summary>
-    Private Sub BalStreCon_Load(sender As Object, e As EventArgs)
+    Private Sub BalStreCon_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LblProfile.BackColor = MyColorD3xD
         LblProfile.Text = "Perfil 1"
         LblProfile.Tag = 1

@@ -40,7 +40,6 @@ Partial Public Class BalStreCon
             If My.Computer.FileSystem.FileExists(namefile) = False Then
                 Exit Function
             Else
-                My.Computer.FileSystem.DeleteFile(namefile0)
                 Cdelete = True
 
             End If
@@ -61,7 +60,8 @@ Partial Public Class BalStreCon
                 ' file format.
                 If Strings.Left(line, 1) = "ƒ" Then
                     dat = Split(Mid(line, 2), Chr(9), -1, CompareMethod.Binary)
-                    Db1.Rows.Add(dat)
+                    ' The trailing tab of each saved line gives one field more than the columns (Mono throws on it).
+                    Db1.Rows.Add(dat.Take(Db1.Columns.Count).ToArray)
                 End If
 
             End While
@@ -72,7 +72,9 @@ Partial Public Class BalStreCon
                 AddAccesos()
 
                 If Cdelete Then
+                    ' The shared file goes only once this profile's copy is written.
                     GuardarPlantilla(Nperfil)
+                    My.Computer.FileSystem.DeleteFile(namefile0)
                 End If
                 Return True
 
@@ -137,7 +139,6 @@ Partial Public Class BalStreCon
             If My.Computer.FileSystem.FileExists(namefile) = False Then
                 Exit Function
             Else
-                My.Computer.FileSystem.DeleteFile(namefile0)
                 Cdelete = True
 
             End If
@@ -160,7 +161,7 @@ Partial Public Class BalStreCon
             FileClose(1)
 
             If Cdelete Then
-                SaveHotKey(Nperfil)
+                If SaveHotKey(Nperfil) Then My.Computer.FileSystem.DeleteFile(namefile0)
             End If
         Catch ex As Exception
             FileClose(1)
@@ -521,14 +522,8 @@ Partial Public Class BalStreCon
 
         If ntipo = 1 Then
             msgfil = " where pmedida ='KG'"
-            If nfiltro = 1 Then
-                msgfil = msgfil & " and pdepaid=" & nfiltro
-            End If
         ElseIf ntipo = 2 Then
             msgfil = " where pmedida ='UNI'"
-            If nfiltro = 1 Then
-                msgfil = msgfil & " and pdepaid=" & nfiltro
-            End If
         Else
 
         End If
@@ -601,8 +596,8 @@ Partial Public Class BalStreCon
                         If Not Ltrue And i > 4 Then
                             If LdemoX = 2 Then Continue For
                             Db1.Rows.Add(MyData.Rows(i)("pcode").ToString, "Debe activar el Producto", "Demo - Sistemas DordaBex - Restaurant ",
-                         MyData.Rows(i)("pdepartamento").ToString, MyData.Rows(i)("pdepaid").ToString, My_Formati(LinVentadbl, decTot, 1), "", MyData.Rows(i)("pmedida").ToString, Db1.Rows.Count + 1)
-                            Db1.Item(2, i).Style.ForeColor = System.Drawing.Color.Red
+                         MyData.Rows(i)("pdepaid").ToString, My_Formati(LinVentadbl, decTot, 1), "", MyData.Rows(i)("pmedida").ToString, Db1.Rows.Count + 1)
+                            Db1.Item(2, Db1.Rows.Count - 1).Style.ForeColor = System.Drawing.Color.Red
                             Continue For
                         End If
 

@@ -53,5 +53,5 @@ Partial Public Class BalStreCon
     Dim Slrow As Integer
     Dim NtipoPlant As Boolean
 
-    Private Nf As Balanzas_all
+    Private Nf As New Balanzas_all
 End Class

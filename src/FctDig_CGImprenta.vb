@@ -30,14 +30,14 @@ Public Class FctDig_CGImprenta
     ''' This may send a login POST. It returns True when the cached token has not expired or a new
     ''' login succeeds.
     ''' </summary>
-    Friend Function CheckConnectionion() As Boolean
+    Public Function CheckConnectionion() As Boolean
         Return ObtenerTokenValid()
     End Function
     ''' <summary>
     ''' Returns the control number as plain digits with no padding. Any failure, including a missing
     ''' "result" or "control" key, gives "".
     ''' </summary>
-    Friend Function ObtenerNroControl(ntipoDoc As String, ndoc As String) As String
+    Public Function ObtenerNroControl(ntipoDoc As String, ndoc As String) As String
         If UrlLink = "" Then AbrirConfLocal()
 
         Dim salida As String
@@ -144,11 +144,11 @@ Public Class FctDig_CGImprenta
         End Try
         Return salida
     End Function
-    Friend Function CheckCorrelativos() As Boolean
+    Public Function CheckCorrelativos() As Boolean
         Return ObtenerCorrelativos()
     End Function
 
-    Friend Function GetLinkDefault() As String
+    Public Function GetLinkDefault() As String
         Return llinkkDefault
     End Function
     'Configuracion de tablas
@@ -199,7 +199,7 @@ Public Class FctDig_CGImprenta
     ''' The combo texts added here are the exact strings AbrirConfLocal compares fields 3 to 5
     ''' against. If a text is changed in only one place, that option silently reads as off.
     ''' </summary>
-    Friend Sub ListarConfOptions()
+    Public Sub ListarConfOptions()
         Fact_digi_config.Lbldet1.Text = "Usuario"
         Fact_digi_config.Lbldet2.Text = "Contraseña"
         Fact_digi_config.Lbldet3.Text = "StrongId Serie"
@@ -402,12 +402,13 @@ Public Class FctDig_CGImprenta
             Return Rtn
 
         Catch ex As Exception
-            ' This compares the localized exception text, so it matches only when the .NET runtime
-            ' reports a 401 with exactly this Spanish message. The re-login does not retry the
-            ' request; the caller still gets the "199|" result. ObtenerTokenValid logs in again
-            ' only when there is no cached token or the stored expiry has passed.
-            If Err.Description = "Error en el servidor remoto: (401) No autorizado." Then
-                'token expiro
+            ' A rejected token (HTTP 401, whatever the runtime's language) logs in again once. The
+            ' expiry is cleared so ObtenerTokenValid really asks for a new token. Never for the login
+            ' itself (it carries no token), so this cannot recurse. The request is not repeated, and
+            ' the caller still gets "199".
+            Dim rechazo As System.Net.HttpWebResponse = TryCast(TryCast(ex, System.Net.WebException)?.Response, System.Net.HttpWebResponse)
+            If TokenBearer <> "" AndAlso rechazo IsNot Nothing AndAlso rechazo.StatusCode = System.Net.HttpStatusCode.Unauthorized Then
+                DateExpireToken = ""
                 ObtenerTokenValid()
             End If
             Return "199|" & Err().Number & " " & Err().Description
@@ -422,9 +423,9 @@ Public Class FctDig_CGImprenta
         Try
             Dim Ninfo() As String
             Ninfo = Split(OpenConfDfacture(), "||")
-            ' Fewer than 9 fields, including a missing config file, returns False and leaves every
-            ' field unchanged.
-            If UBound(Ninfo) < 8 Then
+            ' The URL is field 19, so a record of fewer than 20 fields (or no file) returns False and
+            ' leaves every field unchanged.
+            If UBound(Ninfo) < 19 Then
                 Return False
             End If
             UserUnidig = Ninfo(0)
@@ -607,7 +608,7 @@ Public Class FctDig_CGImprenta
     ''' Idtipoc 3 or 4 produces a dispatch guide. Otherwise 1 is a credit note, 2 is a debit note,
     ''' and any other value is an invoice. Nserie is not passed on.
     ''' </summary>
-    Friend Function ProcesaInvoice(Idtipoc As Short, Nrft As String, NrofctAfectada As String, det_Pago As String, Nserie As String, Obji As Object, MontoTotalPropio As Double, MontoTotalThirds As Double, Nsubtotal As Double, prdes As Double, Tot_Desc As Double,
+    Public Function ProcesaInvoice(Idtipoc As Short, Nrft As String, NrofctAfectada As String, det_Pago As String, Nserie As String, Obji As Object, MontoTotalPropio As Double, MontoTotalThirds As Double, Nsubtotal As Double, prdes As Double, Tot_Desc As Double,
                                    prRec As Double,
                                    Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, Ndireccione As String, Ntelefcliente As String, Nemail As String, clintiTerceros As String, ciiTerceros As String, FechaEmite As String, FechaVence As String,
                                    vendedor As String,
@@ -1054,10 +1055,8 @@ Public Class FctDig_CGImprenta
             errltexto = "201|" & LocalAnswer
         Else
             errltexto = "199|" & LocalAnswer
-            ' The counter "d" is returned on failure only for Idtipoc 3.
-            If Idtipoc = 3 Then
-                If Nrft = "0" Then DisminuirNumbers("d")
-            End If
+            ' Both guide types (3 and 4) took counter "d", so it is given back for either.
+            If Nrft = "0" Then DisminuirNumbers("d")
         End If
         Return errltexto
     End Function

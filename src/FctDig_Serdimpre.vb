@@ -36,12 +36,12 @@ Public Class FctDig_Serdimpre
     ''' <summary>
     ''' True when a stored token is still before its expiry or a new login succeeds.
     ''' </summary>
-    Friend Function CheckConnectionion() As Boolean 'Verificar y  conectar
+    Public Function CheckConnectionion() As Boolean 'Verificar y  conectar
         Return ObtenerTokenValid() 'Retorna true si esta activo
     End Function
 
     'TEST 
-    Friend Function ObtenerNroControl(ByVal ntipoDoc As String, ByVal ndoc As String) As String
+    Public Function ObtenerNroControl(ByVal ntipoDoc As String, ByVal ndoc As String) As String
         If UrlLink = "" Then
             AbrirConfLocal()
         End If
@@ -171,11 +171,11 @@ Public Class FctDig_Serdimpre
             Return False
         End Try
     End Function
-    Friend Function CheckCorrelativos() As Boolean ' Verificar y  conectar
+    Public Function CheckCorrelativos() As Boolean ' Verificar y  conectar
         Return ObtenerCorrelativos() 'Retorna true si esta activo
     End Function
 
-    Friend Function GetLinkDefault() As String 'Obtener el link por defecto
+    Public Function GetLinkDefault() As String 'Obtener el link por defecto
         Return llinkkDefault
     End Function
 
@@ -223,7 +223,7 @@ Public Class FctDig_Serdimpre
     ''' The combo texts are compared word for word in AbrirConfLocal, so both places must change
     ''' together.
     ''' </summary>
-    Friend Sub ListarConfOptions()
+    Public Sub ListarConfOptions()
 
         Fact_digi_config.Lbldet1.Text = "Usuario"
         Fact_digi_config.Lbldet2.Text = "Contraseña"
@@ -454,11 +454,14 @@ Public Class FctDig_Serdimpre
 
             Return srtRetorno
         Catch ex As Exception
-            ' The match is on the full localized message text, so the token is reloaded only when
-            ' the framework reports the 401 with exactly this Spanish wording. The call still
-            ' returns "199|...", so the caller has to send again to use the new token.
-            If Err.Description = "Error en el servidor remoto: (401) No autorizado." Then
-                ObtenerTokenValid() ' Reload de toke
+            ' A rejected token (HTTP 401, whatever the runtime's language) logs in again once. The
+            ' expiry is cleared so ObtenerTokenValid really asks for a new token. Never for the login
+            ' itself (it carries no token), so this cannot recurse. The request is not repeated, and
+            ' the caller still gets "199".
+            Dim rechazo As System.Net.HttpWebResponse = TryCast(TryCast(ex, System.Net.WebException)?.Response, System.Net.HttpWebResponse)
+            If TokenBearer <> "" AndAlso rechazo IsNot Nothing AndAlso rechazo.StatusCode = System.Net.HttpStatusCode.Unauthorized Then
+                DateExpireToken = ""
+                ObtenerTokenValid()
             End If
             Return "199|" & Err.Number & " " & Err.Description
 
@@ -473,10 +476,8 @@ Public Class FctDig_Serdimpre
         Dim errpsri As String()
         Try
             errpsri = Split(OpenConfDfacture(), "||")
-            ' This check guarantees only 9 fields, but field 19 is read below. A record with 9 to
-            ' 19 fields ends in the catch and returns False, with user, password and series
-            ' already loaded and UrlLink unchanged.
-            If UBound(errpsri) < 8 Then
+            ' The URL is field 19, so a record of fewer than 20 fields (or no file) returns False.
+            If UBound(errpsri) < 19 Then
                 Return False
             End If
 
@@ -752,7 +753,7 @@ Public Class FctDig_Serdimpre
 
     End Function
 
-    Friend Function ProcesaInvoice(ByVal Idtipoc As Int16, ByVal Nrft As String, ByVal NrofctAfectada As String,
+    Public Function ProcesaInvoice(ByVal Idtipoc As Int16, ByVal Nrft As String, ByVal NrofctAfectada As String,
                                         ByVal det_Pago As String, ByVal Nserie As String, ByVal Obji As Object,
                                         ByVal MontoTotalPropio As Double, ByVal MontoTotalThirds As Double,
                                         ByVal Nsubtotal As Double, ByVal prdes As Double, ByVal Tot_Desc As Double, ByVal prRec As Double, ByVal Tot_Recargo As Double,
@@ -1368,12 +1369,8 @@ Public Class FctDig_Serdimpre
             strResultado = "201|" & LocalAnswer '  True|NAN|True|nERROR|nSuceso
         Else
             strResultado = "199|" & LocalAnswer
-            ' Only Idtipoc 3 gives counter "d" back on a rejected send.
-            If Idtipoc = 3 Then 'Guia de despacho
-                If Nrft = "0" Then
-                    DisminuirNumbers("d")
-                End If
-            End If
+            ' Both guide types (3 and 4) took counter "d", so it is given back for either.
+            If Nrft = "0" Then DisminuirNumbers("d")
         End If
         Return strResultado
 

@@ -25,7 +25,7 @@ Public Class FctDig_Unidigital
     ''' <summary>
     ''' Returns True for a cached, unexpired token without contacting the service.
     ''' </summary>
-    Friend Function CheckConnectionion() As Boolean
+    Public Function CheckConnectionion() As Boolean
         Return ObtenerTokenValid()
     End Function
 
@@ -33,7 +33,7 @@ Public Class FctDig_Unidigital
     ''' Returns the control number as text. Any failure, a missing key, or a control value that does
     ''' not convert to Integer gives "".
     ''' </summary>
-    Friend Function ObtenerNroControl(ntipoDoc As String, ndoc As String) As String
+    Public Function ObtenerNroControl(ntipoDoc As String, ndoc As String) As String
         If UrlLink = "" Then AbrirConfLocal()
 
         Dim Resultatot As String = "199|Error no Identificado"
@@ -149,10 +149,10 @@ Public Class FctDig_Unidigital
         End Try
     End Function
 
-    Friend Function CheckCorrelativos() As Boolean
+    Public Function CheckCorrelativos() As Boolean
         Return ObtenerCorrelativos()
     End Function
-    Friend Function GetLinkDefault() As String
+    Public Function GetLinkDefault() As String
         Return llinkkDefault
     End Function
 
@@ -200,7 +200,7 @@ Public Class FctDig_Unidigital
     ''' <summary>
     ''' The combo texts added here must stay identical to the comparisons in AbrirConfLocal.
     ''' </summary>
-    Friend Sub ListarConfOptions()
+    Public Sub ListarConfOptions()
         Fact_digi_config.Lbldet1.Text = "Usuario"
         Fact_digi_config.Lbldet2.Text = "Contraseña"
         Fact_digi_config.Lbldet3.Text = "Numero de Serie"
@@ -400,9 +400,13 @@ Public Class FctDig_Unidigital
             End If
             Return Respuesta
         Catch ex As Exception
-            ' Only an exact match on this localized message text triggers a new login. Even then
-            ' the request is not repeated, and the caller still gets "199".
-            If Err.Description = "Error en el servidor remoto: (401) No autorizado." Then
+            ' A rejected token (HTTP 401, whatever the runtime's language) logs in again once. The
+            ' expiry is cleared so ObtenerTokenValid really asks for a new token. Never for the login
+            ' itself (it carries no token), so this cannot recurse. The request is not repeated, and
+            ' the caller still gets "199".
+            Dim rechazo As System.Net.HttpWebResponse = TryCast(TryCast(ex, System.Net.WebException)?.Response, System.Net.HttpWebResponse)
+            If TokenBearer <> "" AndAlso rechazo IsNot Nothing AndAlso rechazo.StatusCode = System.Net.HttpStatusCode.Unauthorized Then
+                DateExpireToken = ""
                 ObtenerTokenValid()
             End If
             Return "199|" & Err.Number & " " & Err.Description
@@ -412,10 +416,8 @@ Public Class FctDig_Unidigital
     Function AbrirConfLocal() As Boolean
         Try
             Dim DataSplit As String() = Split(OpenConfDfacture, "||")
-            ' This check requires only nine fields, but index 19 is read below. A record with 9 to
-            ' 19 fields throws there, after user, password and series are already assigned, and
-            ' the method returns False.
-            If UBound(DataSplit) < 8 Then
+            ' The URL is field 19, so a record of fewer than 20 fields (or no file) returns False.
+            If UBound(DataSplit) < 19 Then
                 Return False
             End If
             UserUnidig = DataSplit(0)
@@ -638,7 +640,7 @@ Public Class FctDig_Unidigital
         End Try
     End Function
 
-    Friend Function ProcesaInvoice(Idtipoc As Short, Nrft As String, NrofctAfectada As String, det_Pago As String,
+    Public Function ProcesaInvoice(Idtipoc As Short, Nrft As String, NrofctAfectada As String, det_Pago As String,
                Nserie As String, Obji As Object, MontoTotalPropio As Double, MontoTotalThirds As Double,
                Nsubtotal As Double, prdes As Double, Tot_Desc As Double, prRec As Double, Tot_Recargo As Double,
                Cond_pago As Boolean, clinti As String, cii As String, Ndireccione As String,
@@ -1207,9 +1209,8 @@ Public Class FctDig_Unidigital
         Else
             Resultatot = "199|" & LocalAnswer
             '===========================restaurar valores numericos
-            If Idtipoc = 3 Then
-                If Nrft = "0" Then DisminuirNumbers("d")
-            End If
+            ' Both guide types (3 and 4) took counter "d", so it is given back for either.
+            If Nrft = "0" Then DisminuirNumbers("d")
         End If
 
         Return Resultatot

@@ -55,9 +55,8 @@ Partial Public Class proveedor
         ltdeudapagado = 0
         ltdeudacambioxdia = 0
         MyCommand.CommandText = "select a.buy_fecha,a.buy_codigo,a.buy_numerof,a.buy_ncontrol,a.buy_fechavence,
-b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_compras as a INNER JOIN deudasupplierlist as b ON a.buy_codigo=b.lidreferencia where a.buy_idprov=" + idproveedo.ToString + concodi1 + concodi + " and a.Buy_conforma=1 order by a.buy_fecha Desc"
+b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_compras as a INNER JOIN deudasupplierlist as b ON a.buy_codigo=b.lidreferencia and b.lidtipodeuda=1 where a.buy_idprov=" + idproveedo.ToString + concodi1 + concodi + " and a.Buy_conforma=1 order by a.buy_fecha Desc"
         MyAdapter.SelectCommand = MyCommand
-        Dim total As Integer = 0
         Try
             Dim elyo, RegisterCount As Integer
             Dim smone As String
@@ -80,25 +79,26 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_compras
                     If ltotpaga < 0 Then ltotpaga = 0R
                     totdeud = 0
                     totpaga = 0
-                    ' Conversions always use the current rate from LblTasaCambioDeuda, not the
-                    ' rate stored on the document. The stored rate is only displayed, in column
-                    ' 12.
+                    ' Conversions use current rates: the document's currency up to Mone, then
+                    ' LblTasaCambioDeuda (Monex1) down. The stored rate is only displayed, in
+                    ' column 12.
                     tasacambioactual = LblTasaCambioDeuda.Text
                     pordeudaxmone = ltotdeud - ltotpaga
                     Dim pordeudaxmoneToconsult As Double = 0
                     ' A currency code of 0 means the stored amounts already belong in the
                     ' first-currency columns, and only the second-currency figures are derived.
-                    ' Any other code first passes the stored amounts through PriceInDifMoneyUPS,
-                    ' and the second-currency figures are derived from those results, so both
-                    ' column pairs come from the same current rate.
+                    ' Any other code first raises the stored amounts to Mone with that currency's
+                    ' rate, and the second-currency figures are derived from those results.
                     If lmoneV = 0 Then
                         totdeud = PriceInDifMoneyDownS(ltotdeud, tasacambioactual)
                         totpaga = PriceInDifMoneyDownS(ltotpaga, tasacambioactual)
                         pordeudaxmoneToconsult = PriceInDifMoneyDownS(pordeudaxmone, tasacambioactual)
                     Else
-                        ltotdeud = PriceInDifMoneyUPS(ltotdeud, tasacambioactual)
-                        ltotpaga = PriceInDifMoneyUPS(ltotpaga, tasacambioactual)
-                        pordeudaxmone = PriceInDifMoneyUPS(pordeudaxmone, tasacambioactual)
+                        ' A foreign document is raised to Mone with its own currency's rate.
+                        Dim tasaDoc As Double = DevMonedaValorcambioDeCobroDBL(smone)
+                        ltotdeud = PriceInDifMoneyUPS(ltotdeud, tasaDoc)
+                        ltotpaga = PriceInDifMoneyUPS(ltotpaga, tasaDoc)
+                        pordeudaxmone = PriceInDifMoneyUPS(pordeudaxmone, tasaDoc)
                         totdeud = PriceInDifMoneyDownS(ltotdeud, tasacambioactual)
                         totpaga = PriceInDifMoneyDownS(ltotpaga, tasacambioactual)
                         pordeudaxmoneToconsult = PriceInDifMoneyDownS(pordeudaxmone, tasacambioactual)
@@ -144,7 +144,7 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_compras
             ' Unlike the purchase query, expenses have no confirmation filter. Every expense of
             ' the supplier within the dates and status is listed.
             MyCommand.CommandText = "select a.gfecha,a.gref,a.gnumerof,a.gncontrol,a.gfechavence,
-b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos as a INNER JOIN deudasupplierlist as b ON a.gref=b.lidreferencia where a.gidprov=" + idproveedo.ToString + concodi1 + concodi + " order by a.gfecha Desc"
+b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos as a INNER JOIN deudasupplierlist as b ON a.gref=b.lidreferencia and b.lidtipodeuda=2 where a.gidprov=" + idproveedo.ToString + concodi1 + concodi + " order by a.gfecha Desc"
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
             MyCommand.Parameters.Clear()
@@ -171,9 +171,10 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
                         totpaga1 = PriceInDifMoneyDownS(ltotpaga1, tasacambioactual)
                         pordeudaxmoneToconsult = PriceInDifMoneyDownS(pordeudaxmone, tasacambioactual)
                     Else
-                        ltotdeud1 = PriceInDifMoneyUPS(ltotdeud1, tasacambioactual)
-                        ltotpaga1 = PriceInDifMoneyUPS(ltotpaga1, tasacambioactual)
-                        pordeudaxmone = PriceInDifMoneyUPS(pordeudaxmone, tasacambioactual)
+                        Dim tasaDoc As Double = DevMonedaValorcambioDeCobroDBL(smone1)
+                        ltotdeud1 = PriceInDifMoneyUPS(ltotdeud1, tasaDoc)
+                        ltotpaga1 = PriceInDifMoneyUPS(ltotpaga1, tasaDoc)
+                        pordeudaxmone = PriceInDifMoneyUPS(pordeudaxmone, tasaDoc)
                         totdeud1 = PriceInDifMoneyDownS(ltotdeud1, tasacambioactual)
                         totpaga1 = PriceInDifMoneyDownS(ltotpaga1, tasacambioactual)
                         pordeudaxmoneToconsult = PriceInDifMoneyDownS(pordeudaxmone, tasacambioactual)
@@ -206,7 +207,7 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
 
             ' The connection is closed on both the normal and the exception path.
             CN_Close(CoN)
-            Label25.Text = CStr(total)
+            Label25.Text = CStr(dbhistoricpay.RowCount)
             ' Label30 holds the total debt and Label27 the total paid, both in the currency chosen
             ' by CuentasEnDivisasShort.
             Label30.Text = My_Formati(ltdeudacambio, decTot, 1)
@@ -277,7 +278,7 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
         If lblIdProveedor.Text = "" Then Exit Sub
         ' Deletion is blocked while any debt or credit balance remains. The label texts are
         ' converted to numbers for the comparison.
-        If lblDeuda.Text > 0 Or lblafavor.Text > 0 Then
+        If lblDeuda.Text > 0 Or lblafavor.Text > 0 Or lblafavor1.Text > 0 Or lblafavor2.Text > 0 Then
             MsgBox("¡No Puede Eliminar un Proveedor con Deuda o Saldo a Favor!", MsgBoxStyle.Exclamation, "Inconsistencia de Datos")
         Else
             Dim op As Integer = MsgBox("¿Desea eliminar al proveedor?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Proveedores")
@@ -288,6 +289,7 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
             If HRespA = True Then
                 If CrearVarios("delete from proveedores where sproid='" + MySqlHelper.EscapeString(lblIdProveedor.Text) + "';", 0) = True Then
                     MsgBox("¡Eliminado Satisfactoriamente!", MsgBoxStyle.Information, "Proveedores")
+                    ListaProveedoresR(TextBox1.Text)
                 End If
                 ' The controls are cleared whether or not the delete reported success.
                 CtrlClear(False)

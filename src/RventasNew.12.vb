@@ -224,6 +224,7 @@ Partial Public Class RventasNew
             If otroenc = "" Then otroenc = ";"
             If Strings.Right(nfile, 4).ToUpper = ".CSV" Then otroenc = ";"
             sBuilder.Append(NombreEmpresa.ToString)
+            sBuilder.Append(otroenc)
             sBuilder.Append(RifEmpresa.ToString)
             sBuilder.Append(vbCrLf)
             sBuilder.Append(titulos)

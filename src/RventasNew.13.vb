@@ -66,7 +66,7 @@ Partial Public Class RventasNew
     End Sub
 
     Private Sub PorVendedorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorVendedorToolStripMenuItem.Click
-        lblCriterio.Text = "Vendedor"
+        lblCriterio.Text = MesoneroName.ToString
         ' This case leaves TxtCriterio enabled or disabled as the previous criterion left it. The
         ' seller is then picked through TlFiltros.
         TxtCriterio.Text = ""
@@ -102,7 +102,7 @@ Partial Public Class RventasNew
 
     Private Sub AbonosDeApartadosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbonosDeApartadosToolStripMenuItem.Click
         lblCriterio.Text = "Documento Tipo"
-        TxtCriterio.Text = "COB"
+        TxtCriterio.Text = "PAG"
         ContenidofueCambiado = True
     End Sub
 
@@ -137,7 +137,7 @@ Partial Public Class RventasNew
                     listasimple.Dispose()
                     MsgBox("¡No existen Vendedores disponibles!", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Error de Datos")
                 End If
-            Case "Vendedor"
+            Case MesoneroName.ToString
 
                 If listasimple.PrepararListados(14) = True Then
                     listasimple.ShowDialog()

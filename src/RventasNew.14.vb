@@ -175,7 +175,7 @@ Partial Public Class RventasNew
                 mtime1.Text = Horas1
                 Horas = Microsoft.VisualBasic.Left(mtime2.Text, 2)
                 minutos = Microsoft.VisualBasic.Right(mtime2.Text, 2)
-                If Val(Horas) > 23 Then Horas = "12"
+                If Val(Horas) > 12 Then Horas = "12"
                 If Val(minutos) > 59 Then minutos = "00"
                 Horas2 = Horas & ":" & minutos
                 mtime2.Text = Horas2
@@ -188,6 +188,7 @@ Partial Public Class RventasNew
             ElseIf LblTipoDocs.Text = OpcionesGlobalesDetalleStr(2) Then
                 tdocs = 2
             End If
+            ContenidofueCambiado = False
             CargarRepDocs(CmbUsuario.Text, CmbCaja.Text, Date1.Value, Date2.Value, CmbMoving.Text, lblCriterio.Text, Horas1, Horas2, CmbLugar.Text, False, False, Lblmoneda.Text, tdocs)
             ' The warning appears only when UsingDigInvoice is set and Fctdicsindec is positive.
             ' It is checked after the load.

@@ -94,10 +94,10 @@ Partial Public Class RventasNew
                             Dim MbolivaressPago As Double = CDbl(Db1.Item(8, i).Value)
 
 
-                            sector = Separador & Separador & "Medio de Pago " & CStr(posCo + 1) & Separador & "CREDITO" & Separador & My_Formati(MbolivaressPago, decTot, 1) & Separador
+                            sector = Separador & Separador & "Medio de Pago 1" & Separador & "CREDITO" & Separador & My_Formati(MbolivaressPago, decTot, 1) & Separador
                             sw.WriteLine(sector)
                         Else
-                            sector = Separador & Separador & "Medio de Pago " & CStr(posCo + 1) & Separador & "Información No disponible ... " & Separador
+                            sector = Separador & Separador & "Medio de Pago 1" & Separador & "Información No disponible ... " & Separador
                             sw.WriteLine(sector)
                         End If
                     End If

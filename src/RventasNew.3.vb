@@ -306,7 +306,7 @@ Partial Public Class RventasNew
                             MIHora = Replace(MIHora, ".", "")
                             Dim phora1 As String = UCase(Microsoft.VisualBasic.Right(MIHora, 2))
                             ' AM or PM is taken from the hour CDate reads: 12 and later give PM.
-                            If phora1 <> "AM" Or phora1 <> "PM" Then
+                            If phora1 <> "AM" And phora1 <> "PM" Then
                                 phora1 = "AM"
                                 If CDate(MIHora).Hour > 11 Then phora1 = "PM"
                             End If

@@ -35,7 +35,7 @@ Partial Public Class RventasNew
 
         MiStr2.Length = 0
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return ""
 
         xFre = DevTipoDocumentoSoloPagosByte(Ante)
 
@@ -195,8 +195,8 @@ Partial Public Class RventasNew
                     xAter = Db1.Item(0, xDs).Value
                 End If
 
-                Dim xValorProd As Double = (Db1.Item(11, xDs).Value + Db1.Item(12, xDs).Value + Db1.Item(13, xDs).Value + Db1.Item(14, xDs).Value + Db1.Item(15, xDs).Value)
-                Dim xValorIVaN As Double = (Db1.Item(16, xDs).Value + Db1.Item(17, xDs).Value)
+                Dim xValorProd As Double = (CDbl(Db1.Item(11, xDs).Value) + CDbl(Db1.Item(12, xDs).Value) + CDbl(Db1.Item(13, xDs).Value) + CDbl(Db1.Item(14, xDs).Value) + CDbl(Db1.Item(15, xDs).Value))
+                Dim xValorIVaN As Double = (CDbl(Db1.Item(16, xDs).Value) + CDbl(Db1.Item(17, xDs).Value))
                 Dim xValorIvaX As Double = Db1.Item(22, xDs).Value
                 Dim xValRecargo As Double = Db1.Item(18, xDs).Value
                 Dim xVinsertdata As Boolean = False
@@ -362,7 +362,7 @@ Partial Public Class RventasNew
                     xAter = Db1.Item(0, xDs).Value
                 End If
 
-                Dim xValorProd As Double = (Db1.Item(11, xDs).Value + Db1.Item(12, xDs).Value + Db1.Item(13, xDs).Value + Db1.Item(14, xDs).Value + Db1.Item(15, xDs).Value)
+                Dim xValorProd As Double = (CDbl(Db1.Item(11, xDs).Value) + CDbl(Db1.Item(12, xDs).Value) + CDbl(Db1.Item(13, xDs).Value) + CDbl(Db1.Item(14, xDs).Value) + CDbl(Db1.Item(15, xDs).Value))
                 Dim xVinsertdata As Boolean = False
 
                 If Db1.Rows.Count - 1 > xDs Then
@@ -389,7 +389,7 @@ Partial Public Class RventasNew
                     xT_devcre += Math.Abs(xValorProd)
                 End If
 
-                If Db1.Item(1, xDs).Value = "COB" Or Db1.Item(1, xDs).Value = "COB" Then
+                If Db1.Item(1, xDs).Value = "COB" Or Db1.Item(1, xDs).Value = "PAG" Then
                     xValorProd = Db1.Item(8, xDs).Value
                     xT_ingresos += xValorProd
                 End If

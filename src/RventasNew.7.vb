@@ -32,7 +32,7 @@ Partial Public Class RventasNew
                 If Slon = 0 Then
                     Ord = "COB"
                 ElseIf Slon = 1 Then
-                    Ord = "COB"
+                    Ord = "PAG"
                 ElseIf Slon = 2 Then
                     Ord = "ADM"
                 End If
@@ -55,7 +55,7 @@ Partial Public Class RventasNew
             Next
             Lreports.lbl1.Text = "Documentos a Crédito"
             ' The count is every row of Db1, whatever the Slon filter kept.
-            Lreports.lblp1.Text = My_Formati(Db1.Rows.Count, 0, 1)
+            Lreports.lblp1.Text = My_Formati(Lreports.Dbh.Rows.Count, 0, 1)
             Lreports.lbl2.Text = "Total " & Lblmoneda.Text
             Lreports.lblp2.Text = My_Formati(Totalcobro, decTot, 1)
             Return True
@@ -92,7 +92,7 @@ Partial Public Class RventasNew
             Lreports.lbl1.Text = "Documentos a Crédito"
             ' As in the collections report, the count is every row of Db1, not only the credit
             ' rows.
-            Lreports.lblp1.Text = My_Formati(Db1.Rows.Count, 0, 1)
+            Lreports.lblp1.Text = My_Formati(Lreports.Dbh.Rows.Count, 0, 1)
             Lreports.lbl2.Text = "Total Creditos" & Lblmoneda.Text
             Lreports.lblp2.Text = My_Formati(Totalventa, decTot, 1)
             Return True

@@ -87,12 +87,12 @@ Partial Public Class RventasNew
                                 Dim mTipoProd As String = mSeparador(13)
 
                                 'Ahora modificamos los valores dependiendo de la moneda.
-                                If Not Nmoneda = Mone Then
+                                If Not Nmoneda = Mone.ToString Then
                                     ' The rate stored on the invoice is preferred so that old
                                     ' sales convert at their own rate. If that rate is zero, the
                                     ' current internal rate for Nmoneda is used.
                                     Dim Tasausada As Double = _NTasaDolar
-                                    If Nmoneda = Monex2 Then Tasausada = _NTasaOtramoneda
+                                    If Nmoneda = Monex2.ToString Then Tasausada = _NTasaOtramoneda
                                     If Tasausada = 0 Then Tasausada = DevMonedaValorcambioInternaDBL(Nmoneda)
 
                                     Dim ValorCambio As Double = mpreciov
@@ -227,7 +227,7 @@ Partial Public Class RventasNew
                 Dim mTotalcosto As Double = mPcosto * mExisteAct
 
                 'Ahora modificamos los valores dependiendo de la moneda.
-                If Not Nmoneda = Mone Then
+                If Not Nmoneda = Mone.ToString Then
                     ' Current cost converts at today's internal rate, because stock has no invoice
                     ' rate.
                     Dim Tasausada As Double = DevMonedaValorcambioInternaDBL(Nmoneda)

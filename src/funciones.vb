@@ -79,7 +79,7 @@ Public Module funciones
         Return Date.ParseExact(fecha, "dd/MM/yyyy", CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>True when the current culture writes dates month first (grids then use MM/dd/yyyy).</summary>
+    ''' <summary>True when the current culture writes dates month first (grids then use MM/dd/yyyy); callers pass a sample date text, the culture decides.</summary>
     Public Function EF_fechas(fecha As String) As Boolean
         Return CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.TrimStart.StartsWith("M", StringComparison.OrdinalIgnoreCase)
     End Function

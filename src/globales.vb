@@ -105,7 +105,7 @@ Public Module globales
     Public YesBar As Boolean
     Public YesDeliv As Boolean
     Public YesCupon As Boolean
-    Public YesVpos As Boolean
+    Public YesVpos As Integer
     Public LosMediosCobros As New StringBuilder
     Public MyColorDordaBex As Color = Color.SteelBlue
 
@@ -118,6 +118,14 @@ Public Module globales
     Public GavTipo As New StringBuilder
     Public BalPuerto As New StringBuilder
     Public BalTipo As New StringBuilder
+    ' Fiscal printer link: port (COMx, "USB" or "IP"), its address for "IP" (host:port, port 9100 if
+    ' left out) and whether the port stays open from start to exit.
+    Public FisPuerto As New StringBuilder
+    Public FisIP As New StringBuilder
+    Public FisPuertoAbierto As Boolean
+    ' Itemised-ticket database that the scales write (server "Default" means Ser_localHost).
+    Public TicketServer As New StringBuilder("Default")
+    Public TicketBase As New StringBuilder("Cas_Report")
 
     ''' <summary>Same value as UserDordaBexRoot, under the name other files use.</summary>
     Public ReadOnly Property UserD3xDRoot As String

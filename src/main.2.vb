@@ -19,7 +19,7 @@ Partial Public Class main
 
     Public WithEvents mnuprovee As System.Windows.Forms.ToolStripMenuItem
 
-    Private Sub Menumain_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Menumain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim Resp As String = MsgBox("¿Desea Salir del Programa?", vbQuestion + vbYesNo, "Cerrar Programa")
         ' If the user does not answer Yes, e.Cancel is True and the form stays open.
         If Resp = vbYes Then
@@ -34,7 +34,7 @@ Partial Public Class main
         End If
     End Sub
 
-    Private Sub Menumain_Load(sender As Object, e As EventArgs)
+    Private Sub Menumain_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Refresh()
         lblsuc.Text = ""
 

@@ -407,7 +407,7 @@ Partial Public Class main
         Call Seguro(70, "")
     End Sub
 
-    Private Sub PorPagarToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub PorPagarToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PorPagarToolStripMenuItem1.Click
         Call Seguro(7, "Cuentas por Pagar a Proveedores")
         If HRespA = False Then Exit Sub
         Cuenta.PreparaEntornodeCuentas(2, 0, "", 0, 0)

@@ -15,7 +15,7 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub mnuRepEmpresas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRepEmpresas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRepEmpresas.Click
         If toton = True Then
             MsgBox("¡Hay una función avanzada en Uso!", MsgBoxStyle.Exclamation, "Ejecución Administrativa")
             Exit Sub
@@ -25,7 +25,7 @@ Partial Public Class main
 
         Seguro(80, "Reporte varias empresas") 'acceder para las respuestas de seguridad
     End Sub
-    Private Sub SelecciónDeEmpresaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelecciónDeEmpresaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelecciónDeEmpresaToolStripMenuItem.Click
         If Legaliza() = False Then Exit Sub
         Dim CountF As Short = Val(My.Application.OpenForms.Count)
         If CountF > 1 Then
@@ -34,7 +34,7 @@ Partial Public Class main
         End If
         EmpresaS.ShowDialog()
     End Sub
-    Private Sub TMRENVOCA_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TMRENVOCA_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TMRENVOCA.Tick
         If IsNumeric(TMRENVOCA.Tag) = False Then
             TMRENVOCA.Tag = 0
         End If
@@ -48,22 +48,22 @@ Partial Public Class main
             TMRENVOCA.Enabled = False
         End Try
     End Sub
-    Private Sub ImportarBaseDeDatosAPartirDeArchivosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportarBaseDeDatosAPartirDeArchivosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportarBaseDeDatosAPartirDeArchivosToolStripMenuItem.Click
         If toton = True Then
             MsgBox("¡Hay una función avanzada en Uso!", MsgBoxStyle.Exclamation, "Ejecución Administrativa")
             Exit Sub
         End If
         Seguro(28, "Crear inventario a partir de archivos")
     End Sub
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
         mnusalir.PerformClick()
     End Sub
 
-    Private Sub mnuetiquetas22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuetiquetas22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuetiquetas22.Click
         Etiquet.MdiParent = Me
         Etiquet.Show()
     End Sub
-    Private Sub LoNuevoDelProductoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoNuevoDelProductoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoNuevoDelProductoToolStripMenuItem.Click
         web1.Tlt1.Text = "http:\\www.dordabex.example"
         web1.wbro1.Navigate("http://www.dordabex.example/ve/productos/restaurant_/last_modified11.html")
         web1.Show()
@@ -72,7 +72,7 @@ Partial Public Class main
         Seguro(92, "Retenciones de ISLR recibidas")
     End Sub
 
-    Private Sub BuscarServiciosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BuscarServiciosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnubuscarservicios.Click
         ListadoServicios.lblllamada.Text = "General"
         ListadoServicios.Text = "Lista de Servicios"
         ListadoServicios.btnadd.Enabled = False
@@ -83,11 +83,11 @@ Partial Public Class main
 
     End Sub
 
-    Private Sub CuponesDeDescuentoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CuponesDeDescuentoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PromocionesYOfertasToolStripMenuItem.Click
         Seguro(97, "Cupones de Descuentos")
     End Sub
 
-    Private Sub BalanceAdministrativoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BalanceAdministrativoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BalanceAdministrativoToolStripMenuItem.Click
         If toton = True Then
             MsgBox("¡Hay una función avanzada en Uso!", MsgBoxStyle.Exclamation, "Ejecución Administrativa")
             Exit Sub
@@ -98,7 +98,7 @@ Partial Public Class main
         BalanceEmpresa.Show()
     End Sub
 
-    Private Sub CalculadoraToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CalculadoraToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnucalculadora.Click
         Try
             Call Shell("Calc.exe", AppWinStyle.MinimizedFocus, False)
         Catch ex As Exception
@@ -106,7 +106,7 @@ Partial Public Class main
         End Try
     End Sub
 
-    Private Sub mnuvpos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuvpos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuvpos.Click
         If soy_sucursal = True Then
             MsgBox("¡Función deshabilitada en sucursales!", MsgBoxStyle.Critical, "Función Deshabilitada en Sucrusales")
             Exit Sub
@@ -126,7 +126,7 @@ Partial Public Class main
         MerchantOtp.ShowDialog()
     End Sub
 
-    Private Sub MnuModext1_Click(sender As Object, e As EventArgs)
+    Private Sub MnuModext1_Click(sender As Object, e As EventArgs) Handles MnuModext1.Click
         If ParkCrlMdl = False Then Exit Sub : ' instruccion de alerta que no puede hacer venta en modo estacionamiento
 
         If VerificarOperadoresEnTurno() = False Then Exit Sub
@@ -136,11 +136,11 @@ Partial Public Class main
         ParkMdlFrm.Text = "Cobro de Estacionamiento"
         ParkMdlFrm.ShowDialog()
     End Sub
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         MesasBarrasYDeliveryToolStripMenuItem.PerformClick()
     End Sub
 
-    Private Sub MesasBarrasYDeliveryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MesasBarrasYDeliveryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MesasBarrasYDeliveryToolStripMenuItem.Click
         UpdateHeres()
         If CDate(LblFecaja.Text) > Today.Date Then
             MsgBox("La fecha del programa es: " & LblFecaja.Text & vbNewLine & "Fecha de computador: " & Today.Date & vbNewLine & "¡No se ha finalizado el dia!" & vbNewLine & "fecha de ventas incorrecta", MsgBoxStyle.Exclamation, "No se ha finalizado el dia")
@@ -159,27 +159,27 @@ Partial Public Class main
         End If
     End Sub
 
-    Private Sub ToolStripButton5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
         mnuvender.PerformClick()
     End Sub
-    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
         mnubuscaproductos.PerformClick()
     End Sub
-    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton11.Click
         mnudevolverventa.PerformClick()
     End Sub
-    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton12.Click
         InventariosToolStripMenuItem.PerformClick()
     End Sub
-    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton13.Click
         FichaDeClientesToolStripMenuItem1.PerformClick()
     End Sub
-    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton14.Click
         mnucomisiones.PerformClick()
     End Sub
 
 
-    Private Sub NotificacionesYAlertasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NotificacionesYAlertasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotificacionesYAlertasToolStripMenuItem.Click
         Dim report As New Espreports
         report.RepNoticiasfind()
     End Sub
@@ -196,7 +196,7 @@ Partial Public Class main
         Seguro(40, "")
     End Sub
 
-    Private Sub ComprasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComprasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComprasToolStripMenuItem.Click
         If soy_sucursal = True Then
             MsgBox("¡Función deshabilitada en sucursales, Las compras solo deben ser cargadas solo en la Sede principal, y luego trasladado los productos a las sucursales!", MsgBoxStyle.Critical, "Función Deshabilitada para Sucursales")
             Exit Sub
@@ -217,19 +217,19 @@ Partial Public Class main
         Gastos.Show()
     End Sub
 
-    Private Sub OrdenesDeCompraToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OrdenesDeCompraToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrdenesDeCompraToolStripMenuItem.Click
         Seguro(116, "Ingreso a Ordenes de compras")
         If HRespA = False Then Exit Sub
         OrdenC.MdiParent = Me
         OrdenC.Show()
     End Sub
-    Private Sub InventariosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InventariosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InventariosToolStripMenuItem.Click
         Seguro(2, "") 'Acceso a la configuracion del Inventario 10-12-07
     End Sub
-    Private Sub InventariosDeServiciosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InventariosDeServiciosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InventariosDeServiciosToolStripMenuItem.Click
         Seguro(34, "")
     End Sub
-    Private Sub ProcesosDeProducciónToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProcesosDeProducciónToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcesosDeProducciónToolStripMenuItem.Click
         Seguro(94, "Producción y procesos")
 
     End Sub

@@ -4,7 +4,7 @@ Imports MySql.Data.MySqlClient
 ''' each user holds (`usuarios_permisos`; an administrador holds all), the multi-company gate
 ''' and the operator shifts of each station (`turnos`).
 ''' </summary>
-Public Module modoperaciones
+Partial Public Module modoperaciones
     ' Operator and station of the current shift; set by VerificarOperadoresEnTurno.
     Public OperadorDiariodeTurno As String = ""
     Public EstacionDiarioTurno As String = ""
@@ -75,9 +75,8 @@ Public Module modoperaciones
     End Sub
 
     ' Runs one statement with @p0, @p1, … and returns its first value (Nothing when no row).
-    Private Function Consultar(sql As String, ParamArray valores() As Object) As Object
-        Dim cs As New MySqlConnectionStringBuilder With {.Server = Ser_localHost, .Database = DBGlobal, .UserID = UserDordaBexRoot, .Password = PassDordaBexRoot}
-        Using cn As New MySqlConnection(cs.ToString), cmd As New MySqlCommand(sql, cn)
+    Friend Function Consultar(sql As String, ParamArray valores() As Object) As Object
+        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)), cmd As New MySqlCommand(sql, cn)
             For i As Integer = 0 To valores.Length - 1
                 cmd.Parameters.AddWithValue("@p" & i, valores(i))
             Next
@@ -101,5 +100,56 @@ Public Module modoperaciones
             usuario = tu.Text : clave = tc.Text
             Return True
         End Using
+    End Function
+    ''' <summary>
+    ''' Dumps the database with mysqldump (from RutaMysqlS) into the folder as RIF_DB_date.sql; an
+    ''' empty folder means RutaLocal\Backup\. True when the copy was written.
+    ''' </summary>
+    Public Function MakeAccionBackup(carpeta As String, db As String, rif As String) As Boolean
+        If carpeta = "" Then carpeta = RutaLocal.ToString & "Backup\"
+        carpeta = RutaNativa(carpeta)
+        Try
+            IO.Directory.CreateDirectory(carpeta)
+            Dim archivo As String = IO.Path.Combine(carpeta, ReemP(rif) & "_" & db & "_" & Now.ToString("yyyyMMdd_HHmmss") & ".sql")
+            Return HerramientaMysql("mysqldump", "--single-transaction --routines --result-file=""" & archivo & """ " & db, Nothing) AndAlso IO.File.Exists(archivo)
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>Loads a copy made by MakeAccionBackup into the database with the mysql client.</summary>
+    Public Function RestaurarBackup(archivo As String, db As String) As Boolean
+        Return HerramientaMysql("mysql", db, IO.File.ReadAllText(RutaNativa(archivo)))
+    End Function
+
+    ''' <summary>Ends console windows (cmd) left open by earlier tool runs.</summary>
+    Public Sub KIll_CMD_ONLIne()
+        For Each p As Process In Process.GetProcessesByName("cmd")
+            Try
+                p.Kill()
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+
+    ' Runs a MySQL client tool against the main server; entrada goes to its standard input.
+    Private Function HerramientaMysql(herramienta As String, argumentos As String, entrada As String) As Boolean
+        Dim exe As String = RutaNativa(RutaMysqlS.ToString) & herramienta & If(IO.Path.DirectorySeparatorChar = "\"c, ".exe", "")
+        Dim psi As New ProcessStartInfo(exe, "--host=" & Ser_localHost & " --user=" & UserDordaBexRoot & " --password=" & PassDordaBexRoot & " " & argumentos) With {
+            .UseShellExecute = False, .CreateNoWindow = True, .RedirectStandardInput = entrada IsNot Nothing}
+        Try
+            Using p As Process = Process.Start(psi)
+                If entrada IsNot Nothing Then p.StandardInput.Write(entrada) : p.StandardInput.Close()
+                p.WaitForExit()
+                Return p.ExitCode = 0
+            End Using
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ' The program writes folders with "\"; a tool started on another system needs its own separator.
+    Private Function RutaNativa(ruta As String) As String
+        Return ruta.Replace("\"c, IO.Path.DirectorySeparatorChar)
     End Function
 End Module

@@ -152,7 +152,7 @@ Partial Public Class proveedor
 
         ElseIf cmbmovingReten.Text = "MES" Then
 
-            DesdeMoving = Inicio_del_Mes(DesdeMoving)
+            DesdeMoving = Inicio_del_Mes(DateRet1.Value)
             HastaMoving = Fin_del_Mes(DesdeMoving)
             DateRet1.Enabled = True
             DateRet1.Focus()

@@ -472,31 +472,31 @@ Partial Public Class proveedor
         ev.Graphics.DrawString("Fecha", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, posX, posY)
         ev.Graphics.DrawString("Referencia", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, posX + 70, posY)
         ev.Graphics.DrawString("Documento", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, posX + 170, posY)
-        ev.Graphics.DrawString("Control", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, posX + 270, posY)
+        ev.Graphics.DrawString("Tipo", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, posX + 270, posY)
         ev.Graphics.DrawString("Vencimiento", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, posX + 370, posY)
         ' The right-aligned amount headers are anchored to the margin width, the same X positions
         ' the row values use below.
-        ev.Graphics.DrawString("Total " & Mone.ToString, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width - 80, posY, MyFormatS)
-        ev.Graphics.DrawString("Pagado " & Mone.ToString, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width, posY, MyFormatS)
-        ev.Graphics.DrawString("Por Pagar " & Mone.ToString, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 80, posY, MyFormatS)
+        ev.Graphics.DrawString(DbFact.Columns(6).HeaderText, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width - 80, posY, MyFormatS)
+        ev.Graphics.DrawString(DbFact.Columns(8).HeaderText, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width, posY, MyFormatS)
+        ev.Graphics.DrawString("Por Pagar " & DevMonedaSTR(CuentasEnDivisasShort), New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 80, posY, MyFormatS)
         ev.Graphics.DrawString("Origen ", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 140, posY, MyFormatS)
 
         posY += h_empresa8.GetHeight(ev.Graphics) + 2
 
         h_empresa8 = New Font("Arial", 7, FontStyle.Regular)
         Do
-            ' Grid columns 1 through 9 are printed at the X positions of the headers above. Text
-            ' columns are cut to 20 characters, and column 9 to 15.
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DbFact.Item(1, ItemsImpresos).Value, 20), h_empresa8, Brushes.Black, posX, posY)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DbFact.Item(2, ItemsImpresos).Value, 20), h_empresa8, Brushes.Black, posX + 70, posY)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DbFact.Item(3, ItemsImpresos).Value, 20), h_empresa8, Brushes.Black, posX + 170, posY)
-            ev.Graphics.DrawString(DbFact.Item(4, ItemsImpresos).Value, h_empresa8, Brushes.Black, posX + 270, posY)
-            ev.Graphics.DrawString(DbFact.Item(5, ItemsImpresos).Value, h_empresa8, Brushes.Black, posX + 370, posY)
+            ' Each header above gets its DbFact column: emitted (3), reference (12), document (2),
+            ' type (5), due (4), total (6), paid (8), balance (9) and origin (18: 1 purchase).
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DbFact.Item(3, ItemsImpresos).FormattedValue, 20), h_empresa8, Brushes.Black, posX, posY)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DbFact.Item(12, ItemsImpresos).Value, 20), h_empresa8, Brushes.Black, posX + 70, posY)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DbFact.Item(2, ItemsImpresos).Value, 20), h_empresa8, Brushes.Black, posX + 170, posY)
+            ev.Graphics.DrawString(DbFact.Item(5, ItemsImpresos).Value, h_empresa8, Brushes.Black, posX + 270, posY)
+            ev.Graphics.DrawString(DbFact.Item(4, ItemsImpresos).FormattedValue, h_empresa8, Brushes.Black, posX + 370, posY)
 
             ev.Graphics.DrawString(DbFact.Item(6, ItemsImpresos).Value, h_empresa8, Brushes.Black, ev.MarginBounds.Width - 80, posY, MyFormatS)
-            ev.Graphics.DrawString(DbFact.Item(7, ItemsImpresos).Value, h_empresa8, Brushes.Black, ev.MarginBounds.Width, posY, MyFormatS)
-            ev.Graphics.DrawString(DbFact.Item(8, ItemsImpresos).Value, h_empresa8, Brushes.Black, ev.MarginBounds.Width + 80, posY, MyFormatS)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(DbFact.Item(9, ItemsImpresos).Value, 15), h_empresa8, Brushes.Black, ev.MarginBounds.Width + 140, posY, MyFormatS)
+            ev.Graphics.DrawString(DbFact.Item(8, ItemsImpresos).Value, h_empresa8, Brushes.Black, ev.MarginBounds.Width, posY, MyFormatS)
+            ev.Graphics.DrawString(DbFact.Item(9, ItemsImpresos).Value, h_empresa8, Brushes.Black, ev.MarginBounds.Width + 80, posY, MyFormatS)
+            ev.Graphics.DrawString(If(Val(DbFact.Item(18, ItemsImpresos).Value) = 1, "Compra", "Gasto"), h_empresa8, Brushes.Black, ev.MarginBounds.Width + 140, posY, MyFormatS)
 
             ItemsImpresos += 1
             posY += h_empresa8.GetHeight(ev.Graphics)

@@ -140,15 +140,16 @@ Partial Public Class proveedor
             h1.MadeReportPrinted(iNorma, Me.db1, Me.db1.RowCount - 1, "Lista de Proveedores", "", 6, 7, False, TamColumnas,
                                     TamPage, anchoPage, Alinea, totaleslist, ModoImg, 0, True)
         ElseIf i = 1 Then
-            TamColumnas = {0, 1, 2, 3, 4, 5, 6, 7}
-            TamPage = {60, 150, 100, 100, 60, 100, 100, 100}
-            anchoPage = {0, 60, 150, 100, 100, 60, 100, 100}
+            ' Document, dates, type, state, then total, paid and current balance (DbFact 6, 8, 9).
+            TamColumnas = {2, 3, 4, 5, 13, 6, 8, 9}
+            TamPage = {100, 80, 80, 60, 70, 100, 100, 100}
+            anchoPage = {0, 100, 80, 80, 60, 70, 100, 100}
             'Alineado (0-izq  1-Der  2-centro)
             Alinea = {0, 0, 0, 0, 0, 1, 1, 1}
             ' The totals row reuses the label texts as already formatted strings under the
             ' right-aligned amount columns.
-            totaleslist = {"", "Totales", "", "", "", lblDeuda.Text, lblpagadoinf.Text, lblsaldoinf.Text}
-            ModoImg = {60, 50, 200, 100, 60, 100, 100, 100}
+            totaleslist = {"Totales", "", "", "", "", lbldocstotal.Text, lblpagadoinf.Text, lblsaldoinf.Text}
+            ModoImg = {100, 80, 80, 60, 70, 100, 100, 100}
 
             'al final se invoca el reporte
             h1.MadeReportPrinted(iNorma, Me.DbFact, Me.DbFact.RowCount - 1, "Documentos por Pagar", "", 6, 7, False, TamColumnas,
@@ -172,7 +173,7 @@ Partial Public Class proveedor
             anchoPage = {0, 60, 150, 100, 100, 60, 100, 100}
             'Alineado (0-izq  1-Der  2-centro)
             Alinea = {0, 0, 0, 0, 0, 1, 1, 1}
-            totaleslist = {"", "Totales", "", "", "", Label30.Text, Label27.Text, ""}
+            totaleslist = {"", "", "", "", "", "", "", ""}
             ModoImg = {60, 50, 200, 100, 60, 100, 100, 100}
 
             'al final se invoca el reporte
@@ -312,7 +313,7 @@ Partial Public Class proveedor
         End If
 
         If txtrif.Text = "" Then
-            MsgBox("¡Debe existir un nombre de Proveedor!", MsgBoxStyle.Exclamation, "Proveedores")
+            MsgBox("¡Debe existir el " & IDpais.ToString & " del Proveedor!", MsgBoxStyle.Exclamation, "Proveedores")
             Exit Sub
         End If
         ' An empty account number is allowed. Any non-empty value shorter than 5 characters is
@@ -349,7 +350,7 @@ Partial Public Class proveedor
         If Pcrea = 0 Then
             ' When creating, the tax ID must not already exist (mode 1). The internal code is
             ' checked only when it is above 0 (mode 2), so 0 means no code and may repeat.
-            If GettyFirstProvee(txtrif.Text, 1) = True Then
+            If GettyFirstProvee(Replace(Trim(txtrif.Text.ToUpper), "-", ""), 1) = True Then
                 MsgBox("¡El " & IDpais.ToString & " ya existe registrado a un proveedor!", MsgBoxStyle.Exclamation, "Posible duplicación de Datos")
                 Exit Sub
             End If

@@ -271,7 +271,8 @@ Partial Public Class proveedor
     Private Sub TlConsultReten_Click(sender As Object, e As EventArgs) Handles TlConsultReten.Click
         If lblIdProveedor.Text = "0" Then Exit Sub
         If TlSave.Enabled = True Then Exit Sub
-        CargarProtocols(DateRet1.Text, DateRet2.Text, cmbmovingReten.Text, txtrif.Text)
+        ' The pickers' Value, not their Text (empty under Mono), in the culture CargarProtocols parses.
+        CargarProtocols(DateRet1.Value.ToShortDateString, DateRet2.Value.ToShortDateString, cmbmovingReten.Text, txtrif.Text)
     End Sub
     ''' <summary>
     ''' Returns True only when rows were found and shown; a failed connection, no rows or a query

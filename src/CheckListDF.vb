@@ -1,0 +1,15 @@
+' Screen of the larger program that this program only opens; it has only the members its callers use.
+Public Class CheckListDF
+    Inherits Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub InitializeComponent()
+        Name = "CheckListDF"
+        Text = "Check List de Deberes Formales"
+        ClientSize = New Size(640, 420)
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

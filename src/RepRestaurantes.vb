@@ -1,0 +1,15 @@
+' Screen of the larger program that this program only opens; it has only the members its callers use.
+Public Class RepRestaurantes
+    Inherits Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub InitializeComponent()
+        Name = "RepRestaurantes"
+        Text = "Reportes Básicos de Restaurant"
+        ClientSize = New Size(640, 420)
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

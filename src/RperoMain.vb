@@ -1,0 +1,15 @@
+' Screen of the larger program that this program only opens; it has only the members its callers use.
+Public Class RperoMain
+    Inherits Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub InitializeComponent()
+        Name = "RperoMain"
+        Text = "Activar Programa"
+        ClientSize = New Size(640, 420)
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class

@@ -1,0 +1,15 @@
+' Screen of the larger program that this program only opens; it has only the members its callers use.
+Public Class SmsProfile
+    Inherits Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub InitializeComponent()
+        Name = "SmsProfile"
+        Text = "Enviar SMS Masivo"
+        ClientSize = New Size(640, 420)
+        StartPosition = FormStartPosition.CenterScreen
+    End Sub
+End Class
