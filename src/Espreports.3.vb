@@ -103,7 +103,7 @@ Partial Public Class Espreports
                     texto.Append("<tr><td align='right'>" & RventasNew.LblTit21.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo21.Text & "</td></tr>")
                     texto.Append("<tr><td align='right'>" & RventasNew.LblTit22.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo22.Text & "</td></tr>")
                     texto.Append("<tr><td align='right'>" & RventasNew.LblTit23.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo23.Text & "</td></tr>")
-                    texto.Append("<tr><td align='right'>" & RventasNew.LblTit23.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo24.Text & "</td></tr>")
+                    texto.Append("<tr><td align='right'>" & RventasNew.LblTit24.Text & " " & RventasNew.Lblmoneda.Text & "</td><td align='right'>" & RventasNew.LblCampo24.Text & "</td></tr>")
                     texto.Append("</table>")
                     texto.Append(vbNewLine)
                     texto.Append("<h2 style=""color:#039"">Totales fiscales</h2>")

@@ -24,7 +24,7 @@ Public Function RepWeb_ctasPorCobrar() As String
         Cadena.Length = 0
 
         Cadena.Append("<h2 style=""color:#039"">Documentos Vencidos por Cobrar a Clientes</h2>")
-        Cadena.Append("<h5 style=""color:#900"">Existen " & Lreports.Dbh.RowCount & " Documentos con fecha vencimiento superior a la fecha de hoy")
+        Cadena.Append("<h5 style=""color:#900"">Existen " & Lreports.Dbh.RowCount & " Documentos con fecha vencimiento inferior a la fecha de hoy")
 
 
 
@@ -95,19 +95,7 @@ Public Function RepWeb_ctasPorCobrar() As String
         Cadena.Append("<table width=auto border='1'><tr><th class='ftit4' scope='col'>#</th>" _
                 & "<th bgcolor='#CCCCCC' class='ftit4' scope='col'>Fecha</th><th bgcolor='#CCCCCC' class='ftit4' scope='col'>Hora</th><th scope='col' class='ftit4'>Usuario</th><th scope='col' class='ftit4'>Equipo</th><th scope='col' class='ftit4'>Descripci&oacute;n</th></tr>")
 
-        Dim R As String = ""
-
         For i = 0 To Lreports.Dbh.Rows.Count - 1
-
-            Dim status As String = ""
-
-            If Val(Lreports.Dbh.Item(7, i).Value) = 1 Then
-                status = "Vencido"
-                R = "bgcolor='#F76759'"
-            Else
-                status = "Por Vencer"
-                R = "bgcolor='#F7A659'"
-            End If
 
             Cadena.Append("<tr>" _
                    & "<td class='ftit5'>" & (i + 1) & "</td> " _

@@ -138,8 +138,8 @@ Partial Public Class Espreports
                     nNotasDebito += 1
                     totNotasDebito += CDbl(My.Forms.RventasNew.Db1(8, k).Value)
                 End If
-                ' COB rows feed both the nAbonos and the nCobros counters and totals.
-                If My.Forms.RventasNew.Db1(1, k).Value = "COB" Then
+                ' PAG rows are deposits on layaways (abonos), COB rows collections of credit invoices.
+                If My.Forms.RventasNew.Db1(1, k).Value = "PAG" Then
                     nAbonos += 1
                     totAbonos += CDbl(My.Forms.RventasNew.Db1(8, k).Value)
                 End If
@@ -237,7 +237,7 @@ Partial Public Class Espreports
             ' 5 to 7 category 2; 8 to 10 category 3; 11 to 13 category 4; 19 to 21 are also
             ' printed under category 4. Then 14 is category 0, 15 to 17 are categories 5 to 7, and
             ' 18 is "Extra", all in Mone. Rows print in this order, not in index order.
-            If IsNumeric(datos(2)) Then valor = CDbl(datos(2))
+            valor = If(IsNumeric(datos(2)), CDbl(datos(2)), 0)
             If valor > 0 Then
                 ' Only the category 1 cash amounts are kept apart in the efectivo variables. This
                 ' lets the lines below subtract the opening fund from them.
@@ -246,21 +246,21 @@ Partial Public Class Espreports
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(3)) Then valor = CDbl(datos(3))
+            valor = If(IsNumeric(datos(3)), CDbl(datos(3)), 0)
             If valor > 0 Then
                 efectivoMonex1 = valor
                 sumaMonex1 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(4)) Then valor = CDbl(datos(4))
+            valor = If(IsNumeric(datos(4)), CDbl(datos(4)), 0)
             If valor > 0 Then
                 efectivoMonex2 = valor
                 sumaMonex2 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(5)) Then valor = CDbl(datos(5))
+            valor = If(IsNumeric(datos(5)), CDbl(datos(5)), 0)
             If valor > 0 Then
                 ' The suma totals gather every printed balance of one currency, across all
                 ' categories, into a single figure per currency.
@@ -268,97 +268,97 @@ Partial Public Class Espreports
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(6)) Then valor = CDbl(datos(6))
+            valor = If(IsNumeric(datos(6)), CDbl(datos(6)), 0)
             If valor > 0 Then
                 sumaMonex1 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(7)) Then valor = CDbl(datos(7))
+            valor = If(IsNumeric(datos(7)), CDbl(datos(7)), 0)
             If valor > 0 Then
                 sumaMonex2 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(8)) Then valor = CDbl(datos(8))
+            valor = If(IsNumeric(datos(8)), CDbl(datos(8)), 0)
             If valor > 0 Then
                 sumaMone += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(9)) Then valor = CDbl(datos(9))
+            valor = If(IsNumeric(datos(9)), CDbl(datos(9)), 0)
             If valor > 0 Then
                 sumaMonex1 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(10)) Then valor = CDbl(datos(10))
+            valor = If(IsNumeric(datos(10)), CDbl(datos(10)), 0)
             If valor > 0 Then
                 sumaMonex2 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(11)) Then valor = CDbl(datos(11))
+            valor = If(IsNumeric(datos(11)), CDbl(datos(11)), 0)
             If valor > 0 Then
                 sumaMone += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(12)) Then valor = CDbl(datos(12))
+            valor = If(IsNumeric(datos(12)), CDbl(datos(12)), 0)
             If valor > 0 Then
                 sumaMonex1 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(13)) Then valor = CDbl(datos(13))
+            valor = If(IsNumeric(datos(13)), CDbl(datos(13)), 0)
             If valor > 0 Then
                 sumaMonex2 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(19)) Then valor = CDbl(datos(19))
+            valor = If(IsNumeric(datos(19)), CDbl(datos(19)), 0)
             If valor > 0 Then
                 sumaMone += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(20)) Then valor = CDbl(datos(20))
+            valor = If(IsNumeric(datos(20)), CDbl(datos(20)), 0)
             If valor > 0 Then
                 sumaMonex1 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(21)) Then valor = CDbl(datos(21))
+            valor = If(IsNumeric(datos(21)), CDbl(datos(21)), 0)
             If valor > 0 Then
                 sumaMonex2 += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(14)) Then valor = CDbl(datos(14))
+            valor = If(IsNumeric(datos(14)), CDbl(datos(14)), 0)
             If valor > 0 Then
                 sumaMone += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(0) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(15)) Then valor = CDbl(datos(15))
+            valor = If(IsNumeric(datos(15)), CDbl(datos(15)), 0)
             If valor > 0 Then
                 sumaMone += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(5) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(16)) Then valor = CDbl(datos(16))
+            valor = If(IsNumeric(datos(16)), CDbl(datos(16)), 0)
             If valor > 0 Then
                 sumaMone += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(6) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(17)) Then valor = CDbl(datos(17))
+            valor = If(IsNumeric(datos(17)), CDbl(datos(17)), 0)
             If valor > 0 Then
                 sumaMone += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(7) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                 nFilas += 1
             End If
-            If IsNumeric(datos(18)) Then valor = CDbl(datos(18))
+            valor = If(IsNumeric(datos(18)), CDbl(datos(18)), 0)
             If valor > 0 Then
                 sumaMone += valor
                 htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>Extra</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
@@ -611,82 +611,82 @@ Partial Public Class Espreports
                         htm.PrintHTM("<tr><th bgcolor='#D0DFDF'  scope='col'>#</th><th bgcolor='#D0DFDF' align='left' scope='col'>Concepto</th><th bgcolor='#D0DFDF' align='left' scope='col'>Moneda</th><th bgcolor='#D0DFDF' align='right' scope='col'>Total</th></tr>", "", 0, False, "")
                         Dim nFilas As Integer = 0
                         Dim valor As Double = 0
-                        If IsNumeric(partes(1)) Then valor = CDbl(partes(1))
+                        valor = If(IsNumeric(partes(1)), CDbl(partes(1)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(2)) Then valor = CDbl(partes(2))
+                        valor = If(IsNumeric(partes(2)), CDbl(partes(2)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(3)) Then valor = CDbl(partes(3))
+                        valor = If(IsNumeric(partes(3)), CDbl(partes(3)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(1) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(4)) Then valor = CDbl(partes(4))
+                        valor = If(IsNumeric(partes(4)), CDbl(partes(4)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(5)) Then valor = CDbl(partes(5))
+                        valor = If(IsNumeric(partes(5)), CDbl(partes(5)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(6)) Then valor = CDbl(partes(6))
+                        valor = If(IsNumeric(partes(6)), CDbl(partes(6)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(2) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(7)) Then valor = CDbl(partes(7))
+                        valor = If(IsNumeric(partes(7)), CDbl(partes(7)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(8)) Then valor = CDbl(partes(8))
+                        valor = If(IsNumeric(partes(8)), CDbl(partes(8)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(9)) Then valor = CDbl(partes(9))
+                        valor = If(IsNumeric(partes(9)), CDbl(partes(9)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(3) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(10)) Then valor = CDbl(partes(10))
+                        valor = If(IsNumeric(partes(10)), CDbl(partes(10)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(11)) Then valor = CDbl(partes(11))
+                        valor = If(IsNumeric(partes(11)), CDbl(partes(11)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(12)) Then valor = CDbl(partes(12))
+                        valor = If(IsNumeric(partes(12)), CDbl(partes(12)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(4) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(13)) Then valor = CDbl(partes(13))
+                        valor = If(IsNumeric(partes(13)), CDbl(partes(13)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(0) & "</td><td align='left'>" & Mone.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(14)) Then valor = CDbl(partes(14))
+                        valor = If(IsNumeric(partes(14)), CDbl(partes(14)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(5) & "</td><td align='left'>" & Monex1.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(15)) Then valor = CDbl(partes(15))
+                        valor = If(IsNumeric(partes(15)), CDbl(partes(15)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(6) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1
                         End If
-                        If IsNumeric(partes(16)) Then valor = CDbl(partes(16))
+                        valor = If(IsNumeric(partes(16)), CDbl(partes(16)), 0)
                         If valor > 0 Then
                             htm.PrintHTM("<tr><td>" & (nFilas + 1) & "</td><td align='left'>" & amores.DevCategoriaMedioPagoSTR(7) & "</td><td align='left'>" & Monex2.ToString() & "</td><td align='right'>" & My_Formati(valor, decTot, 1) & "</td></tr>", "", 0, False, "")
                             nFilas += 1

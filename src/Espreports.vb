@@ -38,7 +38,7 @@ Partial Public Class Espreports
         ' The file name is RifEmpresa, a space and the first two characters of the date label,
         ' with every "/" and "-" removed so neither ends up in the path. For example, "J-12/3" and
         ' a label starting "05" give "tdnwJ123 05.htm".
-        Dim Ruta As String = RutaLocal.ToString & "Update\" & "tdnw" & Replace(Replace(RifEmpresa.ToString & " " & Left(main.LblFecaja.Text, 2), "/", ""), "-", "") & ".htm"
+        Dim Ruta As String = RutaLocal.ToString & "Update\" & "tdnw" & Replace(Replace(RifEmpresa.ToString & " " & Microsoft.VisualBasic.Left(main.LblFecaja.Text, 2), "/", ""), "-", "") & ".htm"
         ' Every section is written only if the file could be started; otherwise no page is built
         ' or shown.
         If php.StarHTM(Ruta) = True Then
@@ -107,13 +107,13 @@ Partial Public Class Espreports
                         Case 3
                             cvmesant = Me.VirtualGrid.Item(0, f).Value & " Mesas Reservadas"
                     End Select
-                    mesa += Me.VirtualGrid.Item(0, f).Value
+                    If Me.VirtualGrid.Item(2, f).Value <> 0 Then mesa += Me.VirtualGrid.Item(0, f).Value
                     Dim ilos1 As String = "<td class='ftit5'>" & cvmesant & "</td>"
                     php.PrintHTM(ilos1, "tr", 0, False, "")
                 Next
                 php.PrintHTM("</tr></table>", "", 0, False, "")
-                ' The total sums every row, free ones included. With MaxMesas at 20 and rows of 5
-                ' free and 3 occupied, this reports 12.
+                ' The total sums the occupied, leaving and reserved rows. With MaxMesas at 20 and
+                ' rows of 5 free and 3 occupied, this reports 17.
                 php.PrintHTM("<br />Existen " & CStr(MaxMesas - mesa) & " Mesas Disponibles!", "span", 2, True, "<br />")
             End If
             If Me.StatusMesasyBarras("B"c) = True Then
@@ -138,7 +138,7 @@ Partial Public Class Espreports
 
                     Dim ilos1 As String = "<td class='ftit5'>" & cvmesant & "</td>"
                     php.PrintHTM(ilos1, "tr", 0, False, "")
-                    mesa += Me.VirtualGrid.Item(0, f).Value
+                    If Me.VirtualGrid.Item(2, f).Value <> 0 Then mesa += Me.VirtualGrid.Item(0, f).Value
                 Next
                 php.PrintHTM("</tr></table>", "", 0, False, "")
                 php.PrintHTM("<br />Existen " & CStr(MaxBarras - mesa) & " Barras Disponibles!", "span", 2, True, "<br />")
@@ -206,7 +206,7 @@ Partial Public Class Espreports
             End If
             If Me.aloma.Rep_ClientesCtasPorCobrar_List(1) = True Then
                 php.PrintHTM("<br />Existen Documentos Vencidos por Cobrar a Clientes", "span", 3, True, "<br />")
-                php.PrintHTM("Existen " & CStr(Lreports.Dbh.RowCount) & " Documentos con fecha vencimiento superior a la fecha de hoy!", "span", 2, True, "<br />")
+                php.PrintHTM("Existen " & CStr(Lreports.Dbh.RowCount) & " Documentos con fecha vencimiento inferior a la fecha de hoy!", "span", 2, True, "<br />")
                 Dim l As Integer = 0
                 php.PrintHTM("<table width=auto border='1'>", "", 0, False, "")
                 ' This header carries its own row tags, unlike the other tables. The cells below
@@ -242,7 +242,7 @@ Partial Public Class Espreports
             ' column is the row number.
             If Me.aloma.Rep_ProveedoresCtasPorPagar_list(1) = True Then
                 php.PrintHTM("<br />Existen Documentos Vencidos por Pagar a Proveedores", "span", 3, True, "<br />")
-                php.PrintHTM("Existen " & CStr(Lreports.Dbh.RowCount) & " Documentos con fecha vencimiento superior a la fecha de hoy!", "span", 2, True, "<br />")
+                php.PrintHTM("Existen " & CStr(Lreports.Dbh.RowCount) & " Documentos con fecha vencimiento inferior a la fecha de hoy!", "span", 2, True, "<br />")
                 Dim l As Integer = 0
                 php.PrintHTM("<table width=auto border='1'>", "", 0, False, "")
                 Dim ilos As String = "<th class='ftit4' scope='col'>#</th>" _

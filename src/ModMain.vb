@@ -109,6 +109,7 @@ Public Module ModMain
         Poner(RutaBackup, r("rutabackup"))
         NBackYesHere1 = r("nbackyeshere1") : NBackFullYesHere1 = r("nbackfullyeshere1") : NBackTimeComp = r("nbacktimecomp")
         NroInstancias = r("nroinstancias")
+        Poner(FisPuerto, r("fispuerto")) : Poner(FisIP, r("fisip")) : FisPuertoAbierto = r("fisabierto")
     End Sub
 
     ''' <summary>

@@ -185,9 +185,9 @@ Partial Public Class Pagos
         If IsAgenteRetIva = True And MyCodeCountry = 862 Then
             lblcaligtf.Text = My_Formati(0, decTot, 1) '0,00%
             lbltotigtf.Text = My_Formati(0, decTot, 1) '0,00%
-            ' Resets the final amount to sale plus tip, with no tax. Every early exit below leaves
-            ' this untaxed figure.
-            lblfinal.Text = My_Formati(CDbl(ventas.lbltotalVenta.Text) + CDbl(LblpropinaMain.Text), decTot, 1)
+            ' Resets the final amount to sale plus tip and cash advance, with no tax. Every early
+            ' exit below leaves this untaxed figure.
+            lblfinal.Text = My_Formati(CDbl(ventas.lbltotalVenta.Text) + CDbl(LblpropinaMain.Text) + CDbl(lblavanceef.Text), decTot, 1)
             Dim LaOp As Short = 0
             ' LaD is the amount paid through the special and international payment buttons, the
             ' part that attracts the tax.
@@ -213,7 +213,7 @@ Partial Public Class Pagos
             If LaD = 0 Then Exit Sub
             ' The tip is never taxed. Base = final minus tip, e.g. sale 100, tip 10: 110 - 10 =
             ' 100.
-            lblcaligtf.Text = My_Formati(CDbl(lblfinal.Text) - CDbl(LblpropinaMain.Text), decTot, 1)
+            lblcaligtf.Text = My_Formati(CDbl(lblfinal.Text) - CDbl(LblpropinaMain.Text) - CDbl(lblavanceef.Text), decTot, 1)
             lbltotigtf.Text = My_Formati(0, decTot, 1)
             Dim lbases, tasa As Double
             lbases = CDbl(lblcaligtf.Text)
@@ -228,12 +228,12 @@ Partial Public Class Pagos
                 If LaBase < 0 Then LaBase = 0
                 lblcaligtf.Text = My_Formati(LaBase, decTot, 1)
                 lbltotigtf.Text = My_Formati(LaBase * tasa / 100, decTot, 1)
-                lblfinal.Text = My_Formati(CDbl(ventas.lbltotalVenta.Text) + CDbl(lbltotigtf.Text) + CDbl(LblpropinaMain.Text), decTot, 1)
+                lblfinal.Text = My_Formati(CDbl(ventas.lbltotalVenta.Text) + CDbl(lbltotigtf.Text) + CDbl(LblpropinaMain.Text) + CDbl(lblavanceef.Text), decTot, 1)
             Else
                 ' The whole sale is taxed. E.g. sale 100, tip 10: tax 3.00, final 113.00.
                 lblcaligtf.Text = My_Formati(CDbl(ventas.lbltotalVenta.Text), decTot, 1)
                 lbltotigtf.Text = My_Formati(lbases * tasa / 100, decTot, 1)
-                lblfinal.Text = My_Formati(CDbl(ventas.lbltotalVenta.Text) + CDbl(lbltotigtf.Text) + CDbl(LblpropinaMain.Text), decTot, 1)
+                lblfinal.Text = My_Formati(CDbl(ventas.lbltotalVenta.Text) + CDbl(lbltotigtf.Text) + CDbl(LblpropinaMain.Text) + CDbl(lblavanceef.Text), decTot, 1)
             End If
             InformaCambioOtrasMonedas()
 

@@ -272,9 +272,9 @@ Partial Public Class Pagos
         ' This unchecks the box from code. The CheckedChanged handler only acts while the box has
         ' focus, so CheckIGTF does not run here.
         chkcalcularigt.CheckState = CheckState.Unchecked
-        ' Resets the amount due to the sale total, which drops anything added to lblfinal since
-        ' the last reset.
-        lblfinal.Text = ventas.lbltotalVenta.Text
+        ' Resets the amount due to the sale total plus the cash advance and the tip (the same
+        ' amount CheckIGTF starts from), dropping only a tax added since the last reset.
+        lblfinal.Text = My_Formati(CDbl(ventas.lbltotalVenta.Text) + CDbl(lblavanceef.Text) + CDbl(LblpropinaMain.Text), decTot, 1)
 
         InformaCambioOtrasMonedas()
     End Sub

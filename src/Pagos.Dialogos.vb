@@ -199,6 +199,7 @@ End Class
 Public Class SaldoaFavAll
     Inherits Form
     Private ReadOnly Saldos() As NumericUpDown = {Nuevo(0), Nuevo(1), Nuevo(2)}
+    Private ReadOnly Disponibles() As Label = {Rotulo(0), Rotulo(1), Rotulo(2)}
     Private WithEvents BtnAceptar As New Button With {.Text = "Aceptar", .Location = New Point(225, 105), .DialogResult = DialogResult.OK}
 
     Public Sub New()
@@ -207,6 +208,7 @@ Public Class SaldoaFavAll
         StartPosition = FormStartPosition.CenterParent
         AcceptButton = BtnAceptar
         Controls.AddRange(Saldos)
+        Controls.AddRange(Disponibles)
         Controls.Add(BtnAceptar)
     End Sub
 
@@ -214,11 +216,15 @@ Public Class SaldoaFavAll
         Return New NumericUpDown With {.Location = New Point(150, 10 + k * 30), .Width = 150}
     End Function
 
+    Private Shared Function Rotulo(k As Integer) As Label
+        Return New Label With {.Location = New Point(12, 13 + k * 30), .AutoSize = True}
+    End Function
+
     Friend Sub GetInfoPaid(code As Integer, n As Integer, b As Boolean, tag As String, saldoA As Double, saldoB As Double, saldoC As Double, titulo As String)
         Text = titulo
         Dim disponibles() As Double = {saldoA, saldoB, saldoC}
         For k As Integer = 0 To 2
-            Controls.Add(New Label With {.Text = DevMonedaSTR(k) & " (" & My_Formati(disponibles(k), decTot, 1) & ")", .Location = New Point(12, 13 + k * 30), .AutoSize = True})
+            Me.Disponibles(k).Text = DevMonedaSTR(k) & " (" & My_Formati(disponibles(k), decTot, 1) & ")"
             Saldos(k).DecimalPlaces = decTot
             Saldos(k).Maximum = CDec(Math.Max(disponibles(k), 0))
             Saldos(k).Value = 0

@@ -34,15 +34,20 @@ Public Class Propinas
     End Sub
 
     Private Sub BtnAceptar_Click(sender As Object, e As EventArgs) Handles BtnAceptar.Click
-        If Owner Is Nothing Then Exit Sub
+        If Destino() Is Nothing Then Exit Sub
         Dim a As Double = TxtA.Value, b As Double = TxtB.Value
         Escribir("LblPropinaA", My_Formati(a, decTot, 1))
         Escribir("LblPropinaB", My_Formati(b, decTot, 1))
         Escribir("LblpropinaMain", My_Formati(a + b * DevMonedaValorcambioDeCobroDBL(Monex1.ToString), decTot, 1))
     End Sub
 
+    ' Pagos opens it with ShowDialog() and no owner: then the tips go to the open Pagos form.
+    Private Function Destino() As Form
+        Return If(Owner, Application.OpenForms("Pagos"))
+    End Function
+
     Private Sub Escribir(nombre As String, texto As String)
-        For Each c As Control In Owner.Controls.Find(nombre, True)
+        For Each c As Control In Destino().Controls.Find(nombre, True)
             c.Text = texto
         Next
     End Sub

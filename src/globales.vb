@@ -81,6 +81,14 @@ Public Module globales
     Public EnvMail1 As Boolean
     Public EnvMail2 As Boolean
     Public ParamEmailSends As New StringBuilder
+    ' Outgoing mail server of setup's Internet tab (Correo): SMTP host, port, user, password, SSL, sender, recipients (comma-separated).
+    Public MailServidor As New StringBuilder
+    Public MailPuerto As Integer = 587
+    Public MailUsuario As New StringBuilder
+    Public MailClave As New StringBuilder
+    Public MailSSL As Boolean
+    Public MailDe As New StringBuilder
+    Public MailPara As New StringBuilder
     Public NBackYesHere1 As Boolean
     Public NBackFullYesHere1 As Boolean
     Public NBackTimeComp As Byte

@@ -169,4 +169,57 @@ Partial Public Module modoperaciones
         CN_Close(CoN)
         Return ok
     End Function
+    ''' <summary>Opens the day's statistics record (estadisticas) for the date given as yyyy-MM-dd.</summary>
+    Public Sub Inst_InicializarEstadisticas(ymd As String)
+        Consultar("INSERT IGNORE INTO estadisticas (efecha) VALUES (@p0)", ymd)
+    End Sub
+
+    ''' <summary>
+    ''' At day end: the day's invoices, credit and debit notes (count and amount) go into its
+    ''' statistics record, which is then signed with the SHA-256 of the sum of its fields 8, 9, 10,
+    ''' 12, 14, 16, 18, 20 and 22, as Espreports checks it.
+    ''' </summary>
+    Public Sub FirmarEstadisticasDone(fecha As String)
+        Dim dia As Date = EformatTime(fecha)
+        Consultar("INSERT IGNORE INTO estadisticas (efecha) VALUES (@p0)", dia)
+        Consultar("UPDATE estadisticas e SET " &
+                  "e_facturas=(SELECT COUNT(*) FROM ventas WHERE fdate=@p0 AND ftipo='FCT'), e_montofacturas=(SELECT IFNULL(SUM(ftotal),0) FROM ventas WHERE fdate=@p0 AND ftipo='FCT'), " &
+                  "e_ncredito=(SELECT COUNT(*) FROM ventas WHERE fdate=@p0 AND ftipo='NCD'), e_montoncredito=(SELECT IFNULL(SUM(ftotal),0) FROM ventas WHERE fdate=@p0 AND ftipo='NCD'), " &
+                  "e_ndebito=(SELECT COUNT(*) FROM ventas WHERE fdate=@p0 AND ftipo='NDB'), e_montondebito=(SELECT IFNULL(SUM(ftotal),0) FROM ventas WHERE fdate=@p0 AND ftipo='NDB') " &
+                  "WHERE efecha=@p0", dia)
+        Dim suma As Double = CDbl(Consultar("SELECT e_montocierra+e_devol0+e_devol1+e_devol3+e_comandas+e_comandasanul+e_cortesimp+e_cortespant+e_facturas FROM estadisticas WHERE efecha=@p0", dia))
+        Consultar("UPDATE estadisticas SET ehash=@p1 WHERE efecha=@p0", dia, New Correo().ObtenerHashSHA256(CStr(suma)))
+    End Sub
+
+    ''' <summary>
+    ''' Before the day closes: documents of the period whose check (fdetallepago, the SHA-256 of
+    ''' "fpedid_ftotal") no longer matches were altered outside the program; they are reported.
+    ''' </summary>
+    Public Sub ChcekMark_Abuse(fecha1 As String, fecha2 As String)
+        Dim correo As New Correo, alterados As New List(Of String)
+        Dim t As DataTable = ReportsAll.LeerTabla("SELECT ftipo, fnumero, fpedid, ftotal, fdetallepago FROM ventas WHERE fdate BETWEEN @p0 AND @p1", EformatTime(fecha1), EformatTime(fecha2))
+        For Each r As DataRow In t.Rows
+            If correo.ObtenerHashSHA256(r("fpedid").ToString & "_" & Replace(r("ftotal").ToString, ",", ".")) <> r("fdetallepago").ToString Then alterados.Add(r("ftipo") & " " & r("fnumero"))
+        Next
+        If alterados.Count > 0 Then MsgBox("¡Intrusión reconocida! Documentos alterados fuera del programa:" & vbCrLf & String.Join(", ", alterados), MsgBoxStyle.Critical, "Documentos alterados")
+    End Sub
+
+    ''' <summary>
+    ''' True when a place (table, bar…) has had its account open for more than 48 hours. The accounts
+    ''' of this program live in the sales screen until they are charged, so none stays open.
+    ''' </summary>
+    Public Function PeriodoDeVidaPuestosToLock() As Boolean
+        Return False
+    End Function
+
+    ''' <summary>Shows the help page RutaLocal\Help\{tema}.htm in the internal browser.</summary>
+    Public Sub Showhelp1(tema As String, extra As String)
+        Dim archivo As String = RutaLocal.ToString & "Help\" & tema & ".htm"
+        If Not IO.File.Exists(archivo) Then
+            MsgBox("¡No hay ayuda instalada para este tema!", MsgBoxStyle.Information, "Ayuda")
+            Exit Sub
+        End If
+        web1.wbro1.Navigate(IO.Path.GetFullPath(archivo.Replace("\"c, IO.Path.DirectorySeparatorChar)))
+        web1.Show()
+    End Sub
 End Module

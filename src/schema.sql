@@ -530,3 +530,36 @@ CREATE TABLE IF NOT EXISTS clientes (
 );
 -- Control number of a sale document (Pagos, when exigecontrolN without a fiscal printer).
 ALTER TABLE ventas ADD COLUMN IF NOT EXISTS fncontrol VARCHAR(20) NOT NULL DEFAULT '';
+
+-- Open places (tables, bars...) and their state, read by the notices page: ncuenta 1 occupied, 2 leaving, 3 reserved, other free; ntipoi = DevTiposPuestosINT.
+CREATE TABLE IF NOT EXISTS npide (
+  nmesa INT NOT NULL,
+  ntipoi INT NOT NULL DEFAULT 0,
+  ncuenta INT NOT NULL DEFAULT 0,
+  PRIMARY KEY (ntipoi, nmesa)
+);
+-- Day statistics (ModMain.Get_GlobalEstadisticoGlobalProcesosyAcciones), one row per day, columns in report-field order 0-27: places opened and closed per type 0-3, closed amount, returns per type and amount, kitchen orders sent/voided, bill previews printed/on screen, invoices, credit and debit notes (count, amount); ehash = SHA-256 hex of CStr(fields 8+9+10+12+14+16+18+20+22), set when the day closes.
+CREATE TABLE IF NOT EXISTS estadisticas (
+  efecha DATE NOT NULL PRIMARY KEY,
+  e_abre0 INT NOT NULL DEFAULT 0, e_abre1 INT NOT NULL DEFAULT 0, e_abre2 INT NOT NULL DEFAULT 0, e_abre3 INT NOT NULL DEFAULT 0,
+  e_cierra0 INT NOT NULL DEFAULT 0, e_cierra1 INT NOT NULL DEFAULT 0, e_cierra2 INT NOT NULL DEFAULT 0, e_cierra3 INT NOT NULL DEFAULT 0,
+  e_montocierra DECIMAL(18,2) NOT NULL DEFAULT 0,
+  e_devol0 INT NOT NULL DEFAULT 0, e_devol1 INT NOT NULL DEFAULT 0, e_devol2 INT NOT NULL DEFAULT 0, e_devol3 INT NOT NULL DEFAULT 0,
+  e_montodevol DECIMAL(18,2) NOT NULL DEFAULT 0,
+  e_comandas INT NOT NULL DEFAULT 0, e_montocomandas DECIMAL(18,2) NOT NULL DEFAULT 0,
+  e_comandasanul INT NOT NULL DEFAULT 0, e_montocomandasanul DECIMAL(18,2) NOT NULL DEFAULT 0,
+  e_cortesimp INT NOT NULL DEFAULT 0, e_montocortesimp DECIMAL(18,2) NOT NULL DEFAULT 0,
+  e_cortespant INT NOT NULL DEFAULT 0, e_montocortespant DECIMAL(18,2) NOT NULL DEFAULT 0,
+  e_facturas INT NOT NULL DEFAULT 0, e_montofacturas DECIMAL(18,2) NOT NULL DEFAULT 0,
+  e_ncredito INT NOT NULL DEFAULT 0, e_montoncredito DECIMAL(18,2) NOT NULL DEFAULT 0,
+  e_ndebito INT NOT NULL DEFAULT 0, e_montondebito DECIMAL(18,2) NOT NULL DEFAULT 0,
+  ehash VARCHAR(64) NOT NULL DEFAULT ''
+);
+-- Outgoing mail server of setup's Internet tab (globals MailServidor, MailPuerto, MailUsuario, MailClave, MailSSL, MailDe, MailPara).
+ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailservidor VARCHAR(100) NOT NULL DEFAULT 'smtp.live.com';
+ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailpuerto INT NOT NULL DEFAULT 587;
+ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailusuario VARCHAR(100) NOT NULL DEFAULT '';
+ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailclave VARCHAR(100) NOT NULL DEFAULT '';
+ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailssl TINYINT(1) NOT NULL DEFAULT 0;
+ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailde VARCHAR(100) NOT NULL DEFAULT '';
+ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailpara VARCHAR(250) NOT NULL DEFAULT '';

@@ -1,3 +1,4 @@
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 ''' <summary>Points the program's connection globals at the test database that .ci/db-setup.sh loads.</summary>
 Public Module TestDb
     Public Sub UseTestDatabase()

@@ -1,0 +1,73 @@
+Imports MySql.Data.MySqlClient
+''' <summary>
+''' Digital invoicing through the provider's own code (FctDig_Unidigital) against the web-service stand-in
+''' (stubs/einvoice, started on 127.0.0.1:8091). Not in the real build yet: the FctDig area is still excluded.
+''' </summary>
+Public Class FctDigTests
+    Private Const Servicio As String = "http://127.0.0.1:8091/digitalinvoice-core/"
+    Private Const Parado As String = "http://127.0.0.1:8099/digitalinvoice-core/"
+
+    ' Fresh settings folder naming the provider and its URL; a stored invoice whose number was already taken.
+    Private Function Preparar(url As String, proveedor As String, Optional ftipo As String = "FCT") As String
+        TestDb.UseTestDatabase()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "fctdig" & Guid.NewGuid.ToString("N")) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(dir & "Servicios")
+        RutaMain.Length = 0 : RutaMain.Append(dir) : RutaLocal.Length = 0 : RutaLocal.Append(dir) : Empfolder = ""
+        Dim c(19) As String
+        c(0) = "prueba" : c(1) = "clave" : c(2) = "1" : c(CampoProveedor) = proveedor : c(19) = url
+        Assert.True(NuevoProveedorDigital(proveedor).Save_ConfDfacture(Join(c, "||")))
+        Dim numero As String = CStr(New Random().Next(100000, 999999))
+        Sql("update correlativos set cnumero=@n where letra='" & If(ftipo = "NTE", "d", "a") & "'", numero)
+        Sql("insert into ventas (fdate,ftipo,fpedid,fnumero,fclienten,fclienterif,ftotal,fbase1,fiva1) values (curdate(),'" & ftipo & "',@n,@n,'Cliente Prueba','V12345678',116,100,16)", numero)
+        Sql("insert into docventas (dv_idpedido,dv_dateseals,dv_qty,dv_code,dv_details,dv_priceunit,dv_taxid,dv_taxvalue) values (@n,curdate(),2,'P1','Producto',50,1,16)", numero)
+        Return numero
+    End Function
+
+    Private Function Enviar(numero As String, Optional ftipo As String = "FCT") As Boolean
+        Dim montos(10) As Double, detalles(10) As String
+        montos(0) = 116
+        For i As Integer = 0 To 10 : detalles(i) = "" : Next
+        Return EnviarVentaDigital(ftipo, numero, "cliente@correo.com", "04140000000", "Efectivo", False, montos, detalles, 0, "Bs.", 1)
+    End Function
+
+    Private Function Sql(q As String, Optional n As String = "") As Object
+        Using cn As New MySqlConnection("server=127.0.0.1;database=restaurant_test;user=restaurant;password=restaurant"), cmd As New MySqlCommand(q, cn)
+            cmd.Parameters.AddWithValue("@n", n)
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub FacturaRecibeNumeroDeControlDelServicio()
+        Dim numero As String = Preparar(Servicio, "Unidigital")
+        Assert.True(Enviar(numero))
+        Dim fuuid As String = Sql("select fuuid from ventas where ftipo='FCT' and fnumero=@n", numero)
+        Assert.True(Val(fuuid) > 0, "fuuid: " & fuuid)
+        ' The provider sent the invoice under the number FacturarLegal took; the counter did not move on.
+        Assert.Equal(CLng(numero), CLng(Sql("select cnumero from correlativos where letra='a'")))
+        Assert.Equal(fuuid, NuevoProveedorDigital("Unidigital").ObtenerNroControl("FA", numero))
+        ' A nota de entrega goes as dispatch guide (GD) on counter "d".
+        numero = Preparar(Servicio, "Unidigital", "NTE")
+        Assert.True(Enviar(numero, "NTE"))
+        Assert.Equal(NuevoProveedorDigital("Unidigital").ObtenerNroControl("GD", numero), Sql("select fuuid from ventas where ftipo='NTE' and fnumero=@n", numero))
+        Assert.Equal(CLng(numero), CLng(Sql("select cnumero from correlativos where letra='d'")))
+    End Sub
+
+    <Fact>
+    Public Sub ServicioParadoDejaLaFacturaEnContingencia()
+        Dim numero As String = Preparar(Parado, "Unidigital")
+        Assert.False(Enviar(numero))
+        Assert.Equal(FuuidContingencia, Sql("select fuuid from ventas where ftipo='FCT' and fnumero=@n", numero))
+        ' The stored document keeps its number.
+        Assert.Equal(CLng(numero), CLng(Sql("select cnumero from correlativos where letra='a'")))
+    End Sub
+
+    <Fact>
+    Public Sub ElProveedorConfiguradoEsElQueNombraSuArchivo()
+        Preparar(Servicio, "CGImprenta")
+        Assert.Equal("CGImprenta", ProveedorDigitalConfigurado())
+        Preparar(Servicio, "Serdimpre")
+        Assert.Equal("Serdimpre", ProveedorDigitalConfigurado())
+    End Sub
+End Class

@@ -1,0 +1,83 @@
+' Cambia la fila de configuración y los globales que leen otras pruebas: corre sola, después de las demás.
+<CollectionDefinition("SetupSave", DisableParallelization:=True)>
+Public Class SetupSaveCollection
+End Class
+
+<Collection("SetupSave")>
+Public Class SetupSaveTests
+    ' Falla si Salir guarda algo, si Guardar no escribe en las tablas lo que muestran los controles
+    ' (texto, casilla, número, combo por índice, impuesto, moneda, equipo) o no recarga los globales,
+    ' o si al abrir la pantalla no muestra lo guardado.
+    <Fact>
+    Public Sub SalirNoGuardaYGuardarEscribeRecargaYSeVeAlAbrir()
+        UseTestDatabase()
+        Dim equipo As String = YoSoy
+        YoSoy = "PRUEBA-SETUP"
+        CONF_LOCAL_Open()
+        Assert.True(CargarSetupValues())
+        Dim nombre As String = NombreEmpresa.ToString, cupon As Boolean = YesCupon, mesas As Integer = MaxMesas,
+            credito As Integer = IlimiteCredit, contri As Boolean = IsContribuyente, agente As Boolean = IsAgenteRetIva,
+            envios As String = ParamEmailSends.ToString, tasa3 As Double = Iva3, moneb As String = Monex2.ToString
+        Try
+            Dim f As New setup
+            f.Show()
+            Assert.Equal(nombre, f.txtnameenpresa.Text)
+            Assert.Equal(tasa3.ToString, f.txtiva3.Text)
+            Cambiar(f)
+            f.tlexit.PerformClick()
+            Assert.True(CargarSetupValues())
+            CONF_LOCAL_Open()
+            Assert.Equal(nombre, NombreEmpresa.ToString)
+            Assert.Equal(mesas, MaxMesas)
+            Assert.Equal("", DisPuerto.ToString)
+
+            f = New setup
+            f.Show()
+            Cambiar(f)
+            f.tlsave.PerformClick()
+            Assert.True(f.IsDisposed)
+            Assert.Equal("PRUEBA SETUP", NombreEmpresa.ToString)
+            Assert.True(YesCupon)
+            Assert.Equal(35, MaxMesas)
+            Assert.Equal(2, IlimiteCredit)
+            Assert.True(IsContribuyente And IsAgenteRetIva)
+            Assert.Equal("1011111000", ParamEmailSends.ToString)
+            Assert.Equal(12.5, Iva3)
+            Assert.Equal("COP", Monex2.ToString)
+            Assert.Equal("COM7", DisPuerto.ToString)
+            Assert.Equal(CByte(0), NBackTimeComp)
+            Assert.True(FisPuertoAbierto)
+
+            f = New setup
+            f.Show()
+            Assert.Equal("PRUEBA SETUP", f.txtnameenpresa.Text)
+            Assert.True(f.chkcupones.Checked)
+            Assert.Equal(1, f.CmbCreditLimit.SelectedIndex)
+            Assert.Equal(24D, f.mtime1.Value)
+            Assert.False(f.chksend2.Checked)
+            f.Close()
+        Finally
+            CrearVarios("UPDATE configuracion SET nombreempresa='" & nombre & "', yescupon=" & CInt(cupon) * -1 & ", maxmesas=" & mesas &
+                ", ilimitecredit=" & credito & ", iscontribuyente=" & CInt(contri) * -1 & ", isagenteretiva=" & CInt(agente) * -1 &
+                ", paramemailsends='" & envios & "' WHERE idconf=1; UPDATE impuestos SET ivalor=" & Str(tasa3) & " WHERE idimpuesto=3;" &
+                " UPDATE monedas SET mnombre='" & moneb & "' WHERE idmoneda=2; DELETE FROM stations WHERE nequipo='PRUEBA-SETUP'", 0)
+            CargarSetupValues()
+            YoSoy = equipo
+        End Try
+    End Sub
+
+    Private Sub Cambiar(f As setup)
+        f.tlmodif.PerformClick()
+        f.txtnameenpresa.Text = "PRUEBA SETUP"
+        f.chkcupones.Checked = True
+        f.numesas.Value = 35
+        f.CmbCreditLimit.SelectedIndex = 1
+        f.cmbuseriva.SelectedIndex = 2
+        f.chksend2.Checked = False
+        f.txtiva3.Text = (12.5).ToString
+        f.lblmonedab.Text = "COP"
+        f.txtpuertodisplay.Text = "COM7"
+        f.mtime1.Value = 24
+        f.chkstarptoprinter.Checked = True
+    End Sub
+End Class
