@@ -178,7 +178,7 @@ Partial Public Class Pagos
                         If t <= 0 Then Exit Sub
                         Dim a1 As Double = My_Formati(m1 * r1, decTot), a2 As Double = My_Formati(m2 * r2, decTot)
                         Dim local As Double = My_Formati(t - a1 - a2, decTot)
-                        Dim ref As String = CStr(total.Tag)
+                        Dim ref As String = CStr(total.Tag) & ""
                         If local > 0 Then l.Add({Bralania.DevMedioPagoSTR(i), 0, local, local, 1, ref, detalle, cat, 0})
                         If m1 > 0 Then l.Add({Bralania.DevMedioPagoSTR(i), 1, a1, m1, r1, ref, detalle, cat, 0})
                         If m2 > 0 Then l.Add({Bralania.DevMedioPagoSTR(i), 2, a2, m2, r2, ref, detalle, cat, 0})

@@ -1,6 +1,5 @@
 Imports MySql.Data.MySqlClient
-' Pagos area (issue 10). Not yet in the real build: goes into tests/Restaurant.Tests/PagosTests.vb once the
-' Remove lines of Pagos*, main*, stock.vb are dropped (it needs main.LblFecaja, stock and Correo).
+' Pagos area (issue 10): charging a quick sale in Pagos, against restaurant_test.
 Public Class PagosTests
     Private Shared Function Valor(sql As String) As Object
         Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)), cmd As New MySqlCommand(sql, cn)
@@ -34,12 +33,12 @@ Public Class PagosTests
         Assert.Equal(28.2, CDbl(p.lblfinal.Text))
         p.FacturarLegal(0)
         Dim pedido As Integer = Valor("select max(fpedid) from ventas where ftipo='FCT'")
-        Assert.Equal(28.2D, Valor("select ftotal from ventas where fpedid=" & pedido))
+        Assert.Equal(28.2D, CDec(Valor("select ftotal from ventas where fpedid=" & pedido)))
         Assert.Equal(New Correo().ObtenerHashSHA256(pedido & "_28.20"), Valor("select fdetallepago from ventas where fpedid=" & pedido))
-        Assert.Equal(28.2D, Valor("select sum(round(dv_qty*dv_priceunit*(1-dv_dctos/100)*(1+dv_taxvalue/100),2)) from docventas where dv_idpedido=" & pedido))
-        Assert.Equal(28.2D, Valor("select sum(if(sdebehaber,-1,1)*smontoa) from ispagos where sidped=" & pedido & " and stipodoc=0"))
-        Assert.Equal(2L, Valor("select count(*) from ispagos where sidped=" & pedido))
-        Assert.Equal(3D, Valor("select pexiste from productos where pcode='TP1'"))
+        Assert.Equal(28.2D, CDec(Valor("select sum(round(dv_qty*dv_priceunit*(1-dv_dctos/100)*(1+dv_taxvalue/100),2)) from docventas where dv_idpedido=" & pedido)))
+        Assert.Equal(28.2D, CDec(Valor("select sum(if(sdebehaber,-1,1)*smontoa) from ispagos where sidped=" & pedido & " and stipodoc=0")))
+        Assert.Equal(2L, CLng(Valor("select count(*) from ispagos where sidped=" & pedido)))
+        Assert.Equal(3D, CDec(Valor("select pexiste from productos where pcode='TP1'")))
         Assert.NotEqual("", ObtenerDatosdeClientes("V7777", 1))
     End Sub
 
@@ -60,8 +59,8 @@ Public Class PagosTests
         p.lblespecial.Text = p.lblfinal.Text : p.lblespecial1.Text = "0.73" : p.SumaPagos()
         p.FacturarLegal(0)
         Dim pedido As Integer = Valor("select max(fpedid) from ventas where ftipo='FCT'")
-        Assert.Equal(29.05D, Valor("select ftotal from ventas where fpedid=" & pedido))
-        Assert.Equal(28.2D, Valor("select fespec from ventas where fpedid=" & pedido))
+        Assert.Equal(29.05D, CDec(Valor("select ftotal from ventas where fpedid=" & pedido)))
+        Assert.Equal(28.2D, CDec(Valor("select fespec from ventas where fpedid=" & pedido)))
     End Sub
 
     ' Fails if exact mode does not put the whole amount due on the chosen method (clearing the other one),

@@ -7,4 +7,23 @@ Public Module TestDb
         UserDordaBexRoot = "restaurant"
         PassDordaBexRoot = "restaurant"
     End Sub
+
+    ''' <summary>Answers every dialog that opens while accion runs, as a user would: a message box gets Yes/OK, a password prompt admin/admin.</summary>
+    Public Sub ConRespuestas(accion As Action)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not f.Modal Then Continue For
+                                   For Each c In f.Controls.OfType(Of TextBox) : c.Text = "admin" : Next
+                                   Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.Yes OrElse x.DialogResult = DialogResult.OK)
+                                   If b IsNot Nothing Then b.PerformClick() Else f.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+        End Try
+    End Sub
 End Module

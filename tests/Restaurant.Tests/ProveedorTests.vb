@@ -1,0 +1,137 @@
+Imports MySql.Data.MySqlClient
+Imports System.Windows.Forms
+''' <summary>
+''' Suppliers (proveedor, PagoProveedores, modproveedores) and stock movements (stock), against
+''' restaurant_test. The dialogs the screens open (messages, the permission prompt) are answered
+''' as a user would: Yes/OK, and user admin/admin.
+''' </summary>
+Public Class ProveedorTests
+    Private Shared Function Sql(texto As String) As Object
+        UseTestDatabase()
+        Using cn As New MySqlConnection("server=127.0.0.1;database=restaurant_test;user id=restaurant;password=restaurant"), cmd As New MySqlCommand(texto, cn)
+            cn.Open() : Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ' Answers every dialog that opens while accion runs: a message box gets Yes/OK, a password prompt admin/admin.
+    Private Shared Sub ConRespuestas(accion As Action)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not f.Modal Then Continue For
+                                   Dim cajas = f.Controls.OfType(Of TextBox).ToList
+                                   For Each c In cajas : c.Text = "admin" : Next
+                                   Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.Yes OrElse x.DialogResult = DialogResult.OK)
+                                   If b IsNot Nothing Then b.PerformClick() Else f.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    Private Shared Function NuevoProveedor(rif As String, nombre As String) As Integer
+        Sql("DELETE FROM proveedores WHERE srif='" & Replace(rif, "-", "") & "'")
+        Assert.True(CrearProveedorNuevo(0, rif, nombre, "", "Av. 1", "0212", "a@b.c", "", "", "", "", "", "", "", "", "", 0, "0", 15, 7, 3, Today.ToShortDateString, 0))
+        Return CInt(Sql("SELECT sproid FROM proveedores WHERE srif='" & Replace(rif, "-", "") & "'"))
+    End Function
+
+    ' The supplier screen as the program opens it: main shows the cash-register date, which the screen's Load reads.
+    Private Shared Function Pantalla() As proveedor
+        Restaurant.My.MyProject.Forms.main.LblFecaja.Text = Today.ToShortDateString
+        Dim f As New proveedor
+        f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub SupplierIsCreatedEditedAndDeletedFromTheScreen()
+        Dim id As Integer = NuevoProveedor("J-11111111-1", "PROV PRUEBA")
+        Dim f = Pantalla()
+        ' the RIF is stored without hyphens, so the duplicate check finds it typed either way
+        Assert.True(f.GettyFirstProvee("J111111111", 1))
+        Assert.True(f.FindProvee(id, 0))
+        Assert.Equal("PROV PRUEBA", f.txtproveedor.Text)
+        ConRespuestas(Sub()
+                          f.EditarDatosToolStripMenuItem.PerformClick()
+                          f.txtproveedor.Text = "PROV EDITADO"
+                          f.TlSave.PerformClick()
+                      End Sub)
+        Assert.Equal("PROV EDITADO", Sql("SELECT snombre FROM proveedores WHERE sproid=" & id))
+        Assert.True(f.FindProvee(id, 0))
+        ConRespuestas(Sub() f.EliminarProveedorToolStripMenuItem.PerformClick())
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM proveedores WHERE sproid=" & id)))
+        f.Close() : f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SupplierOwingADocumentIsNotDeleted()
+        Dim id As Integer = NuevoProveedor("J-22222222-2", "PROV CON DEUDA")
+        Sql("INSERT INTO deudasupplierlist (lidcliente, ldocnumber, lfecha, lfechavence, ltotaldeuda, lmonedeuda, lidreferencia, lidtipodeuda) VALUES (" & id & ", 'F-1', CURDATE(), CURDATE() + INTERVAL 30 DAY, 100, 0, 9001, 1)")
+        Mone.Clear().Append(DevMonedaSTR(0))                                 ' as the settings load it
+        Dim f = Pantalla()
+        Assert.True(f.FindProvee(id, 0))
+        ConRespuestas(Sub() f.EliminarProveedorToolStripMenuItem.PerformClick())
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM proveedores WHERE sproid=" & id)))
+        f.Close() : f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PaymentAddsToThePaidAmountAndIsRecorded()
+        Dim id As Integer = NuevoProveedor("J-33333333-3", "PROV A PAGAR")
+        Sql("INSERT INTO deudasupplierlist (lidcliente, ldocnumber, lfecha, lfechavence, ltotaldeuda, lmonedeuda, lidreferencia, lidtipodeuda) VALUES (" & id & ", 'F-2', CURDATE(), CURDATE(), 250, 0, 9002, 1)")
+        Dim lyo As Integer = CInt(Sql("SELECT MAX(lyo) FROM deudasupplierlist WHERE lidcliente=" & id))
+        Sql("INSERT INTO turnos (user, nequipo, inicio, estado) VALUES ('admin', '" & YoSoy & "', NOW(), 1)")
+        Dim p As New PagoProveedores
+        Assert.False(p.PagarDocumento(lyo, 250.01, Today, "Efectivo", ""))   ' more than the balance
+        Assert.False(p.PagarDocumento(lyo, 0, Today, "Efectivo", ""))
+        Assert.True(p.PagarDocumento(lyo, 50, Today, "Cheque", "CH-1"))
+        p.PrepararEntorno(3, id, 0, 0, 0, "1~9002|")
+        p.Show()
+        Assert.Equal(1, p.dbdocs.Rows.Count)
+        p.btnPagar.PerformClick()                                            ' pays the 200 left
+        Assert.Equal(250D, CDec(Sql("SELECT ltotalpagado FROM deudasupplierlist WHERE lyo=" & lyo)))
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM pagosproveedores WHERE pplyo=" & lyo)))
+        Assert.Equal(200D, CDec(Sql("SELECT ppmonto FROM pagosproveedores WHERE pplyo=" & lyo & " ORDER BY ppid DESC LIMIT 1")))
+    End Sub
+
+    <Fact>
+    Public Sub CreditBalanceGoesUpAndCannotGoBelowZero()
+        Dim id As Integer = NuevoProveedor("J-44444444-4", "PROV SALDO")
+        Assert.True(AjustarSaldoProveedor("E"c, id, "J444444444", 1, 30, "Ingreso de Saldo a Proveedor", Today.ToShortDateString, "admin", ""))
+        Assert.False(AjustarSaldoProveedor("I"c, id, "J444444444", 1, 30.5, "Reintegro", Today.ToShortDateString, "admin", ""))
+        Assert.True(AjustarSaldoProveedor("I"c, id, "J444444444", 1, 10, "Reintegro", Today.ToShortDateString, "admin", ""))
+        Assert.Equal(20D, CDec(Sql("SELECT ssaldob FROM proveedores WHERE sproid=" & id)))
+        Assert.Equal(0D, CDec(Sql("SELECT ssaldoa FROM proveedores WHERE sproid=" & id)))
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM docsdineroproveedor WHERE ddidprov=" & id)))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseAssistantSuggestsWhatCoversTheDaysUntilTheNextDelivery()
+        Assert.Equal(8.0, ComprasAnalist.CantidadSugerida(1.5, 10, 7))   ' 15 needed, 7 in stock
+        Assert.Equal(1.0, ComprasAnalist.CantidadSugerida(0.1, 1, 0))    ' rounds up
+        Assert.Equal(0.0, ComprasAnalist.CantidadSugerida(1, 5, 9))      ' stock already covers it
+    End Sub
+
+    <Fact>
+    Public Sub StockSellAndReturnMoveTheCountersAndAreLogged()
+        Sql("DELETE FROM moveproducts WHERE mcode='TST-1'; REPLACE INTO productos (pcode, pdescribe, pexiste, pdeposito2) VALUES ('TST-1', 'Prueba', 10, 4)")
+        Restaurant.My.MyProject.Forms.main.LblFecaja.Text = Today.ToShortDateString   ' the cash-register date stock dates movements with
+        VenderSinExiste = False   ' a sale beyond the stock is refused
+        Dim s As New stock
+        Assert.Equal(14.0, s.Get_ExistenceTotal("TST-1"))
+        Assert.Equal(2, s.Set_ComprometerProductos("TST-1", 11, 0, False))   ' more than the main place holds
+        Assert.Equal(1, s.Set_ComprometerProductos("TST-1", 3, 0, False))
+        Assert.Equal(1, s.Set_Vender("TST-1", 3, 30, "F-9", 1, 0))
+        Assert.Equal(7D, CDec(Sql("SELECT pexiste FROM productos WHERE pcode='TST-1'")))
+        Assert.Equal(0D, CDec(Sql("SELECT pcomprometido FROM productos WHERE pcode='TST-1'")))
+        Assert.Equal(3D, CDec(Sql("SELECT psalidasx FROM productos WHERE pcode='TST-1'")))
+        Assert.Equal(1, s.Des_Vender("TST-1", 3, 30, 0, "Devolución", "NC-9", 1, 0))
+        Assert.Equal(10D, CDec(Sql("SELECT pexiste FROM productos WHERE pcode='TST-1'")))
+        Assert.Equal(0D, CDec(Sql("SELECT psalidasx FROM productos WHERE pcode='TST-1'")))
+        Assert.Equal("1:3.000:11.000|0:3.000:14.000", Sql("SELECT GROUP_CONCAT(CONCAT(mlink, ':', mcantidad, ':', mexistefinal) ORDER BY mid SEPARATOR '|') FROM moveproducts WHERE mcode='TST-1'"))
+    End Sub
+End Class
