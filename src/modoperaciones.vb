@@ -16,6 +16,8 @@ Partial Public Module modoperaciones
         If Not PedirClave(If(reason = "", "Autorización requerida", reason), usuario, clave) Then Exit Sub
         HRespA = PermisoConcedido(usuario, clave, code)
         If Not HRespA Then MsgBox("¡Acceso denegado! Usuario, contraseña o permiso no válido (" & code & ")", MsgBoxStyle.Exclamation, "Acceso denegado")
+        ' Datos del Servidor (main calls only Seguro(6) while the menus are unlocked).
+        If HRespA And code = 6 Then ConfRut.ShowDialog()
     End Sub
 
     ''' <summary>Same question as Seguro without its message: the caller shows its own.</summary>

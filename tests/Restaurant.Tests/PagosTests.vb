@@ -29,7 +29,7 @@ Public Class PagosTests
         VentaDePrueba()
         Dim p = Restaurant.My.MyProject.Forms.Pagos
         p.rbmultiple.Checked = True
-        p.lblcash.Text = "14.10" : p.lbltdebit.Text = "14.10" : p.SumaPagos()
+        p.lblcash.Text = My_Formati(14.1, 2, 1) : p.lbltdebit.Text = My_Formati(14.1, 2, 1) : p.SumaPagos()
         Assert.Equal(28.2, CDbl(p.lblfinal.Text))
         p.FacturarLegal(0)
         Dim pedido As Integer = Valor("select max(fpedid) from ventas where ftipo='FCT'")
@@ -49,14 +49,14 @@ Public Class PagosTests
         VentaDePrueba()
         Dim p = Restaurant.My.MyProject.Forms.Pagos
         p.rbmultiple.Checked = True
-        p.lblespecial.Text = "10.00" : p.CheckIGTF()
+        p.lblespecial.Text = My_Formati(10, 2, 1) : p.CheckIGTF()
         Assert.Equal(0.3, CDbl(p.lbltotigtf.Text))
         Assert.Equal(28.5, CDbl(p.lblfinal.Text))
-        p.lblespecial.Text = "100.00" : p.CheckIGTF()
+        p.lblespecial.Text = My_Formati(100, 2, 1) : p.CheckIGTF()
         Assert.Equal(0.85, CDbl(p.lbltotigtf.Text))
         p.rbexacto.Checked = True : p.CheckIGTF()
         Assert.Equal(0.85, CDbl(p.lbltotigtf.Text))
-        p.lblespecial.Text = p.lblfinal.Text : p.lblespecial1.Text = "0.73" : p.SumaPagos()
+        p.lblespecial.Text = p.lblfinal.Text : p.lblespecial1.Text = My_Formati(0.73, 2, 1) : p.SumaPagos()
         p.FacturarLegal(0)
         Dim pedido As Integer = Valor("select max(fpedid) from ventas where ftipo='FCT'")
         Assert.Equal(29.05D, CDec(Valor("select ftotal from ventas where fpedid=" & pedido)))
@@ -70,7 +70,7 @@ Public Class PagosTests
         VentaDePrueba()
         Dim p = Restaurant.My.MyProject.Forms.Pagos
         p.rbmultiple.Checked = True
-        p.lblcash.Text = "10.00" : p.lbltdebit.Text = "5.00" : p.SumaPagos()
+        p.lblcash.Text = My_Formati(10, 2, 1) : p.lbltdebit.Text = My_Formati(5, 2, 1) : p.SumaPagos()
         Assert.Equal("Múltiples Medios de Pago", p.lblpgo.Text)
         Assert.StartsWith("Falta", p.lbldetcambio.Text)
         p.rbexacto.Checked = True : p.LblUltimoPago.Tag = 1

@@ -2,6 +2,13 @@ Imports System.Globalization
 Imports System.Threading
 Imports MySql.Data.MySqlClient
 Public Class RventasTests
+    Implements IDisposable
+    ' Preparar switches the thread to es-VE; each test gives back the culture it found.
+    Private ReadOnly Antes As CultureInfo = Thread.CurrentThread.CurrentCulture
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Thread.CurrentThread.CurrentCulture = Antes
+    End Sub
+
     Private Shared ReadOnly D1 As New Date(2001, 1, 20)
     Private Shared ReadOnly D2 As New Date(2001, 1, 21)
 
