@@ -36,8 +36,8 @@ Public Module FctDigital
     Public Function EnviarVentaDigital(ftipo As String, numero As String, email As String, telefono As String,
             det_Pago As String, Cond_pago As Boolean, MontosPagados() As Double, MontosPagadosDet() As String,
             NmontoIGTF As Double, moneda As String, tasa As Double) As Boolean
-        Dim v As DataRow = Leer("select * from ventas where ftipo=@p0 and fnumero=@p1 order by fid desc limit 1", ftipo, numero).Rows(0)
-        Dim lineas As DataTable = Leer("select dv_qty,dv_code,dv_details,dv_priceunit,dv_taxid,dv_dctos,dv_cce from docventas " &
+        Dim v As DataRow = LeerTabla("select * from ventas where ftipo=@p0 and fnumero=@p1 order by fid desc limit 1", ftipo, numero).Rows(0)
+        Dim lineas As DataTable = LeerTabla("select dv_qty,dv_code,dv_details,dv_priceunit,dv_taxid,dv_dctos,dv_cce from docventas " &
             "where dv_idpedido=@p0 and dv_dateseals=@p1 and dv_freenow=0 order by dv_id", v("fpedid"), v("fdate"))
         Dim grid As New DataGridView With {.AllowUserToAddRows = False, .ColumnCount = 17}
         For Each l As DataRow In lineas.Rows
@@ -80,24 +80,11 @@ Public Module FctDigital
                 control = ""
             Finally
                 ' Refused or not sent, the number is back in the counter: the stored document keeps it.
-                If CLng(Leer("select cnumero from correlativos where letra=@p0", letra).Rows(0)(0)) < CLng(numero) Then AumentarNumbers(letra)
+                If CLng(LeerTabla("select cnumero from correlativos where letra=@p0", letra).Rows(0)(0)) < CLng(numero) Then AumentarNumbers(letra)
             End Try
         End If
         If control = "" Then control = FuuidContingencia
-        Leer("update ventas set fuuid=@p0 where fid=@p1", control, v("fid"))
+        LeerTabla("update ventas set fuuid=@p0 where fid=@p1", control, v("fid"))
         Return control <> FuuidContingencia
-    End Function
-
-    ' Runs a statement on the main database with @p0, @p1, … and returns its rows.
-    Private Function Leer(sql As String, ParamArray valores() As Object) As DataTable
-        Dim t As New DataTable
-        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)),
-              cmd As New MySqlCommand(sql, cn), da As New MySqlDataAdapter(cmd)
-            For i As Integer = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            da.Fill(t)
-        End Using
-        Return t
     End Function
 End Module

@@ -240,7 +240,7 @@ Public Module ModMain
     End Sub
 
     ' Runs a statement on the main database with @p0, @p1, … and returns its rows.
-    Private Function LeerTabla(sql As String, ParamArray valores() As Object) As DataTable
+    Friend Function LeerTabla(sql As String, ParamArray valores() As Object) As DataTable
         Dim t As New DataTable
         Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)),
               cmd As New MySqlCommand(sql, cn), da As New MySqlDataAdapter(cmd)

@@ -13,26 +13,6 @@ Public Class ProveedorTests
         End Using
     End Function
 
-    ' Answers every dialog that opens while accion runs: a message box gets Yes/OK, a password prompt admin/admin.
-    Private Shared Sub ConRespuestas(accion As Action)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If Not f.Modal Then Continue For
-                                   Dim cajas = f.Controls.OfType(Of TextBox).ToList
-                                   For Each c In cajas : c.Text = "admin" : Next
-                                   Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.Yes OrElse x.DialogResult = DialogResult.OK)
-                                   If b IsNot Nothing Then b.PerformClick() Else f.DialogResult = DialogResult.OK
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            accion()
-        Finally
-            t.Stop()
-        End Try
-    End Sub
-
     Private Shared Function NuevoProveedor(rif As String, nombre As String) As Integer
         Sql("DELETE FROM proveedores WHERE srif='" & Replace(rif, "-", "") & "'")
         Assert.True(CrearProveedorNuevo(0, rif, nombre, "", "Av. 1", "0212", "a@b.c", "", "", "", "", "", "", "", "", "", 0, "0", 15, 7, 3, Today.ToShortDateString, 0))
