@@ -3,7 +3,8 @@
 # two network label scales (127.0.0.1 and 127.0.0.2, port 3001); the serial devices (pole display, cash drawer,
 # counter scale) on /dev/ttyS90, a socat pty pair, recording to /tmp/serialdevice.txt and weighing what
 # /tmp/serialdevice-weight.txt says; the IP fiscal printer on 127.0.0.1:9100, recording to /tmp/fiscalprinter.txt;
-# the digital-invoice web service on http://127.0.0.1:8091/digitalinvoice-core/.
+# the digital-invoice web service on http://127.0.0.1:8091/digitalinvoice-core/; the SMTP server on 127.0.0.1:2525,
+# writing each message to /tmp/smtp-mails/mail-*.eml.
 set -e
 here=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build -v q "$here/stubs/scale" >/dev/null
@@ -19,4 +20,6 @@ pgrep -f "SerialDevice.exe" >/dev/null || (nohup mono "$here/stubs/serialdevice/
 pgrep -f "FiscalPrinter.exe" >/dev/null || (nohup mono "$here/stubs/fiscalprinter/bin/Debug/FiscalPrinter.exe" 9100 /tmp/fiscalprinter.txt >/tmp/fiscalprinter.log 2>&1 &)
 dotnet build -v q "$here/stubs/einvoice" >/dev/null
 pgrep -f "EInvoiceStandIn.dll" >/dev/null || (nohup dotnet "$here/stubs/einvoice/bin/Debug/net10.0/EInvoiceStandIn.dll" 8091 >/tmp/einvoice.log 2>&1 &)
+dotnet build -v q "$here/stubs/smtp" >/dev/null
+pgrep -f "SmtpStandIn.dll" >/dev/null || (nohup dotnet "$here/stubs/smtp/bin/Debug/net10.0/SmtpStandIn.dll" 2525 /tmp/smtp-mails >/tmp/smtp.log 2>&1 &)
 sleep 1

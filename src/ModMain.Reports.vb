@@ -11,6 +11,6 @@ Partial Public Module ModMain
 
     ''' <summary>The licence line of the daily e-mail for demo type tipo: 2 the free edition, others the 30-day demo.</summary>
     Public Function DemMensajeTipo(tipo As Integer) As String
-        Return "Usted está disfrutando de Sistemas DordaBex - Restaurant  en versión " & If(tipo = 2, "LIMITADA para Emprendedores.", "DEMOSTRATIVA de 30 días.")
+        Return "Usted está usando este programa en versión " & If(tipo = 2, "LIMITADA para Emprendedores.", "DEMOSTRATIVA de 30 días.")
     End Function
 End Module

@@ -74,6 +74,8 @@ Public Module ModMain
             MaxMesas = r("maxmesas") : MaxBarras = r("maxbarras")
             YesMes = r("yesmes") : YesBar = r("yesbar") : YesDeliv = r("yesdeliv") : YesCupon = r("yescupon") : YesVpos = r("yesvpos")
             Poner(LosMediosCobros, r("losmedioscobros")) : MyColorDordaBex = Color.FromArgb(CInt(r("mycolordordabex")))
+            Poner(MailServidor, r("mailservidor")) : MailPuerto = r("mailpuerto") : Poner(MailUsuario, r("mailusuario")) : Poner(MailClave, r("mailclave"))
+            MailSSL = r("mailssl") : Poner(MailDe, r("mailde")) : Poner(MailPara, r("mailpara"))
 
             ' Currency 0 is the local one, 1 and 2 the foreign ones (A and B) with their collecting rate.
             For Each m As DataRow In LeerTabla("SELECT idmoneda, mnombre, mcambiocobro FROM monedas WHERE idmoneda<=2").Rows

@@ -14,10 +14,12 @@ Partial Public Module modoperaciones
         End Try
     End Function
 
-    ' Period keys: "MM-yyyy" (month) or "dd-MM-yyyy" (day) -> first and last date of the period.
+    ' Period keys: "MM-yyyy" (month), "dd-MM-yyyy" (day) or "Itempo" (the open business day) -> first and last date.
     Private Sub PeriodoDeClave(clave As String, ByRef desde As Date, ByRef hasta As Date)
         Dim p() As String = clave.Split("-"c)
-        If p.Length = 2 Then
+        If Not IsNumeric(p(0)) Then
+            desde = CDate(Consultar("SELECT dfecha1 FROM dailydat WHERE ddecovi=10")) : hasta = desde
+        ElseIf p.Length = 2 Then
             desde = New Date(CInt(p(1)), CInt(p(0)), 1) : hasta = desde.AddMonths(1).AddDays(-1)
         Else
             desde = New Date(CInt(p(2)), CInt(p(1)), CInt(p(0))) : hasta = desde
