@@ -63,7 +63,7 @@ Partial Public Module modoperaciones
 
     ''' <summary>Sales of the day by department (mode 0) or sub-department (mode 2).</summary>
     Public Function ReportePorDepartDiario(clave As String, modo As Integer) As Boolean
-        Return VentasAgrupadas(clave, "departamentos", modo, If(modo = 2, "dv_idsupdep", "dv_iddeparta"), "")
+        Return ReportePorDepartamento(clave, modo)
     End Function
 
     Public Function ReportedeProductosVendidosDiario(clave As String) As Boolean
