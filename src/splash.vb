@@ -48,6 +48,8 @@ Public NotInheritable Class splash
         RutaLocal.Length = 0
         RutaLocal.Append(My.Application.Info.DirectoryPath)
         If Microsoft.VisualBasic.Right(RutaLocal.ToString, 1) <> "\" Then RutaLocal.Append("\")
+        RutaMain.Length = 0
+        RutaMain.Append(RutaLocal.ToString)
 
         YoSoy = Microsoft.VisualBasic.Left(My.Computer.Name.ToUpper(), 50)
         RutaMysqlS.Length = 0

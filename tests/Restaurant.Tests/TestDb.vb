@@ -3,7 +3,7 @@
 Public Module TestDb
     Public Sub UseTestDatabase()
         Ser_localHost = "127.0.0.1"
-        DBGlobal = "restaurant_test"
+        DBGlobal = If(Environment.GetEnvironmentVariable("RESTAURANT_TEST_DB"), "restaurant_test")
         UserDordaBexRoot = "restaurant"
         PassDordaBexRoot = "restaurant"
     End Sub
