@@ -63,19 +63,20 @@ Public Module ModMain
             decTot = r("dectot") : CuentasEnDivisasShort = r("cuentasendivisasshort")
             SiTasaCambioxprod = r("sitasacambioxprod") : PvpEnOtraMOneda = r("pvpenotramoneda")
             YesIva = r("yesiva") : IsContribuyente = r("iscontribuyente") : IsAgenteRetIva = r("isagenteretiva")
-            LoclAllSystesms = r("loclallsystesms") : StartEmpresa = r("startempresa") : NotAliniciar = r("notaliniciar")
-            SucurYes = r("sucuryes") : claveBeginDay = r("clavebeginday") : claveendday = r("claveendday") : impfindia = r("impfindia")
+            LoclAllSystesms = r("loclallsystesms")
+            SucurYes = r("sucuryes") : claveendday = r("claveendday") : impfindia = r("impfindia")
             EnvMail = r("envmail") : EnvMail1 = r("envmail1") : EnvMail2 = r("envmail2") : Poner(ParamEmailSends, r("paramemailsends"))
             Hbaldesglose = r("hbaldesglose") : hCodiBool = r("hcodibool") : TiendaVirtualYes = r("tiendavirtualyes")
             ParkCrlMdl = r("parkcrlmdl") : ModVpos = r("modvpos") : UsingDigInvoice = r("usingdiginvoice")
-            VenderSinExiste = r("vendersinexiste") : exigecontrolN = r("exigecontroln") : PermiteNTE = r("permitente")
+            VenderSinExiste = r("vendersinexiste") : PermiteNTE = r("permitente")
             ObligaMes = r("obligames") : LovenDen = r("lovenden") : ComandasSoloAlfacturar = r("comandassoloalfacturar")
             IlimiteCredit = r("ilimitecredit") : MdescU = r("mdescu") : Max_des = r("max_des")
             MaxMesas = r("maxmesas") : MaxBarras = r("maxbarras")
             YesMes = r("yesmes") : YesBar = r("yesbar") : YesDeliv = r("yesdeliv") : YesCupon = r("yescupon") : YesVpos = r("yesvpos")
             Poner(LosMediosCobros, r("losmedioscobros")) : MyColorDordaBex = Color.FromArgb(CInt(r("mycolordordabex")))
             Poner(MailServidor, r("mailservidor")) : MailPuerto = r("mailpuerto") : Poner(MailUsuario, r("mailusuario")) : Poner(MailClave, r("mailclave"))
-            MailSSL = r("mailssl") : Poner(MailDe, r("mailde")) : Poner(MailPara, r("mailpara"))
+            ' The sender is the mail account itself (setup shows it as the address that sends).
+            MailSSL = r("mailssl") : Poner(MailDe, r("mailusuario")) : Poner(MailPara, r("mailpara"))
 
             ' Currency 0 is the local one, 1 and 2 the foreign ones (A and B) with their collecting rate.
             For Each m As DataRow In LeerTabla("SELECT idmoneda, mnombre, mcambiocobro FROM monedas WHERE idmoneda<=2").Rows
@@ -112,6 +113,7 @@ Public Module ModMain
         NBackYesHere1 = r("nbackyeshere1") : NBackFullYesHere1 = r("nbackfullyeshere1") : NBackTimeComp = r("nbacktimecomp")
         NroInstancias = r("nroinstancias")
         Poner(FisPuerto, r("fispuerto")) : Poner(FisIP, r("fisip")) : FisPuertoAbierto = r("fisabierto")
+        claveBeginDay = r("clavebeginday") : StartEmpresa = r("startempresa") : NotAliniciar = r("notaliniciar") : exigecontrolN = r("exigecontroln")
     End Sub
 
     ''' <summary>

@@ -3,13 +3,14 @@
 -- Server setting: lower_case_table_names=1.
 
 -- Business day: one row, ddecovi = 10. destadodia 0 = started, 1 = finished; dotros "1c" runs the final tasks.
+-- A new install holds yesterday, finished, so its first day can be started on the day of installation.
 CREATE TABLE IF NOT EXISTS dailydat (
   ddecovi INT NOT NULL PRIMARY KEY,
   dfecha1 DATE NULL,
   destadodia SMALLINT NOT NULL DEFAULT 0,
   dotros VARCHAR(20) NOT NULL DEFAULT ''
 );
-INSERT IGNORE INTO dailydat (ddecovi, dfecha1, destadodia, dotros) VALUES (10, CURDATE(), 1, '');
+INSERT IGNORE INTO dailydat (ddecovi, dfecha1, destadodia, dotros) VALUES (10, CURDATE() - INTERVAL 1 DAY, 1, '');
 
 -- Users (operators and supervisors): login, SHA-256 hex of the password; administrador=1 holds every permission code.
 CREATE TABLE IF NOT EXISTS usuarios (
@@ -418,10 +419,7 @@ CREATE TABLE IF NOT EXISTS configuracion (
   iscontribuyente TINYINT(1) NOT NULL DEFAULT 1,
   isagenteretiva TINYINT(1) NOT NULL DEFAULT 0,
   loclallsystesms TINYINT(1) NOT NULL DEFAULT 0,
-  startempresa TINYINT(1) NOT NULL DEFAULT 0,
-  notaliniciar TINYINT(1) NOT NULL DEFAULT 1,
   sucuryes INT NOT NULL DEFAULT 0,
-  clavebeginday TINYINT(1) NOT NULL DEFAULT 1,
   claveendday TINYINT(1) NOT NULL DEFAULT 1,
   impfindia TINYINT(1) NOT NULL DEFAULT 0,
   envmail TINYINT(1) NOT NULL DEFAULT 0,
@@ -435,7 +433,6 @@ CREATE TABLE IF NOT EXISTS configuracion (
   modvpos INT NOT NULL DEFAULT 0,
   usingdiginvoice TINYINT(1) NOT NULL DEFAULT 0,
   vendersinexiste TINYINT(1) NOT NULL DEFAULT 1,
-  exigecontroln TINYINT(1) NOT NULL DEFAULT 0,
   permitente TINYINT(1) NOT NULL DEFAULT 0,
   obligames TINYINT(1) NOT NULL DEFAULT 0,
   lovenden TINYINT(1) NOT NULL DEFAULT 0,
@@ -499,6 +496,12 @@ ALTER TABLE configuracion MODIFY COLUMN yesvpos INT NOT NULL DEFAULT 0;
 ALTER TABLE stations ADD COLUMN IF NOT EXISTS fispuerto VARCHAR(50) NOT NULL DEFAULT '';
 ALTER TABLE stations ADD COLUMN IF NOT EXISTS fisip VARCHAR(100) NOT NULL DEFAULT '';
 ALTER TABLE stations ADD COLUMN IF NOT EXISTS fisabierto TINYINT(1) NOT NULL DEFAULT 0;
+-- This station's options (setup's Configuración Local, CONF_LOCAL_Open): may start and end the day, picks the company at start,
+-- shows the notices at start, requires the control number.
+ALTER TABLE stations ADD COLUMN IF NOT EXISTS clavebeginday TINYINT(1) NOT NULL DEFAULT 1;
+ALTER TABLE stations ADD COLUMN IF NOT EXISTS startempresa TINYINT(1) NOT NULL DEFAULT 0;
+ALTER TABLE stations ADD COLUMN IF NOT EXISTS notaliniciar TINYINT(1) NOT NULL DEFAULT 1;
+ALTER TABLE stations ADD COLUMN IF NOT EXISTS exigecontroln TINYINT(1) NOT NULL DEFAULT 0;
 
 -- Reports of a period left behind at day start (modoperaciones): key "MM-yyyy" or "dd-MM-yyyy", report, mode, rows as tab-separated text.
 CREATE TABLE IF NOT EXISTS informes (
@@ -555,11 +558,10 @@ CREATE TABLE IF NOT EXISTS estadisticas (
   e_ndebito INT NOT NULL DEFAULT 0, e_montondebito DECIMAL(18,2) NOT NULL DEFAULT 0,
   ehash VARCHAR(64) NOT NULL DEFAULT ''
 );
--- Outgoing mail server of setup's Internet tab (globals MailServidor, MailPuerto, MailUsuario, MailClave, MailSSL, MailDe, MailPara).
+-- Outgoing mail server of setup's Internet tab (globals MailServidor, MailPuerto, MailUsuario, MailClave, MailSSL, MailPara); the account is also the sender (MailDe).
 ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailservidor VARCHAR(100) NOT NULL DEFAULT 'smtp.live.com';
 ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailpuerto INT NOT NULL DEFAULT 587;
 ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailusuario VARCHAR(100) NOT NULL DEFAULT '';
 ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailclave VARCHAR(100) NOT NULL DEFAULT '';
 ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailssl TINYINT(1) NOT NULL DEFAULT 0;
-ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailde VARCHAR(100) NOT NULL DEFAULT '';
 ALTER TABLE configuracion ADD COLUMN IF NOT EXISTS mailpara VARCHAR(250) NOT NULL DEFAULT '';

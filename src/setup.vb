@@ -22,21 +22,25 @@ Partial Public Class setup
                 ChKCuentasenDivisas, "cuentasendivisasshort", chkenviar, "envmail", chkenviainicio, "envmail1",
                 chkenviafinal, "envmail2", lbldatosenviasend, "paramemailsends", chkdescuentos, "mdescu",
                 chkenddays, "claveendday", chktiendavirtual, "tiendavirtualyes", chkparkingctrl, "parkcrlmdl",
-                chkvpos, "modvpos", chkvpos, "yesvpos", CmbSucursales, "sucuryes", chkstartday, "clavebeginday",
-                ChkSelEmpresaStart, "startempresa", chkmnotifica, "notaliniciar", chkexigectrl, "exigecontroln",
+                chkvpos, "modvpos", chkvpos, "yesvpos", CmbSucursales, "sucuryes",
                 chkcmdcomanda, "comandassoloalfacturar", chkpesoint, "hcodibool", chkdesglosa, "hbaldesglose",
                 txtstmp, "mailservidor", txtmailport, "mailpuerto", txthostuser, "mailusuario", txthostpassword, "mailclave",
-                chkssl, "mailssl", txtfrom, "mailde", txtrecip, "mailpara"}},
+                chkssl, "mailssl", txtrecip, "mailpara"}},
             {"monedas WHERE idmoneda=0", {cmbmoneda, "mnombre"}},
             {"monedas WHERE idmoneda=1", {lblmonedaa, "mnombre"}},
             {"monedas WHERE idmoneda=2", {lblmonedab, "mnombre"}},
             {"impuestos WHERE idimpuesto=1", {txtiva1, "ivalor"}},
             {"impuestos WHERE idimpuesto=2", {txtiva2, "ivalor"}},
             {"impuestos WHERE idimpuesto=3", {txtiva3, "ivalor"}},
+            {"correlativos WHERE letra='a'", {txtfacn, "cnumero"}},
+            {"correlativos WHERE letra='b'", {txtnotafn, "cnumero"}},
+            {"correlativos WHERE letra='c'", {txtdebfn, "cnumero"}},
+            {"correlativos WHERE letra='d'", {TxtNotadeentrega, "cnumero"}},
             {"stations WHERE nequipo=@equipo", {cmfacturaaqui, "impfact", txtpuertodisplay, "dispuerto", cmbdisplay, "distipo",
                 txtpuertogaveta, "gavpuerto", cmbgavetamodelo, "gavtipo", txtpuertobalanza, "balpuerto",
                 cmbbalanzadigital, "baltipo", chkMakeBackup, "nbackyeshere1", ChkRecomendarBackup, "nbackfullyeshere1",
-                mtime1, "nbacktimecomp", Txtpuertoprinter, "fispuerto", TxtfiscalIP, "fisip", chkstarptoprinter, "fisabierto"}}}
+                mtime1, "nbacktimecomp", Txtpuertoprinter, "fispuerto", TxtfiscalIP, "fisip", chkstarptoprinter, "fisabierto",
+                chkstartday, "clavebeginday", ChkSelEmpresaStart, "startempresa", chkmnotifica, "notaliniciar", chkexigectrl, "exigecontroln"}}}
     End Function
 
     ' Cada control muestra el valor guardado en las tablas.
@@ -135,8 +139,44 @@ Partial Public Class setup
         tlsave.Enabled = True
     End Sub
 
-    ' Guarda los valores en sus tablas y los recarga para que el programa los use de inmediato.
+    ' Guarda todos los valores y sale.
     Private Sub tlsave_Click(sender As Object, e As EventArgs) Handles tlsave.Click
+        Guardar(Me)
+        Me.Close()
+    End Sub
+
+    ' "Almacenar Cambios" guarda solo los datos de la pestaña Internet.
+    Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        Guardar(TabPage9)
+        MsgBox("¡Configuración de correo almacenada!", MsgBoxStyle.Information, "Internet")
+    End Sub
+
+    ' "Comprobar Configuración" envía un mensaje de prueba al destinatario con los datos que muestra la pestaña
+    ' (sin guardarlos) y dice si salió; después el programa vuelve a los datos guardados.
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        Dim textos() As Text.StringBuilder = {MailServidor, MailUsuario, MailClave, MailDe, MailPara}
+        Dim valores() As String = {txtstmp.Text, txthostuser.Text, txthostpassword.Text, txtfrom.Text, txtrecip.Text}
+        For i As Integer = 0 To textos.Length - 1
+            textos(i).Length = 0 : textos(i).Append(valores(i))
+        Next
+        MailPuerto = Val(txtmailport.Text) : MailSSL = chkssl.Checked
+        Dim enviado As Boolean = New Correo().Enviar_correo("", "Prueba de configuración de correo", "<p>Mensaje de prueba de " & NombreEmpresa.ToString & ".</p>", "", "")
+        CargarSetupValues()
+        If enviado Then
+            MsgBox("¡Mensaje de prueba enviado a: " & txtrecip.Text & "!", MsgBoxStyle.Information, "Comprobar Configuración")
+        Else
+            MsgBox("¡No se pudo enviar el mensaje de prueba!" & vbCrLf & "Verifique los datos del servidor de correo", MsgBoxStyle.Exclamation, "Comprobar Configuración")
+        End If
+    End Sub
+
+    ' La dirección que envía es la cuenta de correo que se escribe.
+    Private Sub txthostuser_TextChanged(sender As Object, e As EventArgs) Handles txthostuser.TextChanged
+        txtfrom.Text = txthostuser.Text
+    End Sub
+
+    ' Guarda en sus tablas los valores de los controles que están dentro de parte y los recarga para que el
+    ' programa los use de inmediato.
+    Private Sub Guardar(parte As Control)
         lbldatosenviasend.Text = String.Concat(Enumerable.Range(1, 10).Select(Function(n) If(Envio(n).Checked, "1", "0")))
         Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)),
               cmd As New MySqlCommand("", cn)
@@ -145,12 +185,13 @@ Partial Public Class setup
                 Dim partes() As String = t.Key.Split({" WHERE "}, StringSplitOptions.None)
                 Dim asigna As New List(Of String)
                 For i As Integer = 0 To t.Value.Length - 1 Step 2
+                    If Not parte.Contains(t.Value(i)) Then Continue For
                     asigna.Add(t.Value(i + 1) & "=@p" & cmd.Parameters.Count)
                     cmd.Parameters.AddWithValue("@p" & cmd.Parameters.Count, Valor(t.Value(i), Filas(t.Key).Table.Columns(CStr(t.Value(i + 1))).DataType IsNot GetType(String)))
                 Next
-                sql.Append("UPDATE " & partes(0) & " SET " & String.Join(", ", asigna) & " WHERE " & partes(1) & ";")
+                If asigna.Count > 0 Then sql.Append("UPDATE " & partes(0) & " SET " & String.Join(", ", asigna) & " WHERE " & partes(1) & ";")
             Next
-            sql.Append("UPDATE configuracion SET iscontribuyente=@contri, isagenteretiva=@agente WHERE idconf=1;")
+            If parte Is Me Then sql.Append("UPDATE configuracion SET iscontribuyente=@contri, isagenteretiva=@agente WHERE idconf=1;")
             cmd.Parameters.AddWithValue("@contri", cmbuseriva.SelectedIndex > 0)
             cmd.Parameters.AddWithValue("@agente", cmbuseriva.SelectedIndex = 2)
             cmd.Parameters.AddWithValue("@equipo", YoSoy)
@@ -160,7 +201,6 @@ Partial Public Class setup
         End Using
         CargarSetupValues()
         CONF_LOCAL_Open()
-        Me.Close()
     End Sub
 
     ' Salir sin guardar los cambios.

@@ -27,6 +27,23 @@ Public Class SettingsTests
         End Try
     End Sub
 
+    ' Fails if the dailydat row that schema.sql seeds does not let a new install start its first day on the day of installation.
+    <Fact>
+    Public Sub FreshInstallStartsItsFirstDayToday()
+        UseTestDatabase()
+        Dim schema As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src/schema.sql")
+        CrearVarios("DELETE FROM dailydat; " & File.ReadAllLines(schema).First(Function(l) l.StartsWith("INSERT IGNORE INTO dailydat")), 0)
+        RutaLocal.Length = 0 : RutaLocal.Append(Path.GetTempPath())
+        Assert.True(CargarSetupValues()) : CONF_LOCAL_Open()
+        Dim m As New main
+        m.UpdateHeres()
+        ConRespuestas(Sub() m.mnuabrir.PerformClick())
+        Dim dia As DataRow = LeerTabla("SELECT dfecha1, destadodia FROM dailydat WHERE ddecovi=10").Rows(0)
+        Assert.Equal(Today, CDate(dia("dfecha1")))
+        Assert.Equal(0, CInt(dia("destadodia")))
+        m.Dispose()
+    End Sub
+
     <Fact>
     Public Sub CurrenciesConvertBothWaysAndOnlyForeignDocumentsChange()
         UseTestDatabase()

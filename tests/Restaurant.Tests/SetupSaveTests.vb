@@ -66,6 +66,59 @@ Public Class SetupSaveTests
         End Try
     End Sub
 
+    ' Falla si una opción de "Configuración Local" se guarda para todos los equipos, o si Correlativos no muestra
+    ' o no guarda el número que sigue AumentarNumbers.
+    <Fact>
+    Public Sub OpcionLocalQuedaEnSuEquipoYCorrelativosSeMuestranYGuardan()
+        UseTestDatabase()
+        Dim equipo As String = YoSoy, factura As Long = LeerTabla("SELECT cnumero FROM correlativos WHERE letra='a'").Rows(0)(0)
+        YoSoy = "PRUEBA-LOCAL" : CONF_LOCAL_Open()
+        Try
+            Dim f As New setup
+            f.Show()
+            Assert.Equal(factura.ToString, f.txtfacn.Text)
+            f.tlmodif.PerformClick()
+            f.chkstartday.Checked = False
+            f.txtfacn.Text = (factura + 40).ToString
+            f.tlsave.PerformClick()
+            Assert.False(claveBeginDay)
+            Assert.Equal(factura + 41, AumentarNumbers("a"))
+            YoSoy = "PRUEBA-OTRO" : CONF_LOCAL_Open()
+            Assert.True(claveBeginDay)
+        Finally
+            CrearVarios("UPDATE correlativos SET cnumero=" & factura & " WHERE letra='a'; DELETE FROM stations WHERE nequipo IN ('PRUEBA-LOCAL','PRUEBA-OTRO')", 0)
+            YoSoy = equipo : CONF_LOCAL_Open()
+        End Try
+    End Sub
+
+    ' Falla si "Comprobar Configuración" no envía con los datos de la pestaña Internet (la cuenta como remitente)
+    ' o si "Almacenar Cambios" no los guarda para el programa.
+    <Fact>
+    Public Sub InternetComprobarEnviaDesdeLaCuentaYAlmacenarLaGuarda()
+        UseTestDatabase() : CONF_LOCAL_Open()
+        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles("/tmp/smtp-mails"))
+        Dim f As New setup
+        Try
+            f.Show()
+            f.tlmodif.PerformClick()
+            f.txtstmp.Text = "127.0.0.1" : f.txtmailport.Text = "2525" : f.chkssl.Checked = False
+            f.txthostuser.Text = "caja@restaurant.test" : f.txtrecip.Text = "gerente@restaurant.test"
+            ConRespuestas(Sub() Pulsar(f.LinkLabel1))
+            Assert.Contains(IO.Directory.GetFiles("/tmp/smtp-mails").Where(Function(m) Not antes.Contains(m)), Function(m) IO.File.ReadAllText(m).Contains("From: caja@restaurant.test"))
+            ConRespuestas(Sub() Pulsar(f.LinkLabel2))
+            Assert.Equal("caja@restaurant.test", MailDe.ToString)
+            Assert.Equal(2525, MailPuerto)
+        Finally
+            f.Close()
+            CrearVarios("UPDATE configuracion SET mailservidor=DEFAULT, mailpuerto=DEFAULT, mailssl=DEFAULT, mailusuario=DEFAULT, mailclave=DEFAULT, mailpara=DEFAULT WHERE idconf=1", 0)
+            CargarSetupValues()
+        End Try
+    End Sub
+
+    Private Sub Pulsar(l As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New LinkLabelLinkClickedEventArgs(l.Links(0))})
+    End Sub
+
     Private Sub Cambiar(f As setup)
         f.tlmodif.PerformClick()
         f.txtnameenpresa.Text = "PRUEBA SETUP"
