@@ -61,12 +61,8 @@ Public Class ListaClientes
                 Dim destino As IRecibeCliente = TryCast(Application.OpenForms("Pagos"), IRecibeCliente)
                 If destino IsNot Nothing Then destino.RecibirCliente(id, rif)
             Case "Agregar Resultados a rventasnew"
-                Dim f As Form = Application.OpenForms("RventasNew")
-                If f IsNot Nothing Then
-                    For Each c As Control In f.Controls.Find("TxtCriterio", True)
-                        c.Text = rif
-                    Next
-                End If
+                Dim f As RventasNew = Application.OpenForms("RventasNew")
+                If f IsNot Nothing Then f.TxtCriterio.Text = rif
             Case Else
                 Exit Sub
         End Select

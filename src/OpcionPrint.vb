@@ -53,10 +53,10 @@ Public Class OpcionPrint
         Dim fTit As New Font("Arial", tamTitulo + 4, FontStyle.Bold)
         Dim centro As New StringFormat With {.Alignment = StringAlignment.Center}
         Dim anchoTot As Single = ev.MarginBounds.Width + 160
-        g.DrawString(titulo, fTit, Brushes.Blue, New RectangleF(x0, y, anchoTot, fTit.GetHeight(g)), centro)
+        g.DrawString(titulo, fTit, Brushes.Blue, x0 + anchoTot / 2, y, centro)
         y += fTit.GetHeight(g)
         If subtitulo <> "" Then
-            g.DrawString(subtitulo, New Font("Arial", tamTitulo), Brushes.Black, New RectangleF(x0, y, anchoTot, fTit.GetHeight(g)), centro)
+            g.DrawString(subtitulo, New Font("Arial", tamTitulo), Brushes.Black, x0 + anchoTot / 2, y, centro)
             y += fTit.GetHeight(g)
         End If
         y += 5
@@ -86,14 +86,15 @@ Public Class OpcionPrint
         End If
     End Sub
 
-    ' Draws one line of cells at the column positions; returns the Y of the next line.
+    ' Draws one line of cells at the column positions; returns the Y of the next line. Text goes at a point
+    ' (left, right or middle of the cell), as Mono's printing draws nothing into a layout rectangle.
     Private Function Linea(g As Graphics, textos() As String, f As Font, x0 As Single, y As Single) As Single
         Dim x As Single = x0
         Dim alto As Single = f.GetHeight(g)
         For i As Integer = 0 To columnas.Length - 1
             x += saltos(i)
-            Dim sf As New StringFormat With {.Alignment = {StringAlignment.Near, StringAlignment.Far, StringAlignment.Center}(alinea(i)), .Trimming = StringTrimming.Character}
-            g.DrawString(textos(i), f, Brushes.Black, New RectangleF(x, y, anchos(i), alto), sf)
+            Dim sf As New StringFormat With {.Alignment = {StringAlignment.Near, StringAlignment.Far, StringAlignment.Center}(alinea(i))}
+            g.DrawString(textos(i), f, Brushes.Black, x + anchos(i) * {0, 1, 0.5F}(alinea(i)), y, sf)
         Next
         Return y + alto
     End Function

@@ -141,7 +141,7 @@ Partial Public Class Pagos
                         .AddWithValue("@p", pedido) : .AddWithValue("@f", fecha) : .AddWithValue("@q", f.Cells("cantidad").Value) : .AddWithValue("@c", f.Cells("codigo").Value)
                         .AddWithValue("@d", f.Cells("descripcion").Value) : .AddWithValue("@pr", f.Cells("precio").Value) : .AddWithValue("@t", f.Cells("taxid").Value)
                         .AddWithValue("@tv", f.Cells("tasa").Value) : .AddWithValue("@m", f.Cells("medida").Value) : .AddWithValue("@dep", f.Cells("depa").Value)
-                        .AddWithValue("@sub", f.Cells("subdep").Value) : .AddWithValue("@co", f.Cells("costo").Value) : .AddWithValue("@dc", CDbl(lblprd.Text))
+                        .AddWithValue("@sub", f.Cells("subdep").Value) : .AddWithValue("@co", f.Cells("costo").Value) : .AddWithValue("@dc", 0)
                         .AddWithValue("@cce", f.Cells("tipo").Value)
                     End With
                     cmd.ExecuteNonQuery()

@@ -13,7 +13,7 @@ Public Class RventasTests
     Private Shared ReadOnly D2 As New Date(2001, 1, 21)
 
     Private Shared Sub Sql(texto As String)
-        Using cn As New MySqlConnection("server=127.0.0.1;database=restaurant_test;user id=restaurant;password=restaurant"), cmd As New MySqlCommand(texto, cn)
+        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)), cmd As New MySqlCommand(texto, cn)
             cn.Open() : cmd.ExecuteNonQuery()
         End Using
     End Sub
@@ -110,5 +110,49 @@ Public Class RventasTests
         Dim mesa = Restaurant.My.MyProject.Forms.Lreports.Dbh.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = "Mesa")
         Assert.Equal(My_Formati(92.8, 2, 1), mesa.Cells(7).Value)     ' 116 - 23.20
         Assert.Equal(2, Restaurant.My.MyProject.Forms.Lreports.Dbh.RowCount)                         ' Mesa, Barra (PAG/COB are not sales)
+    End Sub
+
+    ' Fails if the customer picked in "Buscar Mediante Listado" does not reach the criterion that Consultar reads.
+    <Fact>
+    Public Sub CustomerPickedFromTheListFillsTheCriterion()
+        Dim f = Preparar()
+        Sql("DELETE FROM clientes WHERE crif='V-9001'; INSERT INTO clientes (crif,cnombre) VALUES ('V-9001','ANA LISTA'); UPDATE ventas SET fclienterif='V-9001' WHERE fpedid=9001")
+        f.Show() : f.lblCriterio.Text = "Cliente"
+        f.TlFiltros.PerformClick()
+        Dim lista = Restaurant.My.MyProject.Forms.ListaClientes
+        lista.TextBox1.Text = "ANA LISTA"
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista.Db1, {New DataGridViewCellEventArgs(0, 0)})
+        Assert.Equal("V-9001", f.TxtCriterio.Text)
+        Assert.Equal(1, Cargar(f, D1, D2, "POR RANGO", "Bs", "Cliente"))
+        f.Close()
+    End Sub
+
+    ' Fails if a sale's global discount is also stored in its lines: 2 x 10 at 16 % + 5 exempt, 10 % off, charged in
+    ' Pagos, must give the sale's discount and total in the items report, sub-total less discount in the product
+    ' summary and the sub-total as gross in the department report.
+    <Fact>
+    Public Sub GlobalDiscountCountsOnceInTheReports()
+        Dim f = Preparar()
+        Dim fr = Restaurant.My.MyProject.Forms
+        Iva4 = 0 : LosMediosCobros.Length = 0 : LosMediosCobros.Append("111111111111")
+        Sql("DELETE FROM ventas WHERE fdate='2001-01-22'; DELETE FROM docventas WHERE dv_dateseals='2001-01-22'; UPDATE dailydat SET dfecha1='2001-01-22' WHERE ddecovi=10;" &
+            "REPLACE INTO productos (pcode,pdescribe,pventa1,piva,pcosto,pexiste,pdepaid) VALUES ('TD1','Uno',10,1,4,5,1),('TD2','Dos',5,0,2,5,1)")
+        fr.main.LblFecaja.Text = "22/01/2001"
+        AbrirCuentaPLace(True, DevTiposPuestosINT("R"), 0, 0)
+        fr.ventas.AgregarProducto("TD1", 2) : fr.ventas.AgregarProducto("TD2", 1)
+        fr.ventas.Lblprd.Text = 10 : fr.ventas.AutosumaFac()
+        fr.Pagos.IClonInf() : fr.Pagos.Show()
+        fr.Pagos.txtrifcaja.Text = "V-7777" : fr.Pagos.txtnombrecaja.Text = "Cliente Prueba"
+        fr.Pagos.rbexacto.Checked = True : fr.Pagos.LblUltimoPago.Tag = 1 : fr.Pagos.btncash.PerformClick()
+        fr.Pagos.FacturarLegal(0)
+        Assert.Equal(1, Cargar(f, New Date(2001, 1, 22), New Date(2001, 1, 22), "EL DIA", "Bs"))
+        f.Mnuseeproductos.PerformClick()
+        Assert.Equal(My_Formati(25, 2, 1), fr.Lreports.lblp3.Text)      ' sub-total
+        Assert.Equal(My_Formati(2.5, 2, 1), fr.Lreports.lblp4.Text)     ' the sale's discount, once
+        Assert.Equal(My_Formati(25.38, 2, 1), fr.Lreports.lblp6.Text)   ' the sale's total: 18 + 2.88 + 4.50
+        f.TodoToolStripMenuItem.PerformClick()
+        Assert.Equal(My_Formati(22.5, 2, 1), fr.Lreports.lblp3.Text)
+        Assert.True(New ReportsAll().Inf_DepMarProv_diario("Itempo", 0))
+        Assert.Equal(My_Formati(25, 2, 1), fr.Lreports.lblp2.Text)
     End Sub
 End Class
