@@ -65,11 +65,12 @@ Public Class ReportsAll
         Return True
     End Function
 
-    ''' <summary>Sales of the business day (dailydat) by department: quantity, gross (after line discounts,
+    ''' <summary>Sales of the business day (dailydat) by department: quantity, gross (after line and global discounts,
     ''' before tax) and cost; returns count negative. Lines without department (services) are left out.</summary>
     Public Function Inf_DepMarProv_diario(tipo As String, orden As Integer) As Boolean
-        Dim t As DataTable = LeerTabla("select dv_iddeparta, sum(s*dv_qty) q, sum(s*dv_qty*dv_priceunit*(1-dv_dctos/100)) b, sum(s*dv_qty*dv_costo) c from " &
-            "(select *, if(dv_freenow=1,-1,1) s from docventas where dv_dateseals=(select dfecha1 from dailydat where ddecovi=10) and dv_iddeparta>0) d group by dv_iddeparta order by dv_iddeparta")
+        Dim t As DataTable = LeerTabla("select dv_iddeparta, sum(s*dv_qty) q, sum(s*dv_qty*dv_priceunit*(1-dv_dctos/100)*(1-g/100)) b, sum(s*dv_qty*dv_costo) c from " &
+            "(select d.*, if(dv_freenow=1,-1,1) s, ifnull(v.fpdesc,0) g from docventas d left join ventas v on v.fpedid=d.dv_idpedido and v.fdate=d.dv_dateseals " &
+            "and v.ftipo in ('FCT','NDB','NCD','NTE') and (v.ftipo='NCD')=(d.dv_freenow=1) where dv_dateseals=(select dfecha1 from dailydat where ddecovi=10) and dv_iddeparta>0) d group by dv_iddeparta order by dv_iddeparta")
         If t Is Nothing OrElse t.Rows.Count = 0 Then Return False
         NuevoReporte("ID", "Descripción", "Cantidades", "Total Bruto " & Mone.ToString, "Costo Salidas " & Mone.ToString)
         For Each r As DataRow In t.Rows

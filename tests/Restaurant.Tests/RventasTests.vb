@@ -129,7 +129,7 @@ Public Class RventasTests
 
     ' Fails if a sale's global discount is also stored in its lines: 2 x 10 at 16 % + 5 exempt, 10 % off, charged in
     ' Pagos, must give the sale's discount and total in the items report, sub-total less discount in the product
-    ' summary and the sub-total as gross in the department report.
+    ' summary and in the department report.
     <Fact>
     Public Sub GlobalDiscountCountsOnceInTheReports()
         Dim f = Preparar()
@@ -153,6 +153,6 @@ Public Class RventasTests
         f.TodoToolStripMenuItem.PerformClick()
         Assert.Equal(My_Formati(22.5, 2, 1), fr.Lreports.lblp3.Text)
         Assert.True(New ReportsAll().Inf_DepMarProv_diario("Itempo", 0))
-        Assert.Equal(My_Formati(25, 2, 1), fr.Lreports.lblp2.Text)
+        Assert.Equal(My_Formati(22.5, 2, 1), fr.Lreports.lblp2.Text)
     End Sub
 End Class
