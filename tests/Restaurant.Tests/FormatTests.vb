@@ -111,7 +111,7 @@ Public Class FormatTests
     <Fact>
     Public Sub CostsAndNamesComeFromTheDatabase()
         UseTestDatabase()
-        Using cn As New MySqlConnection("server=127.0.0.1;database=restaurant_test;user id=restaurant;password=restaurant"),
+        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)),
               cmd As New MySqlCommand("REPLACE INTO productos (pcode, pcosto) VALUES ('FT1', 12.75); REPLACE INTO servicios (scode, scosto) VALUES ('FTS', 3.5); REPLACE INTO departamentos (did, dnombre) VALUES (901, 'Bebidas')", cn)
             cn.Open() : cmd.ExecuteNonQuery()
         End Using

@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Public Class PermissionTests
     Private Shared Sub Sql(texto As String)
         UseTestDatabase()
-        Using cn As New MySqlConnection("server=127.0.0.1;database=restaurant_test;user id=restaurant;password=restaurant"), cmd As New MySqlCommand(texto, cn)
+        Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)), cmd As New MySqlCommand(texto, cn)
             cn.Open() : cmd.ExecuteNonQuery()
         End Using
     End Sub
