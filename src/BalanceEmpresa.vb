@@ -22,11 +22,33 @@ Public Class BalanceEmpresa
         Controls.AddRange({db1, lbla, lblb})
     End Sub
 
-    ''' <summary>The balance itself is the larger program's report: here it leaves the grid and totals empty,
-    ''' so Espreports' administrative section has no rows.</summary>
+    Private Sub BalanceEmpresa_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        preparartodo()
+    End Sub
+
+    ''' <summary>The business day's (dailydat) figures: sales collected and credit sales still owed (credit
+    ''' notes subtract, voided documents are left out), the day's supplier documents paid and still owed, and
+    ''' expenses, as money out. A is in Mone (supplier documents in another currency at their own rate), B in
+    ''' Monex1 at the day's rate (Vmonexa1); lbla and lblb hold the balance. Rows that come to 0 are left out.</summary>
     Friend Sub preparartodo()
         db1.Rows.Clear()
-        lbla.Text = ""
-        lblb.Text = ""
+        Dim documentos As String = " from ventas where fdate=@p0 and ftipo in ('FCT','NDB','NCD','NTE') and fclienten<>'ANULADO'"
+        Dim enMone As String = "if(lmonedeuda=0,1,ltasacambio)*"
+        Dim t As DataTable = ReportsAll.LeerTabla("select 'Ventas cobradas' c, sum(if(ftipo='NCD',-1,1)*ftotal-fpco) a" & documentos &
+            " union all select 'Ventas a crédito por cobrar', sum(fpco)" & documentos &
+            " union all select 'Documentos de proveedores pagados', -sum(" & enMone & "ltotalpagado) from deudasupplierlist where lfecha=@p0 and lidtipodeuda=1" &
+            " union all select 'Documentos de proveedores por pagar', -sum(" & enMone & "(ltotaldeuda-ltotalpagado)) from deudasupplierlist where lfecha=@p0 and lidtipodeuda=1" &
+            " union all select 'Gastos', -sum(" & enMone & "ltotaldeuda) from deudasupplierlist where lfecha=@p0 and lidtipodeuda=2", Consultar("SELECT dfecha1 FROM dailydat WHERE ddecovi=10"))
+        Dim a, b As Double
+        If t IsNot Nothing Then
+            For Each r As DataRow In t.Rows
+                If IsDBNull(r("a")) OrElse r("a") = 0 Then Continue For
+                Dim enB As Double = If(Vmonexa1 > 0, r("a") / Vmonexa1, 0)
+                db1.Rows.Add(r("c"), My_Formati(r("a"), decTot, 1), My_Formati(enB, decTot, 1))
+                a += r("a") : b += enB
+            Next
+        End If
+        lbla.Text = My_Formati(a, decTot, 1)
+        lblb.Text = My_Formati(b, decTot, 1)
     End Sub
 End Class

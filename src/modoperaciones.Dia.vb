@@ -87,11 +87,11 @@ Partial Public Module modoperaciones
         Return VentasAgrupadas(clave, "servicios", 0, "dv_code", " AND dv_code IN (SELECT scode FROM servicios)")
     End Function
 
-    ''' <summary>Documents of the day by place (mesa, barra…): the life of each place.</summary>
+    ''' <summary>Documents of the day by place (mesa, barra…): the life of each place; credit notes subtract and voided documents are left out, as in the by-place report.</summary>
     Public Function ReporteCicloVidaPuestos(clave As String) As Boolean
         Dim desde, hasta As Date
         PeriodoDeClave(clave, desde, hasta)
-        Return GuardarInforme(clave, "ciclopuestos", 0, "SELECT ftransporte AS puesto, COUNT(*) AS documentos, MIN(fhora) AS desde, MAX(fhora) AS hasta, SUM(ftotal) AS total FROM ventas WHERE fdate BETWEEN @p0 AND @p1 GROUP BY ftransporte", desde, hasta)
+        Return GuardarInforme(clave, "ciclopuestos", 0, "SELECT ftransporte AS puesto, COUNT(*) AS documentos, MIN(fhora) AS desde, MAX(fhora) AS hasta, SUM(IF(ftipo='NCD',-1,1)*ftotal) AS total FROM ventas WHERE fdate BETWEEN @p0 AND @p1 AND ftipo IN ('FCT','NDB','NCD','NTE') AND fclienten<>'ANULADO' GROUP BY ftransporte", desde, hasta)
     End Function
 
     ''' <summary>The month's inventory: start, entries, outflows, adjustments and stock of each product.</summary>
@@ -206,12 +206,9 @@ Partial Public Module modoperaciones
         If alterados.Count > 0 Then MsgBox("¡Intrusión reconocida! Documentos alterados fuera del programa:" & vbCrLf & String.Join(", ", alterados), MsgBoxStyle.Critical, "Documentos alterados")
     End Sub
 
-    ''' <summary>
-    ''' True when a place (table, bar…) has had its account open for more than 48 hours. The accounts
-    ''' of this program live in the sales screen until they are charged, so none stays open.
-    ''' </summary>
+    ''' <summary>True when a place (table, bar…) in npide has had its account open (occupied or leaving) for more than 48 hours.</summary>
     Public Function PeriodoDeVidaPuestosToLock() As Boolean
-        Return False
+        Return CLng(Consultar("SELECT COUNT(*) FROM npide WHERE ncuenta IN (1,2) AND nabierta < @p0", Now.AddHours(-48))) > 0
     End Function
 
     ''' <summary>Shows the help page RutaLocal\Help\{tema}.htm in the internal browser.</summary>

@@ -538,6 +538,8 @@ CREATE TABLE IF NOT EXISTS npide (
   ncuenta INT NOT NULL DEFAULT 0,
   PRIMARY KEY (ntipoi, nmesa)
 );
+-- When the place's account was opened (PeriodoDeVidaPuestosToLock: open more than 48 hours).
+ALTER TABLE npide ADD COLUMN IF NOT EXISTS nabierta DATETIME NULL;
 -- Day statistics (ModMain.Get_GlobalEstadisticoGlobalProcesosyAcciones), one row per day, columns in report-field order 0-27: places opened and closed per type 0-3, closed amount, returns per type and amount, kitchen orders sent/voided, bill previews printed/on screen, invoices, credit and debit notes (count, amount); ehash = SHA-256 hex of CStr(fields 8+9+10+12+14+16+18+20+22), set when the day closes.
 CREATE TABLE IF NOT EXISTS estadisticas (
   efecha DATE NOT NULL PRIMARY KEY,
