@@ -98,6 +98,7 @@ Public Class PagoProveedores
             dbdocs.Columns(i).ReadOnly = True
         Next
         btnPagar.Visible = True
+        cmbForma.Enabled = True : txtReferencia.Enabled = True : dtFecha.Enabled = True
         SumarAPagar()
     End Sub
 

@@ -8,7 +8,7 @@ Partial Public Class main
     Private Sub mnusavedcopy_Click(sender As Object, e As EventArgs) Handles mnusavedcopy.Click
         ' RutaMysqlS is joined directly to the file name, so it must already end with a path
         ' separator.
-        If My.Computer.FileSystem.FileExists(RutaMysqlS.ToString & "mysqldump.exe") = False Then
+        If My.Computer.FileSystem.FileExists(RutaMysqlS.ToString & If(IO.Path.DirectorySeparatorChar = "\"c, "mysqldump.exe", "mysqldump")) = False Then
             MsgBox("¡No existe Acceso a la Carpeta de MySQL Server para realizar copias de seguridad!", MsgBoxStyle.Critical, "Verifique la ruta de MySQL Server en este equipo")
             MsgBox("¡Ingrese a: Datos del servidor y asegurese de que la ruta de MySQL Server esté Correcta!", MsgBoxStyle.Critical, "Problemas con la Ruta INEXISTENTE del Servidor")
         Else

@@ -69,6 +69,7 @@ Partial Public Class main
         If HRespA = False Then
             Exit Sub
         End If
+        PagoProveedores = Nothing
         PagoProveedores.MdiParent = Me
         PagoProveedores.Show()
     End Sub

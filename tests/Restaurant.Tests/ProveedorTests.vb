@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 Public Class ProveedorTests
     Private Shared Function Sql(texto As String) As Object
         UseTestDatabase()
-        Using cn As New MySqlConnection("server=127.0.0.1;database=restaurant_test;user id=restaurant;password=restaurant"), cmd As New MySqlCommand(texto, cn)
+        Using cn As New MySqlConnection("server=127.0.0.1;database=" & DBGlobal & ";user id=restaurant;password=restaurant"), cmd As New MySqlCommand(texto, cn)
             cn.Open() : Return cmd.ExecuteScalar()
         End Using
     End Function
@@ -76,6 +76,60 @@ Public Class ProveedorTests
         Assert.Equal(250D, CDec(Sql("SELECT ltotalpagado FROM deudasupplierlist WHERE lyo=" & lyo)))
         Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM pagosproveedores WHERE pplyo=" & lyo)))
         Assert.Equal(200D, CDec(Sql("SELECT ppmonto FROM pagosproveedores WHERE pplyo=" & lyo & " ORDER BY ppid DESC LIMIT 1")))
+    End Sub
+
+    <Fact>
+    Public Sub PayingAfterPastPaymentsLetsTheMethodReferenceAndDateBeChosen()
+        Dim id As Integer = NuevoProveedor("J-55555555-5", "PROV VISTAS")
+        Sql("INSERT INTO deudasupplierlist (lidcliente, ldocnumber, lfecha, lfechavence, ltotaldeuda, lmonedeuda, lidreferencia, lidtipodeuda) VALUES (" & id & ", 'F-5', CURDATE(), CURDATE(), 1000.5, 0, 9005, 1)")
+        Dim p As New PagoProveedores
+        p.PrepararEntorno(2, id, 0, 0, 0, Today.ToShortDateString)        ' Pagos Anteriores
+        p.PrepararEntorno(3, id, 0, 0, 0, "1~9005|")                      ' then Pagar o Abonar on the same screen
+        Assert.True(p.cmbForma.Enabled And p.txtReferencia.Enabled And p.dtFecha.Enabled)
+        p.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub MainMenuPaymentCanSearchAndPayAfterTheSupplierScreenUsedIt()
+        Dim id As Integer = NuevoProveedor("J-66666666-6", "PROV MENU")
+        Sql("INSERT INTO deudasupplierlist (lidcliente, ldocnumber, lfecha, lfechavence, ltotaldeuda, lmonedeuda, lidreferencia, lidtipodeuda) VALUES (" & id & ", 'F-6', CURDATE(), CURDATE(), 80, 0, 9006, 1)")
+        Restaurant.My.MyProject.Forms.PagoProveedores.PrepararEntorno(2, id, 0, 0, 0, Today.ToShortDateString)   ' as proveedor left it
+        Dim m As New main
+        ConRespuestas(Sub() m.Show())
+        ConRespuestas(Sub() m.PagoAProveedoresToolStripMenuItem.PerformClick())
+        Dim p = Restaurant.My.MyProject.Forms.PagoProveedores
+        Assert.True(p.btnBuscarProv.Visible)
+        p.lblIdProvee.Text = id                                              ' what proveedor's picker writes
+        Assert.True(p.btnPagar.Visible)
+        Assert.Equal(1, p.dbdocs.Rows.Count)
+        p.Close() : m.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub BackupItemWritesADumpThatRestoresTheDatabase()
+        Sql("DELETE FROM departamentos WHERE did=9311; INSERT INTO departamentos (did, dnombre, dtipo) VALUES (9311, 'Respaldo T', 0)")
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "backup_t")
+        If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        RutaMysqlS.Clear().Append("/usr/bin/")                              ' Carpeta de MySQL
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()   ' the permission prompt gets admin/admin; the backup dialog makes a copy into dir
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If TypeOf f Is backup Then
+                                       t.Stop() : CType(f, backup).Tx2.Text = dir
+                                       ConRespuestas(Sub() CType(f, backup).BtnIniciar.PerformClick()) : f.Close()
+                                   ElseIf f.Modal Then
+                                       For Each c In f.Controls.OfType(Of TextBox) : c.Text = "admin" : Next
+                                       f.DialogResult = DialogResult.OK
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Dim m As New main
+        m.mnusavedcopy.PerformClick() : t.Stop() : m.Dispose()
+        Dim copia As String = IO.Directory.GetFiles(dir, "*.sql").Single()
+        Sql("DELETE FROM departamentos WHERE did=9311")
+        Assert.True(RestaurarBackup(copia, DBGlobal))                      ' what "Restaurar una copia" runs
+        Assert.Equal("Respaldo T", Sql("SELECT dnombre FROM departamentos WHERE did=9311"))
     End Sub
 
     <Fact>
