@@ -18,7 +18,7 @@ Public Class ScalesTests
     End Sub
 
     Private Shared Sub Sql(texto As String)
-        Using cn As New MySqlConnection("server=127.0.0.1;database=restaurant_test;user id=restaurant;password=restaurant"), cmd As New MySqlCommand(texto, cn)
+        Using cn As New MySqlConnection("server=127.0.0.1;database=" & DBGlobal & ";user id=restaurant;password=restaurant"), cmd As New MySqlCommand(texto, cn)
             cn.Open() : cmd.ExecuteNonQuery()
         End Using
     End Sub
@@ -115,6 +115,27 @@ Public Class ScalesTests
         b.Show() : b.PorDepartamentoToolStripMenuItem.PerformClick() : t.Stop()
         Assert.Equal({"7001", "7002"}, b.Db1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
         b.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ListSavedOnProfile1ComesBackOnReopenProfileSwitchAndLastList()
+        Sql("DELETE FROM productos WHERE pcode IN ('9110','9111'); INSERT INTO productos (pcode, pdescribe, pdepartamento, pdepaid, pmedida, pventa1) VALUES ('9110','Lomo T','Perfil T',9301,'KG',10),('9111','Pernil T','Perfil T',9301,'KG',20)")
+        Dim b As New BalStreCon
+        b.Show()
+        b.BuscarProductoAqui("9110") : b.BuscarProductoAqui("9111")
+        b.Close()                                                          ' the list is kept under profile 1
+        Assert.True(File.Exists(Balanzas_all.RutaPlu() & "ibalNous1341.dat"))
+        b = New BalStreCon
+        ConRespuestas(Sub() b.Show())                                      ' "¿Desea actualizar los precios del listado?"
+        Assert.Equal(2, b.Db1.Rows.Count)
+        ConRespuestas(Sub() b.PerfilDeDatos2ToolStripMenuItem.PerformClick())
+        Assert.Equal(0, b.Db1.Rows.Count)
+        ConRespuestas(Sub() b.PerfilDeDatos1ToolStripMenuItem.PerformClick())
+        Assert.Equal(2, b.Db1.Rows.Count)
+        b.Db1.Rows.Clear()
+        b.UltimaPlantillaDeProductosEnviadosABalanzasToolStripMenuItem.PerformClick()
+        Assert.Equal({"9110", "9111"}, b.Db1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+        b.Db1.Rows.Clear() : b.Close()
     End Sub
 
     <Fact>
