@@ -91,12 +91,12 @@ Partial Class Pagos
         LblPropinaB = Monto("LblPropinaB", 240, 206) : LblPropinaB.Visible = False
         Label6 = Etq("Label6", "", 8, 232, 40)
         Label16 = Etq("Label16", "Total a Pagar", 50, 232)
-        lblfinal = Monto("lblfinal", 150, 228, 150) : lblfinal.Font = New Font(Me.Font.FontFamily, 14, FontStyle.Bold)
+        lblfinal = Monto("lblfinal", 150, 228, 150) : lblfinal.Font = New Font(Me.Font.FontFamily, 14, FontStyle.Bold) : lblfinal.Height = 30
         Label1 = Etq("Label1", "", 305, 234, 200)
         Label40 = Etq("Label40", "Total Pagado", 8, 262, 140) : lblpagado = Monto("lblpagado", 150, 262, 150)
         Label43 = Etq("Label43", "", 305, 262, 200)
         lbldetcambio = Etq("lbldetcambio", "Cambio", 8, 288, 140) : lblcambio = Monto("lblcambio", 150, 286, 150)
-        lblcambio.Font = New Font(Me.Font.FontFamily, 12, FontStyle.Bold)
+        lblcambio.Font = New Font(Me.Font.FontFamily, 12, FontStyle.Bold) : lblcambio.Height = 26
         Label50 = Etq("Label50", "", 305, 290, 200)
         Label24 = Etq("Label24", "Medio de Pago", 250, 8, 100) : Label24.ForeColor = Color.White
         lblpgo = Etq("lblpgo", "", 350, 8, 160) : lblpgo.ForeColor = Color.White

@@ -117,7 +117,7 @@ Partial Public Class Pagos
                     "@b1,@b2,@b3,@ex,@i1,@i2,@i3,@otro,@costo,@pco,@cobros,@ret,@recargo,@propina,@vende,@lugar,@r1,@r2,@pdesc,@desc,@espec,@control,@check)"
                 With cmd.Parameters
                     .AddWithValue("@fecha", fecha) : .AddWithValue("@hora", hora) : .AddWithValue("@tipo", tipo) : .AddWithValue("@pedido", pedido)
-                    .AddWithValue("@numero", numero) : .AddWithValue("@nombre", Trim(txtnombrecaja.Text).ToUpper) : .AddWithValue("@rif", Trim(txtrifcaja.Text))
+                    .AddWithValue("@numero", numero) : .AddWithValue("@nombre", Trim(txtnombrecaja.Text).ToUpper) : .AddWithValue("@rif", If(Split(ObtenerDatosdeClientes(txtrifcaja.Text, 1), "|").ElementAtOrDefault(2), Replace(Replace(Trim(txtrifcaja.Text), ".", ""), "-", "")))
                     .AddWithValue("@dir", txtdircaja.Text) : .AddWithValue("@cond", If(credito, "CREDITO", "CONTADO")) : .AddWithValue("@vence", vence)
                     .AddWithValue("@total", total) : .AddWithValue("@equipo", YoSoy) : .AddWithValue("@user", OperadorDiariodeTurno)
                     .AddWithValue("@b1", b(1)) : .AddWithValue("@b2", b(2)) : .AddWithValue("@b3", b(3)) : .AddWithValue("@ex", b(0))
@@ -178,6 +178,9 @@ Partial Public Class Pagos
                         If t <= 0 Then Exit Sub
                         Dim a1 As Double = My_Formati(m1 * r1, decTot), a2 As Double = My_Formati(m2 * r2, decTot)
                         Dim local As Double = My_Formati(t - a1 - a2, decTot)
+                        ' An exact payment covers the amount due even where its parts at the rate round above it: the last part is recorded at what remains.
+                        If local < 0 And m2 > 0 Then a2 = My_Formati(a2 + local, decTot) : local = 0
+                        If local < 0 Then a1 = My_Formati(a1 + local, decTot)
                         Dim ref As String = CStr(total.Tag) & ""
                         If local > 0 Then l.Add({Bralania.DevMedioPagoSTR(i), 0, local, local, 1, ref, detalle, cat, 0})
                         If m1 > 0 Then l.Add({Bralania.DevMedioPagoSTR(i), 1, a1, m1, r1, ref, detalle, cat, 0})

@@ -39,7 +39,7 @@ Public Class MedioDePago
     ''' </summary>
     Protected Sub Preparar(titulo As String, etiquetaTotal As Label, partes() As Label, etiquetaDetalle As Label, monedas() As Boolean,
                            esExacto As Boolean, debido As Double, pagado As Double, Optional refTitulo As String = "Referencia")
-        Text = titulo : Total = etiquetaTotal : Partes = partes : Detalle = etiquetaDetalle : Exacto = esExacto : TotalDebido = debido
+        Text = titulo : Total = etiquetaTotal : Me.Partes = partes : Detalle = etiquetaDetalle : Exacto = esExacto : TotalDebido = debido
         Campos.Controls.Clear()
         Dim actual(2) As Double
         For k As Integer = 1 To 2
