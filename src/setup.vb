@@ -184,6 +184,12 @@ Partial Public Class setup
         puertosT.ShowDialog()
     End Sub
 
+    ' Soporte Partner: muestra las funciones de uso en la pestaña Soporte.
+    Private Sub TlSoporte_Click(sender As Object, e As EventArgs) Handles TlSoporte.Click
+        Gpp2.Visible = True
+        TabMain.SelectedTab = TabPage26
+    End Sub
+
     Private Sub BtnImplementaFct_Click(sender As Object, e As EventArgs) Handles BtnImplementaFct.Click
         Fact_digi_config.ShowDialog()
     End Sub
