@@ -8,15 +8,20 @@ Partial Public Class Fact_digi_config
 
     Private Sub Fact_digi_config_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CmbProveedor.Items.Clear()
+        CmbProveedor.Items.Add("Ninguno")
         CmbProveedor.Items.AddRange(ProveedoresDigitales)
-        Dim actual As String = ProveedorDigitalConfigurado()
-        CmbProveedor.SelectedIndex = If(actual = "", 0, Array.IndexOf(ProveedoresDigitales, actual))
+        CmbProveedor.SelectedIndex = Array.IndexOf(ProveedoresDigitales, ProveedorDigitalConfigurado()) + 1
     End Sub
 
     Private Sub CmbProveedor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbProveedor.SelectedIndexChanged
         Proveedor = NuevoProveedorDigital(CmbProveedor.Text)
+        ' "Ninguno" has no fields and no service to try.
+        For Each b As Button In {BtnLinkDefault, BtnProbar, BtnCorrelativos}
+            b.Enabled = Proveedor IsNot Nothing
+        Next
+        If Proveedor Is Nothing Then Exit Sub
         Proveedor.ListarConfOptions()
-        Dim c() As String = Split(Proveedor.OpenConfDfacture() & StrDup(20, "|"), "||")
+        Dim c() As String = Split(Proveedor.OpenConfDfacture() & StrDup(40, "|"), "||")
         TxtDet1.Text = c(0) : TxtDet2.Text = c(1) : TxtDet3.Text = c(2)
         CmbM1.Text = c(3) : CmbM2.Text = c(4) : CmbM3.Text = c(5) : CmbM4.Text = c(6)
         TxtDet3Ext.Text = c(7) : TxtDet4Ext.Text = c(19)
@@ -27,7 +32,7 @@ Partial Public Class Fact_digi_config
     End Sub
 
     Private Sub BtnGuardar_Click(sender As Object, e As EventArgs) Handles BtnGuardar.Click
-        If Not TxtDet4Ext.Text.EndsWith("/") Then
+        If Proveedor IsNot Nothing AndAlso Not TxtDet4Ext.Text.EndsWith("/") Then
             MsgBox("¡La URL del Servicio debe terminar en ""/""!", MsgBoxStyle.Exclamation, "Facturación Digital")
             Exit Sub
         End If
@@ -37,12 +42,15 @@ Partial Public Class Fact_digi_config
         c(7) = TxtDet3Ext.Text : c(CampoProveedor) = CmbProveedor.Text : c(19) = TxtDet4Ext.Text
         Dim carpeta As String = RutaMain.ToString & Empfolder & "Servicios"
         IO.Directory.CreateDirectory(carpeta)
-        ' Only one provider is configured: the other settings file goes, and so does the cached token (shared by all three).
+        ' Only one provider (or none) is configured: the other settings files go, and so does the cached token (shared by all three).
         For Each otro As String In {"confUNidiL_Key.dll", "confSerdinpre_Key.dll"}
             IO.File.Delete(carpeta & "\" & otro)
         Next
         IO.File.Delete(RutaLocal.ToString & Empfolder & "Servicios\LocltokUnidigit.dll")
-        If Proveedor.Save_ConfDfacture(Join(c, "||")) Then
+        If Proveedor Is Nothing OrElse Proveedor.Save_ConfDfacture(Join(c, "||")) Then
+            ' Digital invoicing is on while a provider is configured (configuracion, read by CargarSetupValues).
+            UsingDigInvoice = Proveedor IsNot Nothing
+            LeerTabla("update configuracion set usingdiginvoice=@p0 where idconf=1", UsingDigInvoice)
             MsgBox("Configuración guardada", MsgBoxStyle.Information, "Facturación Digital")
         Else
             MsgBox("¡No se pudo guardar la configuración!", MsgBoxStyle.Exclamation, "Facturación Digital")
