@@ -387,7 +387,7 @@ Public Class FctDig_CGImprenta
             ' HttpWebRequest.GetResponse throws a WebException for 4xx and 5xx replies, so those
             ' reach the Catch. The non-200 branch below only sees other success or redirect codes,
             ' for example "204|".
-            Dim response As system.Net.WebResponse = request.GetResponse()
+            Using response As system.Net.WebResponse = request.GetResponse()
             Dim Rtn As String = ""
             Dim statusCode As Integer = (TryCast(response, system.Net.HttpWebResponse)).StatusCode
             Dim reader As New StreamReader(response.GetResponseStream())
@@ -400,6 +400,7 @@ Public Class FctDig_CGImprenta
                 Rtn = statusCode & "|" & resull
             End If
             Return Rtn
+            End Using
 
         Catch ex As Exception
             ' A rejected token (HTTP 401, whatever the runtime's language) logs in again once. The

@@ -439,7 +439,7 @@ Public Class FctDig_Serdimpre
             requestStream.Write(postByte, 0, postByte.Length)
             requestStream.Close()
 
-            Dim rta As WebResponse = WebR.GetResponse()
+            Using rta As WebResponse = WebR.GetResponse()
             Dim srtRetorno As String = ""
             Dim status = CType(rta, System.Net.HttpWebResponse).StatusCode
             Dim ans As New StreamReader(rta.GetResponseStream)
@@ -453,6 +453,7 @@ Public Class FctDig_Serdimpre
             End If
 
             Return srtRetorno
+            End Using
         Catch ex As Exception
             ' A rejected token (HTTP 401, whatever the runtime's language) logs in again once. The
             ' expiry is cleared so ObtenerTokenValid really asks for a new token. Never for the login

@@ -387,7 +387,7 @@ Public Class FctDig_Unidigital
                 newStream.Write(bytestream, 0, bytestream.Length)
             End Using
 
-            Dim response As WebResponse = Request.GetResponse() 'get the response
+            Using response As WebResponse = Request.GetResponse() 'get the response
             Dim Respuesta As String = ""
             Dim respcodigo = CType(response, HttpWebResponse).StatusCode 'ontener el codigo de estado
 
@@ -399,6 +399,7 @@ Public Class FctDig_Unidigital
                 Respuesta = respcodigo & "|" & contenidobody
             End If
             Return Respuesta
+            End Using
         Catch ex As Exception
             ' A rejected token (HTTP 401, whatever the runtime's language) logs in again once. The
             ' expiry is cleared so ObtenerTokenValid really asks for a new token. Never for the login
