@@ -1,21 +1,34 @@
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Digital invoicing through the provider's own code (FctDig_Unidigital) against the web-service stand-in
-''' (stubs/einvoice, started on 127.0.0.1:8091). Not in the real build yet: the FctDig area is still excluded.
+''' Digital invoicing through the provider's own code against the web-service stand-in (stubs/einvoice, started on
+''' 127.0.0.1:8091), with the settings saved in Implementar Facturación (Fact_digi_config).
 ''' </summary>
 Public Class FctDigTests
+    Implements IDisposable
     Private Const Servicio As String = "http://127.0.0.1:8091/digitalinvoice-core/"
     Private Const Parado As String = "http://127.0.0.1:8099/digitalinvoice-core/"
 
-    ' Fresh settings folder naming the provider and its URL; a stored invoice whose number was already taken.
-    Private Function Preparar(url As String, proveedor As String, Optional ftipo As String = "FCT") As String
+    ' The other tests' documents are not sent.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UsingDigInvoice = False
+    End Sub
+
+    ' Provider saved as a user does, in the program's folder (where splash puts RutaLocal and RutaMain).
+    Private Sub Guardar(proveedor As String, Optional url As String = Servicio)
         TestDb.UseTestDatabase()
-        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "fctdig" & Guid.NewGuid.ToString("N")) & IO.Path.DirectorySeparatorChar
-        IO.Directory.CreateDirectory(dir & "Servicios")
-        RutaMain.Length = 0 : RutaMain.Append(dir) : RutaLocal.Length = 0 : RutaLocal.Append(dir) : Empfolder = ""
-        Dim c(19) As String
-        c(0) = "prueba" : c(1) = "clave" : c(2) = "1" : c(CampoProveedor) = proveedor : c(19) = url
-        Assert.True(NuevoProveedorDigital(proveedor).Save_ConfDfacture(Join(c, "||")))
+        RutaLocal.Length = 0 : RutaLocal.Append(Global.Restaurant.My.MyProject.Application.Info.DirectoryPath & "\")
+        RutaMain.Length = 0 : RutaMain.Append(RutaLocal.ToString) : Empfolder = ""
+        Dim f As Fact_digi_config = Global.Restaurant.My.MyProject.Forms.Fact_digi_config
+        f.Show()
+        f.CmbProveedor.SelectedItem = proveedor
+        f.TxtDet1.Text = "prueba" : f.TxtDet2.Text = "clave" : f.TxtDet3.Text = "1" : f.TxtDet4Ext.Text = url
+        ConRespuestas(Sub() f.BtnGuardar.PerformClick())
+        f.Close()
+    End Sub
+
+    ' A stored invoice whose number was already taken.
+    Private Function Preparar(url As String, proveedor As String, Optional ftipo As String = "FCT") As String
+        Guardar(proveedor, url)
         Dim numero As String = CStr(New Random().Next(100000, 999999))
         Sql("update correlativos set cnumero=@n where letra='" & If(ftipo = "NTE", "d", "a") & "'", numero)
         Sql("insert into ventas (fdate,ftipo,fpedid,fnumero,fclienten,fclienterif,ftotal,fbase1,fiva1) values (curdate(),'" & ftipo & "',@n,@n,'Cliente Prueba','V12345678',116,100,16)", numero)
@@ -31,7 +44,7 @@ Public Class FctDigTests
     End Function
 
     Private Function Sql(q As String, Optional n As String = "") As Object
-        Using cn As New MySqlConnection("server=127.0.0.1;database=restaurant_test;user=restaurant;password=restaurant"), cmd As New MySqlCommand(q, cn)
+        Using cn As New MySqlConnection("server=127.0.0.1;database=" & DBGlobal & ";user=restaurant;password=restaurant"), cmd As New MySqlCommand(q, cn)
             cmd.Parameters.AddWithValue("@n", n)
             cn.Open()
             Return cmd.ExecuteScalar()
@@ -65,9 +78,14 @@ Public Class FctDigTests
 
     <Fact>
     Public Sub ElProveedorConfiguradoEsElQueNombraSuArchivo()
-        Preparar(Servicio, "CGImprenta")
+        Guardar("CGImprenta")
         Assert.Equal("CGImprenta", ProveedorDigitalConfigurado())
-        Preparar(Servicio, "Serdimpre")
+        Guardar("Serdimpre")
         Assert.Equal("Serdimpre", ProveedorDigitalConfigurado())
+        Assert.True(UsingDigInvoice)
+        Assert.True(CBool(Sql("select usingdiginvoice from configuracion where idconf=1")))
+        Guardar("Ninguno")
+        Assert.Equal("", ProveedorDigitalConfigurado())
+        Assert.False(CBool(Sql("select usingdiginvoice from configuracion where idconf=1")))
     End Sub
 End Class
