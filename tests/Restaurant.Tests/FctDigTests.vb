@@ -11,6 +11,7 @@ Public Class FctDigTests
     ' The other tests' documents are not sent.
     Public Sub Dispose() Implements IDisposable.Dispose
         UsingDigInvoice = False
+        Sql("update configuracion set usingdiginvoice=0 where idconf=1")
     End Sub
 
     ' Provider saved as a user does, in the program's folder (where splash puts RutaLocal and RutaMain).
