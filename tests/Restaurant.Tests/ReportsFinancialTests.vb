@@ -1,5 +1,3 @@
-Imports System.IO
-Imports System.Text
 ''' <summary>
 ''' Financial and administrative reports (issue 17): Rfinanciero's payments and totals by method, BalanceEmpresa's
 ''' day figures, both in the day's mail (SMTP stand-in on 127.0.0.1:2525 writing /tmp/smtp-mails), the places'
@@ -65,13 +63,8 @@ Public Class ReportsFinancialTests
         MailServidor.Length = 0 : MailServidor.Append("127.0.0.1") : MailPuerto = 2525 : MailSSL = False
         MailDe.Length = 0 : MailDe.Append("programa@restaurant.test") : MailPara.Length = 0 : MailPara.Append("gerente@restaurant.test")
         ParamEmailSends.Length = 0 : ParamEmailSends.Append("1100000000")
-        Directory.CreateDirectory("/tmp/smtp-mails")
-        Dim antes As New HashSet(Of String)(Directory.GetFiles("/tmp/smtp-mails"))
-        Call New Espreports().PrepararelCorreoaEnviar(True)
-        ' The stand-in is shared: the mail is the new one with this day's heading (bodies are base64, UTF-8).
-        Dim correo As String = Directory.GetFiles("/tmp/smtp-mails").Where(Function(x) Not antes.Contains(x)).
-            Select(Function(x) Encoding.UTF8.GetString(Convert.FromBase64String(File.ReadAllText(x).Split({vbCrLf & vbCrLf}, 2, StringSplitOptions.None)(1).Replace(vbCrLf, "")))).
-            Single(Function(c) c.Contains("Reportes Requeridos del " & Dia))
+        Dim correo As String = ReportsTests.CorreoRecibido(Sub() Call New Espreports().PrepararelCorreoaEnviar(True))
+        Assert.Contains("Reportes Requeridos del " & Dia, correo)
         Assert.Contains("Reporte financiero Todos los movimientos", correo)
         Assert.Contains("REF-77", correo)
         Assert.Contains("Tarjeta de Débito USD", correo)

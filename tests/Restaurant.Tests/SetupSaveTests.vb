@@ -96,15 +96,13 @@ Public Class SetupSaveTests
     <Fact>
     Public Sub InternetComprobarEnviaDesdeLaCuentaYAlmacenarLaGuarda()
         UseTestDatabase() : CONF_LOCAL_Open()
-        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles("/tmp/smtp-mails"))
         Dim f As New setup
         Try
             f.Show()
             f.tlmodif.PerformClick()
             f.txtstmp.Text = "127.0.0.1" : f.txtmailport.Text = "2525" : f.chkssl.Checked = False
             f.txthostuser.Text = "caja@restaurant.test" : f.txtrecip.Text = "gerente@restaurant.test"
-            ConRespuestas(Sub() Pulsar(f.LinkLabel1))
-            Assert.Contains(IO.Directory.GetFiles("/tmp/smtp-mails").Where(Function(m) Not antes.Contains(m)), Function(m) IO.File.ReadAllText(m).Contains("From: caja@restaurant.test"))
+            Assert.Contains("From: caja@restaurant.test", ReportsTests.CorreoRecibido(Sub() ConRespuestas(Sub() Pulsar(f.LinkLabel1))))
             ConRespuestas(Sub() Pulsar(f.LinkLabel2))
             Assert.Equal("caja@restaurant.test", MailDe.ToString)
             Assert.Equal(2525, MailPuerto)
