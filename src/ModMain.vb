@@ -238,7 +238,7 @@ Public Module ModMain
     End Function
 #End Region
 
-    Private Sub Poner(sb As StringBuilder, valor As Object)
+    Friend Sub Poner(sb As StringBuilder, valor As Object)
         sb.Length = 0
         sb.Append(valor.ToString)
     End Sub

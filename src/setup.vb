@@ -154,11 +154,8 @@ Partial Public Class setup
     ' "Comprobar Configuración" envía un mensaje de prueba al destinatario con los datos que muestra la pestaña
     ' (sin guardarlos) y dice si salió; después el programa vuelve a los datos guardados.
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim textos() As Text.StringBuilder = {MailServidor, MailUsuario, MailClave, MailDe, MailPara}
-        Dim valores() As String = {txtstmp.Text, txthostuser.Text, txthostpassword.Text, txtfrom.Text, txtrecip.Text}
-        For i As Integer = 0 To textos.Length - 1
-            textos(i).Length = 0 : textos(i).Append(valores(i))
-        Next
+        Poner(MailServidor, txtstmp.Text) : Poner(MailUsuario, txthostuser.Text) : Poner(MailClave, txthostpassword.Text)
+        Poner(MailDe, txtfrom.Text) : Poner(MailPara, txtrecip.Text)
         MailPuerto = Val(txtmailport.Text) : MailSSL = chkssl.Checked
         Dim enviado As Boolean = New Correo().Enviar_correo("", "Prueba de configuración de correo", "<p>Mensaje de prueba de " & NombreEmpresa.ToString & ".</p>", "", "")
         CargarSetupValues()
