@@ -49,7 +49,7 @@ Partial Public Class BalStreCon
             End If
 
         End If
-
+        Sumarproductos()
     End Sub
     Public Sub Sumarproductos()
 

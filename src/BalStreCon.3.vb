@@ -52,7 +52,7 @@ Partial Public Class BalStreCon
         Db1.Columns(4).HeaderText = "Precio " & lblmoneda.Text
         For i = 0 To Db1.Rows.Count - 1
             If Db1.Item(0, i).Value = "" Then Continue For
-            Dim infor As String = Get_datos_bycode(Db1.Item(0, i).Value)
+            Dim infor As String = Get_datos_bycode(Db1.Item(0, i).Value, i)
             If infor = "" Then
                 ' A product that is no longer found is marked with "?" in column 0 so that
                 ' Chekerrors stops sending. Column 7 is renumbered as the 1-based row position.
@@ -68,7 +68,7 @@ Partial Public Class BalStreCon
         If Dbhotkey.Rows.Count = 0 Then Exit Sub
         For i = 0 To Dbhotkey.Rows.Count - 1
             If CStr(Dbhotkey.Item(0, i).Value) = "" Then Continue For
-            Dim infor As String = Get_datos_bycode(Dbhotkey.Item(0, i).Value)
+            Dim infor As String = Get_datos_bycode(Dbhotkey.Item(0, i).Value, i)
             If infor = "" Then
                 Dbhotkey.Item(0, i).Value = "?" : Dbhotkey.Item(1, i).Value = "¡Producto eliminado!" : Continue For
             End If

@@ -506,6 +506,9 @@ Partial Public Class BalStreCon
     End Sub
 
 
+    ' Name and department of a listed product past the unlicensed copy's limit (the first five rows).
+    Private Const ProductoSinActivar As String = "Debe activar el Producto", DepartamentoDemo As String = "Demo - Sistemas DordaBex - Restaurant "
+
     Private Function BuscarTodos(ntipo As Int16, Noptpfiltro As Int16, nfiltro As Integer) As Boolean
         '' muestra todos los productos KG o UNI
         ''Noptpfiltro:    0 --ninguno    1 -- solo departamento   2-- solo subdepartamento
@@ -595,7 +598,7 @@ Partial Public Class BalStreCon
 
                         If Not Ltrue And i > 4 Then
                             If LdemoX = 2 Then Continue For
-                            Db1.Rows.Add(MyData.Rows(i)("pcode").ToString, "Debe activar el Producto", "Demo - Sistemas DordaBex - Restaurant ",
+                            Db1.Rows.Add(MyData.Rows(i)("pcode").ToString, ProductoSinActivar, DepartamentoDemo,
                          MyData.Rows(i)("pdepaid").ToString, My_Formati(LinVentadbl, decTot, 1), "", MyData.Rows(i)("pmedida").ToString, Db1.Rows.Count + 1)
                             Db1.Item(2, Db1.Rows.Count - 1).Style.ForeColor = System.Drawing.Color.Red
                             Continue For

@@ -44,7 +44,7 @@ Public Class Correo
 
     Private Shared Function HexDe(algoritmo As HashAlgorithm, texto As String) As String
         Using algoritmo
-            Return String.Concat(algoritmo.ComputeHash(Encoding.UTF8.GetBytes(texto)).Select(Function(b) b.ToString("x2")))
+            Return String.Concat(algoritmo.ComputeHash(Encoding.UTF8.GetBytes(If(texto, ""))).Select(Function(b) b.ToString("x2")))
         End Using
     End Function
 End Class

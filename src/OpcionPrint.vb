@@ -70,7 +70,7 @@ Public Class OpcionPrint
         Do While fila <= ultimaFila AndAlso y < ev.MarginBounds.Bottom
             Dim vals(columnas.Length - 1) As String
             For i As Integer = 0 To columnas.Length - 1
-                vals(i) = If(grid.Item(columnas(i), fila).Value, "").ToString
+                vals(i) = Celda(fila, i)
             Next
             y = Linea(g, vals, fFila, x0, y)
             fila += 1
@@ -85,6 +85,11 @@ Public Class OpcionPrint
             ev.HasMorePages = False
         End If
     End Sub
+
+    ' Printed text of row fila's cell in printed column i, as the grid shows it (its column's format).
+    Friend Function Celda(fila As Integer, i As Integer) As String
+        Return If(grid.Item(columnas(i), fila).FormattedValue, "").ToString
+    End Function
 
     ' Draws one line of cells at the column positions; returns the Y of the next line. Text goes at a point
     ' (left, right or middle of the cell), as Mono's printing draws nothing into a layout rectangle.

@@ -126,11 +126,13 @@ Public Class PagoProveedores
 
     ''' <summary>
     ''' Pays monto (in the document's currency) on document lyo: refused (False) when monto is not
-    ''' above 0 or exceeds the unpaid balance. Adds it to ltotalpagado and records the payment.
+    ''' above 0 or exceeds the unpaid balance. Adds it to ltotalpagado and records the payment;
+    ''' soloVerificar only checks the amount.
     ''' </summary>
-    Public Function PagarDocumento(lyo As Integer, monto As Double, fecha As Date, forma As String, referencia As String) As Boolean
+    Public Function PagarDocumento(lyo As Integer, monto As Double, fecha As Date, forma As String, referencia As String, Optional soloVerificar As Boolean = False) As Boolean
         Dim t As DataTable = ConsultarProv("SELECT lidcliente, lidtipodeuda, lidreferencia, lmonedeuda, ltotaldeuda-ltotalpagado AS saldo FROM deudasupplierlist WHERE lyo=@p0", lyo)
         If t.Rows.Count = 0 OrElse monto <= 0 OrElse Math.Round(monto, 2) > Math.Round(CDbl(t.Rows(0)("saldo")), 2) Then Return False
+        If soloVerificar Then Return True
         If EjecutarProv("UPDATE deudasupplierlist SET ltotalpagado=ltotalpagado+@p0 WHERE lyo=@p1", monto, lyo) <= 0 Then Return False
         Dim r As DataRow = t.Rows(0)
         Return EjecutarProv("INSERT INTO pagosproveedores (ppfecha, ppidprov, pplyo, ppidtipodeuda, ppidreferencia, ppmonto, ppmoneda, ppforma, ppreferencia, ppoperador, ppestacion) " &
@@ -150,20 +152,21 @@ Public Class PagoProveedores
         If btnPagar.Visible Then SumarAPagar()
     End Sub
 
-    ' Pays every listed document with an amount to pay, then closes; a refused amount stops
-    ' there and leaves the screen open on the documents still unpaid.
+    ' Pays every listed document with an amount to pay, then closes. All the amounts are checked
+    ' first: a refused amount pays nothing and leaves the screen open on the same documents.
     Private Sub btnPagar_Click(sender As Object, e As EventArgs) Handles btnPagar.Click
         If dbdocs.Rows.Count = 0 Then Exit Sub
         If Not VerificarOperadoresEnTurno() Then Exit Sub
         dbdocs.EndEdit()
-        For Each r As DataGridViewRow In dbdocs.Rows
-            Dim txt As String = Reemplazardecimales(If(r.Cells(10).Value, "").ToString)
-            If Not IsNumeric(txt) OrElse CDbl(txt) = 0 Then Continue For
-            If Not PagarDocumento(CInt(r.Cells(0).Value), CDbl(txt), dtFecha.Value, cmbForma.Text, txtReferencia.Text) Then
-                MsgBox("¡El monto a pagar del documento " & r.Cells(3).Value.ToString & " no es válido o supera su saldo!", MsgBoxStyle.Exclamation, "Pago a Proveedores")
-                ListarDocumentos(Val(lblIdProvee.Text), "")
-                Exit Sub
-            End If
+        For Each soloVerificar As Boolean In {True, False}
+            For Each r As DataGridViewRow In dbdocs.Rows
+                Dim txt As String = Reemplazardecimales(If(r.Cells(10).Value, "").ToString)
+                If Not IsNumeric(txt) OrElse CDbl(txt) = 0 Then Continue For
+                If Not PagarDocumento(CInt(r.Cells(0).Value), CDbl(txt), dtFecha.Value, cmbForma.Text, txtReferencia.Text, soloVerificar) Then
+                    MsgBox("¡El monto a pagar del documento " & r.Cells(3).Value.ToString & " no es válido o supera su saldo!", MsgBoxStyle.Exclamation, "Pago a Proveedores")
+                    Exit Sub
+                End If
+            Next
         Next
         DialogResult = DialogResult.OK
         Close()

@@ -40,6 +40,8 @@ Public Class MedioDePago
     Protected Sub Preparar(titulo As String, etiquetaTotal As Label, partes() As Label, etiquetaDetalle As Label, monedas() As Boolean,
                            esExacto As Boolean, debido As Double, pagado As Double, Optional refTitulo As String = "Referencia")
         Text = titulo : Total = etiquetaTotal : Me.Partes = partes : Detalle = etiquetaDetalle : Exacto = esExacto : TotalDebido = debido
+        ' Mono keeps the last Aceptar's result when the dialog is closed by its close box.
+        DialogResult = DialogResult.None
         Campos.Controls.Clear()
         Dim actual(2) As Double
         For k As Integer = 1 To 2

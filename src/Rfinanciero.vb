@@ -31,7 +31,7 @@ Public Class Rfinanciero
     ''' <summary>Shows the title and period it is given (dates as text) with the period's payments as
     ''' FacturarLegal records them (ispagos): each payment line in Dbcaja (by document when agrupado) and
     ''' the totals by payment method and currency in DbTotalMedios. Credit entries (change, cash advance)
-    ''' and the payments of credit notes count as money out. The criteria, counters and silencioso flag
+    ''' and the payments of credit notes count as money out; voided documents are left out. The criteria, counters and silencioso flag
     ''' callers pass ("", 0, True/False) have no use here.</summary>
     Friend Sub SetDatosIniciales(criterio1 As String, criterio2 As String, fecha1 As String, fecha2 As String, titulo As String,
                                  n1 As Integer, n2 As Integer, n3 As Integer, agrupado As Boolean, silencioso As Boolean)
@@ -39,7 +39,7 @@ Public Class Rfinanciero
         lblperiodo.Text = "Desde " & fecha1 & " Hasta " & fecha2
         Dbcaja.Rows.Clear()
         DbTotalMedios.Rows.Clear()
-        Dim desde As String = " from ispagos s join ventas v on v.fpedid=s.sidped and s.stipodoc=if(v.ftipo='NCD',1,0) left join monedas m on m.idmoneda=s.smoneda where v.fdate between @p0 and @p1"
+        Dim desde As String = " from ispagos s join ventas v on v.fpedid=s.sidped and s.stipodoc=if(v.ftipo='NCD',1,0) left join monedas m on m.idmoneda=s.smoneda where v.fdate between @p0 and @p1 and v.fclienten<>'ANULADO'"
         Dim signo As String = "if(v.ftipo='NCD',-1,1)*if(s.sdebehaber=1,-1,1)"
         Dim t As DataTable = ReportsAll.LeerTabla("select v.*, s.*, ifnull(m.mnombre,'') moneda, " & signo & " signo" & desde & " order by " & If(agrupado, "v.fpedid, ", "") & "s.sid", CDate(fecha1).Date, CDate(fecha2).Date)
         If t Is Nothing Then Exit Sub

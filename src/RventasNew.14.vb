@@ -89,7 +89,7 @@ Partial Public Class RventasNew
             Rfinanciero.Close()
             Rfinanciero.Dispose()
         End If
-        Rfinanciero.SetDatosIniciales("", "", Date1.Text, Date2.Text, "Reporte Financiero agrupado por documentos", 0, 0, 0, True, False)
+        Rfinanciero.SetDatosIniciales("", "", Date1.Value.ToShortDateString, Date2.Value.ToShortDateString, "Reporte Financiero agrupado por documentos", 0, 0, 0, True, False)
         Rfinanciero.ShowDialog()
     End Sub
 

@@ -91,7 +91,7 @@ Partial Public Module modoperaciones
     Public Function ReporteCicloVidaPuestos(clave As String) As Boolean
         Dim desde, hasta As Date
         PeriodoDeClave(clave, desde, hasta)
-        Return GuardarInforme(clave, "ciclopuestos", 0, "SELECT ftransporte AS puesto, COUNT(*) AS documentos, MIN(fhora) AS desde, MAX(fhora) AS hasta, SUM(IF(ftipo='NCD',-1,1)*ftotal) AS total FROM ventas WHERE fdate BETWEEN @p0 AND @p1 AND ftipo IN ('FCT','NDB','NCD','NTE') AND fclienten<>'ANULADO' GROUP BY ftransporte", desde, hasta)
+        Return GuardarInforme(clave, "ciclopuestos", 0, "SELECT ftransporte AS puesto, COUNT(*) AS documentos, TIME_FORMAT(MIN(STR_TO_DATE(fhora,'%r')),'%r') AS desde, TIME_FORMAT(MAX(STR_TO_DATE(fhora,'%r')),'%r') AS hasta, SUM(IF(ftipo='NCD',-1,1)*ftotal) AS total FROM ventas WHERE fdate BETWEEN @p0 AND @p1 AND ftipo IN ('FCT','NDB','NCD','NTE') AND fclienten<>'ANULADO' GROUP BY ftransporte", desde, hasta)
     End Function
 
     ''' <summary>The month's inventory: start, entries, outflows, adjustments and stock of each product.</summary>

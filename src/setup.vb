@@ -103,7 +103,7 @@ Partial Public Class setup
         If c Is mtime1 Then Return c.Value Mod 24
         If TypeOf c Is NumericUpDown Then Return c.Value
         If TypeOf c Is ComboBox AndAlso numero Then Return c.SelectedIndex + Base(c)
-        If numero Then Return CDbl(c.Text)
+        If numero Then Return If(IsNumeric(c.Text), CDbl(c.Text), 0)
         Return c.Text
     End Function
 
@@ -183,8 +183,11 @@ Partial Public Class setup
                 Dim asigna As New List(Of String)
                 For i As Integer = 0 To t.Value.Length - 1 Step 2
                     If Not parte.Contains(t.Value(i)) Then Continue For
+                    Dim v As Object = Valor(t.Value(i), Filas(t.Key).Table.Columns(CStr(t.Value(i + 1))).DataType IsNot GetType(String))
+                    ' Un correlativo que no se cambió en pantalla queda como está: otro equipo pudo haber facturado.
+                    If partes(0) = "correlativos" AndAlso v = Filas(t.Key)(CStr(t.Value(i + 1))) Then Continue For
                     asigna.Add(t.Value(i + 1) & "=@p" & cmd.Parameters.Count)
-                    cmd.Parameters.AddWithValue("@p" & cmd.Parameters.Count, Valor(t.Value(i), Filas(t.Key).Table.Columns(CStr(t.Value(i + 1))).DataType IsNot GetType(String)))
+                    cmd.Parameters.AddWithValue("@p" & cmd.Parameters.Count, v)
                 Next
                 If asigna.Count > 0 Then sql.Append("UPDATE " & partes(0) & " SET " & String.Join(", ", asigna) & " WHERE " & partes(1) & ";")
             Next

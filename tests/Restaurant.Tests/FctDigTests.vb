@@ -77,6 +77,17 @@ Public Class FctDigTests
         Assert.Equal(CLng(numero), CLng(Sql("select cnumero from correlativos where letra='a'")))
     End Sub
 
+    ' Fails if Probar, with no provider settings saved yet, throws instead of answering with the service's message.
+    <Fact>
+    Public Sub ProbarAntesDeGuardarRespondeConMensaje()
+        Guardar("Ninguno")
+        Dim f As Fact_digi_config = Global.Restaurant.My.MyProject.Forms.Fact_digi_config
+        f.Show()
+        f.CmbProveedor.SelectedItem = "Unidigital"
+        ConRespuestas(Sub() f.BtnProbar.PerformClick())
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub ElProveedorConfiguradoEsElQueNombraSuArchivo()
         Guardar("CGImprenta")

@@ -111,6 +111,29 @@ Public Class PagosTests
         Assert.Equal(28.2, CDbl(Split(ObtenerDatosdeClientes(rif, 1), "|")(6)))
     End Sub
 
+    ' Fails if an exact payment dialog closed without Aceptar (its close box), after an earlier Aceptar, still counts
+    ' as paid, in any of the dialogs that share MedioDePago, or if Facturar then issues the document.
+    <Fact>
+    Public Sub DialogoCerradoSinAceptarNoPaga()
+        VentaDePrueba()
+        Dim p = Restaurant.My.MyProject.Forms.Pagos
+        p.rbmultiple.Checked = True
+        Pagar(p.btnespecial, {0.25D, 0D}) : Pagar(p.btndebit, {1D, 0D}) : Pagar(p.btnpmovil, {1D, 0D})
+        p.rbexacto.Checked = True
+        For Each b In {p.btnespecial, p.btndebit, p.btnpmovil}
+            Dim t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of MedioDePago).FirstOrDefault(Function(x) x.Modal)
+                                   If f IsNot Nothing Then t.Stop() : f.Close()
+                               End Sub
+            t.Start() : b.PerformClick() : t.Stop()
+            Assert.Equal(0.0, CDbl(p.lblpagado.Text))
+        Next
+        Dim antes = Valor("select count(*) from ventas")
+        ConRespuestas(Sub() p.FacturarLegal(0))
+        Assert.Equal(antes, Valor("select count(*) from ventas"))
+    End Sub
+
     ' Fails if exact mode does not put the whole amount due on the chosen method (clearing the other one),
     ' or if several methods do not show as multiple with what is still missing.
     <Fact>

@@ -78,6 +78,27 @@ Public Class ProveedorTests
         Assert.Equal(200D, CDec(Sql("SELECT ppmonto FROM pagosproveedores WHERE pplyo=" & lyo & " ORDER BY ppid DESC LIMIT 1")))
     End Sub
 
+    ' Fails if a refused amount leaves another chosen document paid, or brings back documents that were not chosen.
+    <Fact>
+    Public Sub RefusedAmountPaysNothingAndKeepsTheChosenDocuments()
+        Dim id As Integer = NuevoProveedor("J-77777777-7", "PROV RECHAZO")
+        Sql("INSERT INTO deudasupplierlist (lidcliente, ldocnumber, lfecha, lfechavence, ltotaldeuda, lmonedeuda, lidreferencia, lidtipodeuda) VALUES " &
+            "(" & id & ", 'B-1001', CURDATE(), CURDATE(), 100, 0, 9041, 1), (" & id & ", 'BG-201', CURDATE(), CURDATE() + INTERVAL 1 DAY, 500, 0, 9042, 2)," &
+            "(" & id & ", 'B-1002', CURDATE(), CURDATE(), 50, 0, 9043, 1)")
+        Sql("INSERT INTO turnos (user, nequipo, inicio, estado) VALUES ('admin', '" & YoSoy & "', NOW(), 1)")
+        Dim p As New PagoProveedores
+        p.PrepararEntorno(3, id, 0, 0, 0, "1~9041|2~9042|")
+        p.Show()
+        p.dbdocs.Item(10, 1).Value = "999"
+        ConRespuestas(Sub() p.btnPagar.PerformClick())
+        Assert.Equal(0D, CDec(Sql("SELECT SUM(ltotalpagado) FROM deudasupplierlist WHERE lidcliente=" & id)))
+        Assert.Equal({"B-1001", "BG-201"}, p.dbdocs.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(3).Value)))
+        p.dbdocs.Item(10, 1).Value = "500"
+        p.btnPagar.PerformClick()
+        Assert.Equal(600D, CDec(Sql("SELECT SUM(ltotalpagado) FROM deudasupplierlist WHERE lidcliente=" & id)))
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM pagosproveedores WHERE ppidprov=" & id)))
+    End Sub
+
     <Fact>
     Public Sub PayingAfterPastPaymentsLetsTheMethodReferenceAndDateBeChosen()
         Dim id As Integer = NuevoProveedor("J-55555555-5", "PROV VISTAS")

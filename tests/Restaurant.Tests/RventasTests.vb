@@ -67,6 +67,24 @@ Public Class RventasTests
         Assert.Equal(1, Cargar(f, D1, D1, "EL DIA", "Bs", h1:="06:00", h2:="12:00"))
     End Sub
 
+    ' Fails if the printed document list takes the date cell's raw value (date and time) instead of the date the grid shows.
+    <Fact>
+    Public Sub PrintedListShowsTheDateAsTheGridDoes()
+        Dim f = Preparar()
+        Cargar(f, D1, D1, "EL DIA", "Bs")
+        Dim p As New OpcionPrint
+        Dim t As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each w As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                                   w.Close()
+                               Next
+                           End Sub
+        t.Start()
+        p.MadeReportPrinted(False, f.Db1, 0, "Listado de documentos", "", 8, 8, False, {0, 1}, {60, 30}, {0, 60}, {0, 0}, {"", ""}, {60, 30}, 0, True)
+        t.Stop()
+        Assert.Equal("20/01/2001", p.Celda(0, 0))
+    End Sub
+
     <Fact>
     Public Sub TamperCheckFlagsAnAlteredRow()
         Dim f = Preparar()

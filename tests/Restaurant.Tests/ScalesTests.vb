@@ -138,6 +138,28 @@ Public Class ScalesTests
         b.Db1.Rows.Clear() : b.Close()
     End Sub
 
+    ' Fails if on the unlicensed copy the price refresh of the list or of the hot keys gives back the names the
+    ' listing hides past its first five rows, or if the counts keep the old rows after a profile switch.
+    <Fact>
+    Public Sub RefreshKeepsTheUnlicensedLimitAndCountsFollowTheRows()
+        Sql("DELETE FROM productos WHERE pcode BETWEEN '9401' AND '9406'; INSERT INTO productos (pcode, pdescribe, pdepartamento, pdepaid, pmedida, pventa1) VALUES " &
+            "('9401','Chorizo 1','Carnes T',9401,'KG',1),('9402','Chorizo 2','Carnes T',9401,'KG',1),('9403','Chorizo 3','Carnes T',9401,'KG',1)," &
+            "('9404','Chorizo 4','Carnes T',9401,'KG',1),('9405','Chorizo 5','Carnes T',9401,'KG',1),('9406','Chorizo 6','Carnes T',9401,'KG',1)")
+        Ltrue = False : LdemoX = 0
+        Dim b As New BalStreCon
+        b.Show()
+        ConRespuestas(Sub() b.ListadoConTodosLosProductosEnKGYUNIToolStripMenuItem.PerformClick())
+        Dim Filas = Function(g As DataGridView) g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value & "|" & If(g Is b.Db1, r.Cells(2).Value, "")).ToList
+        Dim listado = Filas(b.Db1), teclas = Filas(b.Dbhotkey)
+        Assert.StartsWith("Debe activar el Producto|Demo", listado(5))
+        b.tlupateplu.PerformClick() : b.tlupdatecom.PerformClick()
+        Assert.Equal(listado, Filas(b.Db1))
+        Assert.Equal(teclas, Filas(b.Dbhotkey))
+        ConRespuestas(Sub() b.PerfilDeDatos2ToolStripMenuItem.PerformClick())
+        Assert.Equal({"Listado de Productos a Registrar en Balanza", "Lista de Accesos Directos a Registrar en Balanzas"}, {b.Label6.Text, b.Label7.Text})
+        b.Db1.Rows.Clear() : b.Close()
+    End Sub
+
     <Fact>
     Public Sub ListRefreshUpdatesPricesAndMarksMissingProducts()
         Sql("DELETE FROM productos WHERE pcode IN ('9100','9101'); INSERT INTO productos (pcode, pdescribe, pdepartamento, pdepaid, pmedida, pventa1) VALUES ('9100','Jamon T','Charcuteria T',9101,'KG',10),('9101','Salami T','Charcuteria T',9101,'KG',20)")

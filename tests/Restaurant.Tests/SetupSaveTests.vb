@@ -91,6 +91,29 @@ Public Class SetupSaveTests
         End Try
     End Sub
 
+    ' Falla si Guardar devuelve un correlativo que no se cambió en pantalla al número que cargó (otro equipo facturó
+    ' mientras tanto), si no guarda el que se cambió, o si una letra en un número termina el programa.
+    <Fact>
+    Public Sub GuardarNoRetrocedeCorrelativosYUnaLetraNoEsError()
+        UseTestDatabase() : CONF_LOCAL_Open()
+        Dim t As DataTable = LeerTabla("SELECT (SELECT cnumero FROM correlativos WHERE letra='a'), (SELECT cnumero FROM correlativos WHERE letra='d'), (SELECT ivalor FROM impuestos WHERE idimpuesto=1)")
+        Dim factura As Long = t.Rows(0)(0), entrega As Long = t.Rows(0)(1), tasa As Double = t.Rows(0)(2)
+        Try
+            Dim f As New setup
+            f.Show()
+            CrearVarios("UPDATE correlativos SET cnumero=" & factura + 9 & " WHERE letra='a'", 0)
+            f.tlmodif.PerformClick()
+            f.TxtNotadeentrega.Text = (entrega + 5).ToString
+            f.txtiva1.Text = "1x6"
+            f.tlsave.PerformClick()
+            t = LeerTabla("SELECT (SELECT cnumero FROM correlativos WHERE letra='a'), (SELECT cnumero FROM correlativos WHERE letra='d')")
+            Assert.Equal({factura + 9, entrega + 5}, {CLng(t.Rows(0)(0)), CLng(t.Rows(0)(1))})
+        Finally
+            CrearVarios("UPDATE correlativos SET cnumero=" & factura & " WHERE letra='a'; UPDATE correlativos SET cnumero=" & entrega & " WHERE letra='d'; UPDATE impuestos SET ivalor=" & Str(tasa) & " WHERE idimpuesto=1", 0)
+            CargarSetupValues()
+        End Try
+    End Sub
+
     ' Falla si "Comprobar Configuración" no envía con los datos de la pestaña Internet (la cuenta como remitente)
     ' o si "Almacenar Cambios" no los guarda para el programa.
     <Fact>
