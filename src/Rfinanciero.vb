@@ -31,8 +31,8 @@ Public Class Rfinanciero
     ''' <summary>Shows the title and period it is given (dates as text) with the period's payments as
     ''' FacturarLegal records them (ispagos): each payment line in Dbcaja (by document when agrupado) and
     ''' the totals by payment method and currency in DbTotalMedios. Credit entries (change, cash advance)
-    ''' and the payments of credit notes count as money out; voided documents are left out. The criteria, counters and silencioso flag
-    ''' callers pass ("", 0, True/False) have no use here.</summary>
+    ''' and the payments of credit notes count as money out; voided documents are left out. The criteria,
+    ''' counters and silencioso flag callers pass ("", 0, True/False) have no use here.</summary>
     Friend Sub SetDatosIniciales(criterio1 As String, criterio2 As String, fecha1 As String, fecha2 As String, titulo As String,
                                  n1 As Integer, n2 As Integer, n3 As Integer, agrupado As Boolean, silencioso As Boolean)
         Text = titulo
