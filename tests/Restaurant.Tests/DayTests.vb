@@ -14,6 +14,7 @@ Public Class DayTests
         RutaLocal.Length = 0 : RutaLocal.Append(IO.Path.GetTempPath())
         Assert.True(CargarSetupValues())
         CONF_LOCAL_Open()
+        CerrarVentanas()
         Dim m As New main
         Return m
     End Function

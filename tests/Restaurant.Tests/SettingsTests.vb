@@ -34,7 +34,7 @@ Public Class SettingsTests
         Dim schema As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src/schema.sql")
         CrearVarios("DELETE FROM dailydat; " & File.ReadAllLines(schema).First(Function(l) l.StartsWith("INSERT IGNORE INTO dailydat")), 0)
         RutaLocal.Length = 0 : RutaLocal.Append(Path.GetTempPath())
-        Assert.True(CargarSetupValues()) : CONF_LOCAL_Open()
+        Assert.True(CargarSetupValues()) : CONF_LOCAL_Open() : CerrarVentanas()
         Dim m As New main
         m.UpdateHeres()
         ConRespuestas(Sub() m.mnuabrir.PerformClick())

@@ -8,6 +8,11 @@ Public Module TestDb
         PassDordaBexRoot = "restaurant"
     End Sub
 
+    ''' <summary>Disposes the windows earlier tests left open (a shown Pagos, Mono's hidden PrintingDialog after a preview), which main's day start and end count as open windows.</summary>
+    Public Sub CerrarVentanas()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList : f.Dispose() : Next
+    End Sub
+
     ''' <summary>Answers every dialog that opens while accion runs, as a user would: a message box gets Yes/OK, a password prompt admin/admin.</summary>
     Public Sub ConRespuestas(accion As Action)
         Dim t As New Timer With {.Interval = 100}
