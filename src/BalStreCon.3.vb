@@ -43,7 +43,7 @@ Partial Public Class BalStreCon
 
     Private Sub ToolStripDropDownButton1_Click(sender As Object, e As EventArgs) Handles ToolStripDropDownButton1.Click
         Dim resp As Short = MsgBox("¿Desea crear una Nueva Lista de Accesos (HotKey)?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Nuevo Listado") : If resp = MsgBoxResult.No Then Exit Sub
-        Dbhotkey.Rows.Clear()
+        Dbhotkey.Rows.Clear() : Sumarproductos()
     End Sub
 
     Private Sub Tlupateplu_Click(sender As Object, e As EventArgs) Handles tlupateplu.Click
@@ -52,7 +52,7 @@ Partial Public Class BalStreCon
         Db1.Columns(4).HeaderText = "Precio " & lblmoneda.Text
         For i = 0 To Db1.Rows.Count - 1
             If Db1.Item(0, i).Value = "" Then Continue For
-            Dim infor As String = Get_datos_bycode(Db1.Item(0, i).Value, i)
+            Dim infor As String = Get_datos_bycode(Db1.Item(0, i).Value, i, Db1.Item(1, i).Value)
             If infor = "" Then
                 ' A product that is no longer found is marked with "?" in column 0 so that
                 ' Chekerrors stops sending. Column 7 is renumbered as the 1-based row position.
@@ -68,7 +68,7 @@ Partial Public Class BalStreCon
         If Dbhotkey.Rows.Count = 0 Then Exit Sub
         For i = 0 To Dbhotkey.Rows.Count - 1
             If CStr(Dbhotkey.Item(0, i).Value) = "" Then Continue For
-            Dim infor As String = Get_datos_bycode(Dbhotkey.Item(0, i).Value, i)
+            Dim infor As String = Get_datos_bycode(Dbhotkey.Item(0, i).Value, i, Dbhotkey.Item(1, i).Value)
             If infor = "" Then
                 Dbhotkey.Item(0, i).Value = "?" : Dbhotkey.Item(1, i).Value = "¡Producto eliminado!" : Continue For
             End If
@@ -84,7 +84,7 @@ Partial Public Class BalStreCon
             MsgBox("¡El Código no es Númerico!", MsgBoxStyle.Exclamation, "Código requerido Numérico") : Exit Sub
         End If
         ' Slrow is used as the row index for Db1 here. It must point at a valid Db1 row.
-        Dbhotkey.Rows.Add(Db1.Item(0, Slrow).Value, Db1.Item(1, Slrow).Value)
+        Dbhotkey.Rows.Add(Db1.Item(0, Slrow).Value, Db1.Item(1, Slrow).Value) : Sumarproductos()
         ' The row is added to the grid before saving, so the saved hot key list includes it.
         If SaveHotKey(Val(LblProfile.Tag)) Then
             tlcrearacc.Enabled = False

@@ -318,6 +318,7 @@ Partial Class RventasNew
         '
         Me.Date2.Enabled = False
         Me.Date2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Date2.CustomFormat = "dd/MM/yyyy"
         Me.Date2.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.Date2.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Date2.Location = New System.Drawing.Point(256, 30)
@@ -340,6 +341,7 @@ Partial Class RventasNew
         '
         Me.Date1.Enabled = False
         Me.Date1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Date1.CustomFormat = "dd/MM/yyyy"
         Me.Date1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.Date1.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Date1.Location = New System.Drawing.Point(104, 30)

@@ -242,6 +242,11 @@ Public Module funciones
         Return False
     End Function
 
+    ''' <summary>Windows open to the user: the visible ones (a finished print leaves Mono's hidden status window in OpenForms).</summary>
+    Public Function VentanasAbiertas() As Integer
+        Return Application.OpenForms.Cast(Of Form).Count(Function(f) f.Visible)
+    End Function
+
     Public Sub ColorearUnaLinea(grid As DataGridView, fila As Integer, color As Color)
         grid.Rows(fila).DefaultCellStyle.BackColor = color
     End Sub

@@ -218,7 +218,7 @@ Partial Public Class main
 
     Private Sub mnuparametros_Click(sender As Object, e As EventArgs) Handles mnuparametros.Click
         ' The count includes this main form, so any value above 1 means another window is open.
-        Dim act As Int16 = Val(My.Application.OpenForms.Count)
+        Dim act As Int16 = VentanasAbiertas()
         If act > 1 Then
             MsgBox("¡Debe cerrar todas las ventanas Abiertas antes de Ingresar a Configuración!", MsgBoxStyle.Exclamation, "Configuración")
         Else

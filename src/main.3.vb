@@ -35,7 +35,7 @@ Partial Public Class main
         Call UpdateHeres()
         ' The main window counts as one open form, so any other open window blocks starting the
         ' day.
-        Dim opens As Short = Val(My.Application.OpenForms.Count)
+        Dim opens As Short = VentanasAbiertas()
         If opens > 1 Then
             MsgBox("¡Debe cerrar todas las ventanas Abiertas antes de Iniciar el día!", MsgBoxStyle.Exclamation, "Preparando día")
             Exit Sub
@@ -178,7 +178,7 @@ Partial Public Class main
             Exit Sub
         End If
         Call UpdateHeres()
-        Dim opens As Short = Val(My.Application.OpenForms.Count)
+        Dim opens As Short = VentanasAbiertas()
         If opens > 1 Then
             MsgBox("¡Debe cerrar todas las ventanas Abiertas antes de Finalizar el día y ademas detener las operaciones en todos los demas equipos de la Red!", MsgBoxStyle.Exclamation, "Finalizando el día")
             Exit Sub
@@ -374,7 +374,7 @@ Partial Public Class main
             MsgBox("¡Función deshabilitada para Empresa Remota!", vbCritical, "No permitido para: " & Ser_localHost)
             Exit Sub
         End If
-        Dim opens As Short = Val(My.Application.OpenForms.Count)
+        Dim opens As Short = VentanasAbiertas()
         If opens > 1 Then
             MsgBox("¡Debe cerrar todas las ventanas Abiertas antes de conectarse a Sucursales y para finalizar la conexión debe cerrar el programa!", MsgBoxStyle.Exclamation, "Conectarse a sucursal")
             Exit Sub
@@ -384,7 +384,7 @@ Partial Public Class main
     Private Sub ListarSucursalesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListarSucursalesToolStripMenuItem.Click
         If Not Legaliza() Then Exit Sub
         ' Like the day start, this requires that no window other than main is open.
-        Dim opens As Short = Val(My.Application.OpenForms.Count)
+        Dim opens As Short = VentanasAbiertas()
         If opens > 1 Then
             MsgBox("¡Debe cerrar todas las ventanas Abiertas antes de ingresar a Sucursales!", MsgBoxStyle.Exclamation, "Sucursales")
             Exit Sub

@@ -27,7 +27,7 @@ Partial Public Class main
     End Sub
     Private Sub SelecciónDeEmpresaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelecciónDeEmpresaToolStripMenuItem.Click
         If Legaliza() = False Then Exit Sub
-        Dim CountF As Short = Val(My.Application.OpenForms.Count)
+        Dim CountF As Short = VentanasAbiertas()
         If CountF > 1 Then
             MsgBox("¡Debe cerrar todas las ventanas abiertas antes de cambiar de empresa!", MsgBoxStyle.Exclamation, "Cambio de Empresa")
             Exit Sub

@@ -97,13 +97,15 @@ Partial Public Class setup
         End If
     End Sub
 
-    ' Valor de un control para su columna (numérica o de texto).
+    ' Valor de un control para su columna (numérica o de texto); Nothing para un número mal escrito, que no se guarda
+    ' y vuelve a mostrar lo guardado.
     Private Function Valor(c As Object, numero As Boolean) As Object
         If TypeOf c Is CheckBox Then Return If(c.Checked, 1, 0)
         If c Is mtime1 Then Return c.Value Mod 24
         If TypeOf c Is NumericUpDown Then Return c.Value
         If TypeOf c Is ComboBox AndAlso numero Then Return c.SelectedIndex + Base(c)
-        If numero Then Return If(IsNumeric(c.Text), CDbl(c.Text), 0)
+        If numero AndAlso Not IsNumeric(Reemplazardecimales(c.Text)) Then Return Nothing
+        If numero Then Return CDbl(Reemplazardecimales(c.Text))
         Return c.Text
     End Function
 
@@ -184,6 +186,7 @@ Partial Public Class setup
                 For i As Integer = 0 To t.Value.Length - 1 Step 2
                     If Not parte.Contains(t.Value(i)) Then Continue For
                     Dim v As Object = Valor(t.Value(i), Filas(t.Key).Table.Columns(CStr(t.Value(i + 1))).DataType IsNot GetType(String))
+                    If v Is Nothing Then Mostrar(t.Value(i), Filas(t.Key)(CStr(t.Value(i + 1)))) : Continue For
                     ' Un correlativo que no se cambió en pantalla queda como está: otro equipo pudo haber facturado.
                     If partes(0) = "correlativos" AndAlso v = Filas(t.Key)(CStr(t.Value(i + 1))) Then Continue For
                     asigna.Add(t.Value(i + 1) & "=@p" & cmd.Parameters.Count)

@@ -85,6 +85,16 @@ Public Class RventasTests
         Assert.Equal("20/01/2001", p.Celda(0, 0))
     End Sub
 
+    ' Fails if Desde and Hasta show no date (Mono draws a Custom format without CustomFormat as nothing).
+    <Fact>
+    Public Sub RangePickersShowTheirDates()
+        Dim f = Preparar()
+        f.Show()
+        f.Date1.Value = New Date(2026, 1, 20) : f.Date2.Value = New Date(2026, 1, 21)
+        Assert.Equal({"20/01/2026", "21/01/2026"}, {f.Date1.Text, f.Date2.Text})
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub TamperCheckFlagsAnAlteredRow()
         Dim f = Preparar()

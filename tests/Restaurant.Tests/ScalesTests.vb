@@ -138,23 +138,29 @@ Public Class ScalesTests
         b.Db1.Rows.Clear() : b.Close()
     End Sub
 
-    ' Fails if on the unlicensed copy the price refresh of the list or of the hot keys gives back the names the
-    ' listing hides past its first five rows, or if the counts keep the old rows after a profile switch.
+    ' Fails if on the unlicensed copy the price refresh of the list or of the hot keys gives back a name the listing
+    ' hides (past its first five query rows, a skipped non-numeric code among them), or if the counts keep the old
+    ' rows after a profile switch, an added hot key or a new hot-key list.
     <Fact>
     Public Sub RefreshKeepsTheUnlicensedLimitAndCountsFollowTheRows()
-        Sql("DELETE FROM productos WHERE pcode BETWEEN '9401' AND '9406'; INSERT INTO productos (pcode, pdescribe, pdepartamento, pdepaid, pmedida, pventa1) VALUES " &
-            "('9401','Chorizo 1','Carnes T',9401,'KG',1),('9402','Chorizo 2','Carnes T',9401,'KG',1),('9403','Chorizo 3','Carnes T',9401,'KG',1)," &
-            "('9404','Chorizo 4','Carnes T',9401,'KG',1),('9405','Chorizo 5','Carnes T',9401,'KG',1),('9406','Chorizo 6','Carnes T',9401,'KG',1)")
+        Sql("DELETE FROM productos WHERE pcode BETWEEN '00941' AND '00946'; INSERT INTO productos (pcode, pdescribe, pdepartamento, pdepaid, pmedida, pventa1) VALUES " &
+            "('00941','Chorizo 1','Carnes T',9401,'KG',1),('00942','Chorizo 2','Carnes T',9401,'KG',1),('00942A','Chorizo 2A','Carnes T',9401,'KG',1),('00943','Chorizo 3','Carnes T',9401,'KG',1)," &
+            "('00944','Chorizo 4','Carnes T',9401,'KG',1),('00945','Chorizo 5','Carnes T',9401,'KG',1),('00946','Chorizo 6','Carnes T',9401,'KG',1)")
         Ltrue = False : LdemoX = 0
         Dim b As New BalStreCon
         b.Show()
         ConRespuestas(Sub() b.ListadoConTodosLosProductosEnKGYUNIToolStripMenuItem.PerformClick())
         Dim Filas = Function(g As DataGridView) g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value & "|" & If(g Is b.Db1, r.Cells(2).Value, "")).ToList
         Dim listado = Filas(b.Db1), teclas = Filas(b.Dbhotkey)
-        Assert.StartsWith("Debe activar el Producto|Demo", listado(5))
+        Assert.Equal("00945", b.Db1.Item(0, 4).Value)
+        Assert.StartsWith("Debe activar el Producto|Demo", listado(4))
         b.tlupateplu.PerformClick() : b.tlupdatecom.PerformClick()
         Assert.Equal(listado, Filas(b.Db1))
         Assert.Equal(teclas, Filas(b.Dbhotkey))
+        b.Db1.CurrentCell = b.Db1.Rows(0).Cells(0) : b.Seleccionar(0) : ConRespuestas(Sub() b.tlcrearacc.PerformClick())
+        Assert.Equal(b.Dbhotkey.RowCount & " Accesos directos Listados para Registrar en Balanzas", b.Label7.Text)
+        ConRespuestas(Sub() b.ToolStripDropDownButton1.PerformClick())
+        Assert.Equal("Lista de Accesos Directos a Registrar en Balanzas", b.Label7.Text)
         ConRespuestas(Sub() b.PerfilDeDatos2ToolStripMenuItem.PerformClick())
         Assert.Equal({"Listado de Productos a Registrar en Balanza", "Lista de Accesos Directos a Registrar en Balanzas"}, {b.Label6.Text, b.Label7.Text})
         b.Db1.Rows.Clear() : b.Close()

@@ -92,24 +92,31 @@ Public Class SetupSaveTests
     End Sub
 
     ' Falla si Guardar devuelve un correlativo que no se cambió en pantalla al número que cargó (otro equipo facturó
-    ' mientras tanto), si no guarda el que se cambió, o si una letra en un número termina el programa.
+    ' mientras tanto), si no guarda el que se cambió, si un número mal escrito cambia lo guardado o termina el
+    ' programa, o si "16.5" no se lee con el punto decimal como el resto del programa.
     <Fact>
-    Public Sub GuardarNoRetrocedeCorrelativosYUnaLetraNoEsError()
+    Public Sub GuardarNoRetrocedeCorrelativosYUnNumeroMalEscritoNoSeGuarda()
         UseTestDatabase() : CONF_LOCAL_Open()
-        Dim t As DataTable = LeerTabla("SELECT (SELECT cnumero FROM correlativos WHERE letra='a'), (SELECT cnumero FROM correlativos WHERE letra='d'), (SELECT ivalor FROM impuestos WHERE idimpuesto=1)")
-        Dim factura As Long = t.Rows(0)(0), entrega As Long = t.Rows(0)(1), tasa As Double = t.Rows(0)(2)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-VE")
+        Dim t As DataTable = LeerTabla("SELECT (SELECT cnumero FROM correlativos WHERE letra='a'), (SELECT cnumero FROM correlativos WHERE letra='d'), (SELECT ivalor FROM impuestos WHERE idimpuesto=1), (SELECT ivalor FROM impuestos WHERE idimpuesto=2), (SELECT cnumero FROM correlativos WHERE letra='b')")
+        Dim factura As Long = t.Rows(0)(0), entrega As Long = t.Rows(0)(1), tasa As Double = t.Rows(0)(2), tasa2 As Double = t.Rows(0)(3), nota As Long = t.Rows(0)(4)
         Try
             Dim f As New setup
             f.Show()
             CrearVarios("UPDATE correlativos SET cnumero=" & factura + 9 & " WHERE letra='a'", 0)
             f.tlmodif.PerformClick()
             f.TxtNotadeentrega.Text = (entrega + 5).ToString
+            f.txtnotafn.Text = "17x"
             f.txtiva1.Text = "1x6"
+            f.txtiva2.Text = "16.5"
             f.tlsave.PerformClick()
-            t = LeerTabla("SELECT (SELECT cnumero FROM correlativos WHERE letra='a'), (SELECT cnumero FROM correlativos WHERE letra='d')")
-            Assert.Equal({factura + 9, entrega + 5}, {CLng(t.Rows(0)(0)), CLng(t.Rows(0)(1))})
+            t = LeerTabla("SELECT (SELECT cnumero FROM correlativos WHERE letra='a'), (SELECT cnumero FROM correlativos WHERE letra='d'), (SELECT cnumero FROM correlativos WHERE letra='b'), (SELECT ivalor FROM impuestos WHERE idimpuesto=1), (SELECT ivalor FROM impuestos WHERE idimpuesto=2)")
+            Assert.Equal({factura + 9, entrega + 5, nota}, {CLng(t.Rows(0)(0)), CLng(t.Rows(0)(1)), CLng(t.Rows(0)(2))})
+            Assert.Equal({tasa, 16.5}, {CDbl(t.Rows(0)(3)), CDbl(t.Rows(0)(4))})
         Finally
-            CrearVarios("UPDATE correlativos SET cnumero=" & factura & " WHERE letra='a'; UPDATE correlativos SET cnumero=" & entrega & " WHERE letra='d'; UPDATE impuestos SET ivalor=" & Str(tasa) & " WHERE idimpuesto=1", 0)
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            CrearVarios("UPDATE correlativos SET cnumero=" & factura & " WHERE letra='a'; UPDATE correlativos SET cnumero=" & entrega & " WHERE letra='d'; UPDATE impuestos SET ivalor=" & Str(tasa) & " WHERE idimpuesto=1; UPDATE impuestos SET ivalor=" & Str(tasa2) & " WHERE idimpuesto=2", 0)
             CargarSetupValues()
         End Try
     End Sub
