@@ -8,7 +8,7 @@ Public Module TestDb
         PassDordaBexRoot = "restaurant"
     End Sub
 
-    ''' <summary>Disposes the windows earlier tests left open (a shown Pagos, Mono's hidden PrintingDialog after a preview), which main's day start and end count as open windows.</summary>
+    ''' <summary>Disposes the windows earlier tests left open (a shown Pagos), which main's day start and end count as open windows.</summary>
     Public Sub CerrarVentanas()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList : f.Dispose() : Next
     End Sub
