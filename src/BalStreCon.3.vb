@@ -247,8 +247,8 @@ Partial Public Class BalStreCon
         Dim resp As Integer = MsgBox("¿Desea eliminar el listado de balanzas?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Eliminar listados") : If resp = 7 Then Exit Sub
         ' Saving the cleared grid writes an empty per-profile file. Later loads then find that
         ' file and no longer fall back to the shared list.
-        Db2.Rows.Clear() : SaveListBal(Val(LblProfile.Tag)) : tlkillbalanzas.Enabled = False
-        MsgBox("¡Eliminado el listado de balanzas!", MsgBoxStyle.Exclamation, "Listado de Balanzas")
+        Db2.Rows.Clear() : Dim saved As Boolean = SaveListBal(Val(LblProfile.Tag)) : tlkillbalanzas.Enabled = False
+        If saved Then MsgBox("¡Eliminado el listado de balanzas!", MsgBoxStyle.Exclamation, "Listado de Balanzas")
     End Sub
 
     Private Sub Tlsave_Click(sender As Object, e As EventArgs) Handles tlsave.Click
@@ -269,9 +269,9 @@ Partial Public Class BalStreCon
         ' Column order is name, IP, location, decimals setting, then 0. The send loop reads
         ' columns 3 and 4 back as the last two arguments.
         Db2.Rows.Add(cmbbalanzanumber.Text, txtipadd.Text, cmbubicacion.Text, LdevoneINT(cmbdecimal.Text), 0)
-        SaveListBal(Val(LblProfile.Tag)) : tleditbal.Enabled = False : tlsave.Enabled = False : tlcancelsave.Enabled = False : SetDefaultConfg()
+        Dim saved As Boolean = SaveListBal(Val(LblProfile.Tag)) : tleditbal.Enabled = False : tlsave.Enabled = False : tlcancelsave.Enabled = False : SetDefaultConfg()
         ' The list is reloaded from the saved file so the grid matches what was persisted.
-        OpenListBal(Val(LblProfile.Tag))
+        If saved Then OpenListBal(Val(LblProfile.Tag))
     End Sub
 
     Sub SetDefaultConfg()
@@ -299,6 +299,8 @@ Partial Public Class BalStreCon
             Next : FileClose(1)
             Return True
         Catch ex As Exception
+            FileClose(1)
+            MsgBox("¡No se pudo guardar el listado de balanzas! " & ex.Message, MsgBoxStyle.Exclamation, "Listado de Balanzas")
             Return False
         End Try
     End Function
