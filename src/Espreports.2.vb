@@ -152,7 +152,7 @@ Partial Public Class Espreports
 
         ' Sections 1 to 7 are added when their position in ParamEmailSends is 1. An exception
         ' stops the remaining sections, but sections already appended stay and the message is
-        ' still built.
+        ' still built, with a note of the error.
         Try
             If DevuelveParametroEmailstoSend(1, ParamEmailSends.ToString) = 1 Then mensaje.Append(RepWeb_MovimientosDiarios)
             If DevuelveParametroEmailstoSend(2, ParamEmailSends.ToString) = 1 Then mensaje.Append(RepWeb_Administrativo)
@@ -162,6 +162,7 @@ Partial Public Class Espreports
             If DevuelveParametroEmailstoSend(6, ParamEmailSends.ToString) = 1 Then mensaje.Append(RepWeb_ctasPorCobrar)
             If DevuelveParametroEmailstoSend(7, ParamEmailSends.ToString) = 1 Then mensaje.Append(RepWeb_security)
         Catch ex As Exception
+            mensaje.Append("<span><strong>Reporte incompleto: error al generar las secciones. " & System.Web.HttpUtility.HtmlEncode(ex.Message) & "</strong><br /></span>")
         End Try
         mensaje.Append("<span>Versión del Programa Sistemas DordaBex - Restaurant </span><span><strong>" & "1.1.35" & "</strong><br /></span>")
         ' With Ltrue set, only the changes link is added. Otherwise the licence notice is added,
