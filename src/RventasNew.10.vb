@@ -165,6 +165,7 @@ Partial Public Class RventasNew
                                             xproducto.NDescripcion
                              Select xproducto
             Dim NdatoFila As New NProductoSeal
+            Dim FuenteNegrita As New Font("Arial", 10, FontStyle.Bold)
             For Each NdatoFila In ListaOrden.ToList
                 Dim ClasifMarca As String = NdatoFila.NmarcaoClasif
                 If ClasifMarca = "" Then ClasifMarca = "No Definida"
@@ -196,7 +197,7 @@ Partial Public Class RventasNew
                     Mcabecera = MClasifOrMarca
                     Lreports.Dbh.Rows.Add("", Mcabecera, "", "", "", "", "", "")
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightBlue)
-                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
+                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
                 End If
                 ' On a group change, the previous group's totals row, a blank row and the new
                 ' header are written before the subtotals are reset. Resetting first would print
@@ -206,11 +207,11 @@ Partial Public Class RventasNew
                     ' the summed current stock, not a cost.
                     Lreports.Dbh.Rows.Add("", "Totales " & Mcabecera, Nmoneda & " " & My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(StotalPsalida, 3, 0)), "", My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(Stotalcostoventa2, 3, 0)), "", "", "", "", My_Formati(Stotalpcosto, decTot, 1))
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightGray)
-                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(3, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(5, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(6, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
+                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(3, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(5, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(6, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
                     Lreports.Dbh.Rows.Add("", "", "", "", "", "", "", "", "", "")
                     Mcabecera = MClasifOrMarca
                     Lreports.Dbh.Rows.Add("", Mcabecera, "", "", "", "", "", "")
@@ -234,9 +235,9 @@ Partial Public Class RventasNew
                 StotalPsalida += TotPcostoCompra
                 Stotalcostoventa2 += ActualExist
                 Stotalpcosto += Pcostounicompra
-                ' With zero units this Double division gives Infinity or NaN instead of throwing,
-                ' and that value is what gets formatted into the row.
-                Dim PunitPromVenta As Double = NdatoFila.NPrecioVenta / TotPsalida
+                ' With zero units the average unit sale price is left at 0.
+                Dim PunitPromVenta As Double = 0
+                If TotPsalida > 0 Then PunitPromVenta = NdatoFila.NPrecioVenta / TotPsalida
                 Lreports.Dbh.Rows.Add(NCodPrd, NdatoFila.NDescripcion, MClasifOrMarca,
                                        My_Formati(TotPcostoCompra, DevFormatoUnidadINT(NdatoFila.Nmedida), 1),
                                        My_Formati(PunitPromVenta, decTot, 1),
@@ -251,9 +252,9 @@ Partial Public Class RventasNew
                 Gtotalpventa = Gtotalpventa + NdatoFila.NTotalSalidas
                 GTot_prepoCompra = GTot_prepoCompra + NdatoFila.NPrecioVenta
                 Gtotalpcosto = Gtotalpcosto + ActualExist
-                ' This adds the per-unit current cost, not cost times stock, so Total Costo Actual
-                ' is a sum of unit costs.
-                GtotalExistent = GtotalExistent + PrecioCostoProd
+                ' This adds cost times stock, so Total Costo Actual matches the sum of the
+                ' current cost column.
+                GtotalExistent = GtotalExistent + TotExistTotal
                 Stotalpventa = Stotalpventa + Pcostounicompra
                 ' Only products with a non-empty code count toward Total Items.
                 If NCodPrd <> "" Then Gtotal_idproductos = Gtotal_idproductos + 1
@@ -263,11 +264,11 @@ Partial Public Class RventasNew
                 If Nfila = TotReg - 1 Then
                     Lreports.Dbh.Rows.Add("", "Totales " & Mcabecera, Nmoneda & " " & My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(StotalPsalida, 3, 0)), "", My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(Stotalcostoventa2, 3, 0)), "", "", "", "", My_Formati(Stotalpcosto, decTot, 1))
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightGray)
-                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(3, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(5, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(6, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
+                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(3, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(5, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(6, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
                 End If
                 ReportPreparing.ProgresoBar(Nfila)
                 Nfila = Nfila + 1
