@@ -11,8 +11,8 @@ Partial Public Class RventasNew
     ''' </summary>
     Sub Sumar_R1()
         Try
-            ' Blanks every label first. Since the Catch below swallows every error, a failure
-            ' partway through leaves only the labels set before it.
+            ' Blanks every label first. A failure partway through leaves only the labels set
+            ' before it, and the Catch below shows the error message.
             LocalClear()
             Dim i As Integer
             Dim t0 As Double = 0, t1 As Double = 0, t2 As Double = 0, t3 As Double = 0
@@ -392,7 +392,7 @@ Partial Public Class RventasNew
                 MsgBox("¡Existen " & bandera & " Registros alterados por intrusión en la Base de Datos!", vbExclamation, "Intrusión reconocida en la Base de Datos")
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, vbExclamation)
         End Try
     End Sub
 
