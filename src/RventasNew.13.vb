@@ -7,8 +7,8 @@ Partial Public Class RventasNew
         If Db1.Rows.Count = 0 Then Exit Sub
         Dim ss As New FolderBrowserDialog
         Dim x As String
-        ss.RootFolder = Environment.SpecialFolder.MyComputer
         ss.Reset()
+        ss.RootFolder = Environment.SpecialFolder.MyComputer
         ss.ShowDialog()
         ' The dialog result is not checked. A cancel is still caught because SelectedPath stays
         ' empty after Reset.
@@ -310,11 +310,11 @@ Partial Public Class RventasNew
 
     Private Sub SubDepartamentosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SubDepartamentosToolStripMenuItem.Click
         VerificarConten()
-        ' This differs from the departments handler only in the second argument, 2 instead of 1.
-        ' The title text is the same.
+        ' This differs from the departments handler in the second argument, 2 instead of 1.
+        ' The title names subdepartments instead of departments.
         If Otr_ReportedeMovtoProdServDepAndSub(Lblmoneda.Text, 2) = True Then
             Seleccionar(True)
-            Lreports.lbltitulor.Text = "Reporte de Movimiento de Productos y Servicios por Departamentos " & lblOpcione.Text.ToUpper
+            Lreports.lbltitulor.Text = "Reporte de Movimiento de Productos y Servicios por SubDepartamentos " & lblOpcione.Text.ToUpper
             Lreports.MdiParent = main
             Lreports.Label1.Text = "42"
             Lreports.Show()
