@@ -412,8 +412,8 @@ Partial Public Class RventasNew
         ' Exceptions from the dialog or the export are caught and no message is shown.
         Try
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' The separator passed is always ";", whichever filter the user picks.
-                If ExportarReporteConMediosdePagos(Db1, lblOpcione.Text, SaveFileDialog1.FileName, "", ";", False) Then
+                ' The separator passed is a tab for the text filter and ";" otherwise.
+                If ExportarReporteConMediosdePagos(Db1, lblOpcione.Text, SaveFileDialog1.FileName, "", If(SaveFileDialog1.FilterIndex = 2, vbTab, ";"), False) Then
                     MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
                 Else
                     MsgBox("¡Imposible exportar información!", vbExclamation, "Exportar")
