@@ -124,6 +124,9 @@ Partial Class RventasNew
             ' Exceptions raised while the dialogs run or while Print() runs, including ones from
             ' the page handler, end up here and are only shown as a message.
             MessageBox.Show(Exc.Message)
+        Finally
+            PrintPreviewDialog1.Dispose()
+            PrintDialog.Dispose()
         End Try
 
 
