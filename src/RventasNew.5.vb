@@ -10,6 +10,18 @@ Imports System.Drawing.Drawing2D
 Partial Public Class RventasNew
     Inherits System.Windows.Forms.Form
 
+    ' Detail font for the summary print. Assigning a new font releases the previous one.
+    Private mFontDetResumen As Font
+    Private Property FontDet As Font
+        Get
+            Return mFontDetResumen
+        End Get
+        Set(value As Font)
+            If mFontDetResumen IsNot Nothing AndAlso mFontDetResumen IsNot value Then mFontDetResumen.Dispose()
+            mFontDetResumen = value
+        End Set
+    End Property
+
     ''' <summary>
     ''' PrintPage handler that draws the whole summary on one page from values already shown in the
     ''' form's labels. y is the running vertical cursor, and each drawn row or title moves it down.
@@ -17,7 +29,7 @@ Partial Public Class RventasNew
     ''' </summary>
     Private Sub Print_ResumenTotDocs(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
         Dim Font As New Font("Arial", 12, FontStyle.Bold)
-        Dim FontDet As New Font("Arial", 8, FontStyle.Bold)
+        FontDet = New Font("Arial", 8, FontStyle.Bold)
         ' Starting 70 above the top margin leaves room for the header. TituloReportes returns the
         ' y below what it drew.
         Dim y As Single = ev.MarginBounds.Top - 70
@@ -479,11 +491,19 @@ Partial Public Class RventasNew
         FontDet = New Font("Arial", 7, FontStyle.Regular)
         ' The footer is placed at a fixed distance below the bottom margin, not at y. Body text
         ' that runs long can reach or overlap it.
-        ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.com", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, CSng(ev.MarginBounds.Bottom + 20))
+        Using fontPie As New Font("Arial", 6, FontStyle.Regular)
+            ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.1.35 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.com", fontPie, Brushes.Black, x, CSng(ev.MarginBounds.Bottom + 20))
+        End Using
 
         ' The report is always a single page. Anything drawn past the page edge is lost rather
         ' than continued on another page.
         ev.HasMorePages = False
+
+        FontDet = Nothing
+        Font.Dispose()
+        sf.Dispose()
+        sfTitCentro.Dispose()
+        sfTitIzq.Dispose()
 
     End Sub
 
