@@ -180,6 +180,7 @@ Partial Public Class RventasNew
             Dim xproductoRec As New NProductoSeal
             Dim xDepartamentanterior As Integer = 0, xNameDepartant As String = ""
             Dim totalSalidaAbs As Double, xunxexistencia As Double, xEXistenciaOPuesta As Double, xcostoExtOPuesto As Double
+            Dim FuenteNegrita As New Font("Arial", 10, FontStyle.Bold)
             For Each xproductoRec In xlstPrS
                 Dim xDeptnombre As String = ""
                 Dim xDeptCode As Integer = xproductoRec.NDepartament
@@ -235,7 +236,7 @@ Partial Public Class RventasNew
                     xtndepo = XNacu
                     Lreports.Dbh.Rows.Add("", xtndepo, "", "", "", "", "", "")
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightBlue)
-                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
+                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
                 End If
 
                 ' Sorting by group code keeps each group together, so a change of label marks the
@@ -244,11 +245,11 @@ Partial Public Class RventasNew
                 If xtndepo <> XNacu Then
                     Lreports.Dbh.Rows.Add("", "Totales " & xtndepo, Nmoneda & " " & My_Formati(xTotVenta, decTot, 1), FormatearTotalesenCantidades(My_Formati(totalSalida, 3, 0)), "", My_Formati(xTotVenta, decTot, 1), FormatearTotalesenCantidades(My_Formati(XTotalExisActuales, 3, 0)), "", "", "", "", My_Formati(xPCostoTotSal, decTot, 1))
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightGray)
-                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(3, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(5, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(6, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
+                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(3, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(5, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(6, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
 
                     Lreports.Dbh.Rows.Add("", "", "", "", "", "", "", "", "", "")
 
@@ -281,7 +282,8 @@ Partial Public Class RventasNew
 
                 ' Average unit price is net sales over the absolute net quantity. Example: 97.44 /
                 ' 4 = 24.36.
-                Dim xpuni As Double = CDbl(xproductoRec.NPrecioVenta) / xcantidadAbs
+                Dim xpuni As Double = 0
+                If xcantidadAbs > 0 Then xpuni = CDbl(xproductoRec.NPrecioVenta) / xcantidadAbs
                 Lreports.Dbh.Rows.Add(xproductoRec.NCodigo, xproductoRec.NDescripcion, XNacu, _
                                       My_Formati(totalSalidaAbs, DevFormatoUnidadINT(xproductoRec.Nmedida), 1), _
                                      My_Formati(xpuni, decTot, 1),
@@ -296,7 +298,7 @@ Partial Public Class RventasNew
                 xTotCostoExtActual += xproductoRec.NTotalSalidas
                 xTotVentaGeneral += CDbl(xproductoRec.NPrecioVenta)
                 xTotExisGeneral += xcostoExtOPuesto
-                xTotCostoActual += xunxexistencia
+                xTotCostoActual += xEXistenciaOPuesta
                 xPCostoTotSalGeneral += xPCostoSalida
                 ' Only products with a non-empty code count as items.
                 If xcod <> "" Then xcItems += 1
@@ -314,11 +316,11 @@ Partial Public Class RventasNew
                                           "", _
                                           My_Formati(xPCostoTotSal, decTot, 1))
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightGray)
-                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(3, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(5, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
-                    Lreports.Dbh.Item(6, Lreports.Dbh.RowCount - 1).Style.Font = New Font("Arial", 10, FontStyle.Bold)
+                    Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(3, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(5, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
+                    Lreports.Dbh.Item(6, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
 
                 End If
                 ReportPreparing.ProgresoBar(xncnt)
