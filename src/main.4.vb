@@ -41,7 +41,7 @@ Partial Public Class main
         TMRENVOCA.Tag -= 8
         If TMRENVOCA.Tag <= 8 Then TMRENVOCA.Enabled = False : Exit Sub
         Try
-            Me.lblconfiguration.Font = New System.Drawing.Font(lblconfiguration.Font.ToString, CInt(TMRENVOCA.Tag), FontStyle.Bold)
+            Me.lblconfiguration.Font = New System.Drawing.Font(lblconfiguration.Font.FontFamily, CInt(TMRENVOCA.Tag), FontStyle.Bold)
             If lblconfiguration.Visible = False Then lblconfiguration.Visible = True
         Catch ex As Exception
             lblconfiguration.Visible = False
