@@ -516,10 +516,14 @@ Partial Public Class Pagos
     End Sub
 
     ''' <summary>
-    ''' This path does not consult AlertadePagoPrevio. The radio buttons are usually not focused
+    ''' This path checks AlertadePagoPrevio before toggling. The radio buttons are usually not focused
     ''' here, so their handlers skip, and the clearing happens in this method instead.
     ''' </summary>
     Private Sub AlternarPagoExactoPagoMultipleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlternarPagoExactoPagoMultipleToolStripMenuItem.Click
+        If AlertadePagoPrevio = 1 Then
+            MsgBox("¡Existe un pago previo aprovado no se pueden cambiar las formas de pago!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Medios de pagos aprobados parcialmente")
+            Exit Sub
+        End If
         If rbexacto.Checked Then rbmultiple.Checked = True Else rbexacto.Checked = True
         ClearPagos()
         SumaPagos()
