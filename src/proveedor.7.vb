@@ -81,7 +81,7 @@ Partial Public Class proveedor
         Loop While y < ev.MarginBounds.Bottom AndAlso ItemsImpresos <= maximoTotal
 
         ' The footer goes 20 units below the bottom margin, in both branches.
-        If ItemsImpresos < maximoTotal Then
+        If ItemsImpresos <= maximoTotal Then
             y += Fuente1.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", Fuente1, Brushes.Black, x, y)
             y += Fuente1.GetHeight(ev.Graphics)
@@ -336,7 +336,7 @@ Partial Public Class proveedor
         If IsNumeric(txtmaxaretener.Text) = False Then txtmaxaretener.Text = 0
         If txtdir.Text = "" Then
             MsgBox("¡Falta la dirección del Proveedor!", MsgBoxStyle.Exclamation, "Datos incompletos")
-            txtproveedor.Focus()
+            txtdir.Focus()
             Exit Sub
         End If
 
