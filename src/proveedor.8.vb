@@ -105,7 +105,7 @@ Partial Public Class proveedor
                 ExportarReporteS(DbFact, "Exportar Documentos por Pagar ", OpenFD.FileName, "", vbTab, False)
             End If
         Catch ex As Exception
-
+            MsgBox("¡No se pudo exportar el archivo! " & ex.Message, vbCritical, "Error al exportar")
         End Try
 
     End Sub
