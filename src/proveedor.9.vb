@@ -37,9 +37,10 @@ Partial Public Class proveedor
         Savef.Title = "Exportar Listado de Retenciones de " & lblWhat.Text
         Savef.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
-            ' Any error from the dialog or the export is discarded without a message.
+            ' Any error from the dialog or the export is shown to the user.
             If Savef.ShowDialog() = Windows.Forms.DialogResult.OK Then ExportarReporteS(dbhistoric, "Listado de Retenciones de " & lblWhat.Text, Savef.FileName, "", vbTab, False)
         Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation + vbOKOnly, "Error al exportar")
         End Try
     End Sub
     Private Sub TlBuscar_Click(sender As Object, e As EventArgs) Handles TlBuscar.Click
@@ -209,8 +210,8 @@ Partial Public Class proveedor
             DateRet1.Text = DateAdd(DateInterval.Year, -1, CDate(main.LblFecaja.Text)).ToString
             DateRet2.Text = DateRet1.Text
         ElseIf cmbmovingReten.Text = "POR RANGO" Then
-            DateRet1.Enabled = False
-            DateRet2.Enabled = False : DateRet1.Focus()
+            DateRet1.Enabled = True
+            DateRet2.Enabled = True : DateRet1.Focus()
         End If
     End Sub
   
