@@ -22,7 +22,7 @@ Public Class stock
         Dim Lcompr As String = ""
         Dim Flagok As Boolean
         Dim ModePreCost As Boolean = False
-        MyCommand.CommandText = "select pmedida,pexiste,pdeposito1,pdeposito2,pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10,pcomprometido" & Lcompr & ",pproduce,pmoneydif FROM productos where pcode='" & laidenti & "'"
+        MyCommand.CommandText = "select pmedida,pexiste,pdeposito1,pdeposito2,pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10,pcomprometido" & Lcompr & ",pproduce,pmoneydif FROM productos where pcode='" & Replace(laidenti, "'", "''") & "'"
         MyAdapter.SelectCommand = MyCommand
         lexist = 0.0
         ldep1 = 0.0
@@ -166,7 +166,8 @@ Public Class stock
         For i As Integer = 0 To dswqdat.RowCount - 1
             grantotal = CDbl(dswqdat.Item(0, i).Value) * lacantidad
             Dim RetCan As Integer = 1
-            If Set_RellenarExistenciasLocales(dswqdat.Item(1, i).Value) = True Then
+            If Val(dswqdat.Item(4, i).Value) = 4 Then
+            ElseIf Set_RellenarExistenciasLocales(dswqdat.Item(1, i).Value) = True Then
                 If mSitio = "EX" Then
                     If grantotal > lexist Then RetCan = 2
                 ElseIf mSitio = "D1" Then
@@ -446,7 +447,7 @@ Public Class stock
             Else
                 Dim cncant As Double = My_Formati(CDbl(dswqdat.Item(0, i).Value) * Lacantidad, 3)
                 If CrearVarios("UPDATE productos SET pproduce=pproduce-" & Replace(cncant, ",", ".") & ",pproducido=pproducido+" & Replace(cncant, ",", ".") & ",ptotalproducido=ptotalproducido+" & Replace(My_Formati(CDbl(dswqdat.Item(2, i).Value) * cncant, decTot), ",", ".") & " WHERE pcode='" & dswqdat.Item(1, i).Value & "'", 0) Then
-                    HistoricoMovimientosProductosDiarioLocaL(main.LblFecaja.Text, laIdenti, "Uso en producción " & ldetproduce, "", cncant, My_Formati(CDbl(dswqdat.Item(2, i).Value) * cncant, decTot), 1, 0)
+                    HistoricoMovimientosProductosDiarioLocaL(main.LblFecaja.Text, dswqdat.Item(1, i).Value, "Uso en producción " & ldetproduce, "", cncant, My_Formati(CDbl(dswqdat.Item(2, i).Value) * cncant, decTot), 1, 0)
                     Ecnt = Ecnt + 1
                 End If
             End If
@@ -563,8 +564,9 @@ Public Class stock
             If IsValidate Then
                 Dim ccanti As Double = dswqdat.Item(0, i).Value
                 Dim grantotal As Double = ccanti * lacantidad
-                Set_ComprometerProductos(dswqdat.Item(1, i).Value, grantotal, FromWhere, Nsines)
-                Ecnt = Ecnt + 1
+                If Set_ComprometerProductos(dswqdat.Item(1, i).Value, grantotal, FromWhere, Nsines) = 1 Then
+                    Ecnt = Ecnt + 1
+                End If
             End If
         Next
         If Ecnt = validos Then
@@ -630,8 +632,9 @@ Public Class stock
             If IsValidate Then
                 Dim ccanti As Double = dswqdat.Item(0, i).Value
                 Dim grantotal As Double = ccanti * lacantidad
-                Des_ComprometerProductos(dswqdat.Item(1, i).Value, grantotal, FromWhere)
-                Ecnt = Ecnt + 1
+                If Des_ComprometerProductos(dswqdat.Item(1, i).Value, grantotal, FromWhere) = 1 Then
+                    Ecnt = Ecnt + 1
+                End If
             End If
         Next
         If Ecnt = validos Then
@@ -732,9 +735,11 @@ Public Class stock
         Next
         If Ecnt = dswqdat.RowCount Then
             dswqdat.Dispose()
-            Call CrearVarios("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalsalidas=ptotalsalidas+" & PrepararMontosDBLparaDB(VendidoEnBs) & ",pfechav='" & FechaFormatedYMD(main.LblFecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalhoy=ptotalhoy+" & PrepararMontosDBLparaDB(VendidoEnBs) & " WHERE pcode='" & laIdenti & "'", 0)
-            HistoricoMovimientosProductosDiarioLocaL(main.LblFecaja.Text, laIdenti, "Venta en Documento", ndoc1, My_Formati(Lacantidad, 3), My_Formati(VendidoEnBs, decTot), 1, Npedido)
-            Return 1
+            If CrearVarios("UPDATE productos SET pcomprometido=pcomprometido-" & PrepararMontosDBLparaDB(Lacantidad) & ",psalidasx=psalidasx+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalsalidas=ptotalsalidas+" & PrepararMontosDBLparaDB(VendidoEnBs) & ",pfechav='" & FechaFormatedYMD(main.LblFecaja.Text) & "',phoy=phoy+" & PrepararMontosDBLparaDB(Lacantidad) & ",ptotalhoy=ptotalhoy+" & PrepararMontosDBLparaDB(VendidoEnBs) & " WHERE pcode='" & laIdenti & "'", 0) Then
+                HistoricoMovimientosProductosDiarioLocaL(main.LblFecaja.Text, laIdenti, "Venta en Documento", ndoc1, My_Formati(Lacantidad, 3), My_Formati(VendidoEnBs, decTot), 1, Npedido)
+                Return 1
+            End If
+            Return 3
         Else
             dswqdat.Dispose()
             Return 3
