@@ -259,7 +259,7 @@ Partial Public Class RventasNew
                 mtotCantSalidas += rproducto.NTotalSalidas
                 mtotTotalVeR += rproducto.NPrecioVenta
                 mTotalexisR += mExisteAct
-                mtototCostoxexisr += mPcosto
+                mtototCostoxexisr += mTotalcosto
                 mTotalItem += mTotalcostoSalidas
                 ' Rows with an empty code are not counted in Total Items.
                 If Not mcod = "" Then mTotrenglones += 1
