@@ -65,6 +65,8 @@ Public Class RventasTests
         f.lstam.Text = "AM" : f.lstpm.Text = "PM"
         Assert.Equal(0, Cargar(f, D1, D1, "EL DIA", "Bs", h1:="10:00", h2:="12:00"))   ' 09:00 AM is before 10:00 AM
         Assert.Equal(1, Cargar(f, D1, D1, "EL DIA", "Bs", h1:="06:00", h2:="12:00"))
+        f.TxtCriterio.Text = "57,5"
+        Assert.Equal(2, Cargar(f, D1, D2, "POR RANGO", "Bs", "Monto Determinado"))
     End Sub
 
     ' Fails if the printed document list takes the date cell's raw value (date and time) instead of the date the grid shows.
@@ -157,7 +159,7 @@ Public Class RventasTests
 
     ' Fails if a sale's global discount is also stored in its lines: 2 x 10 at 16 % + 5 exempt, 10 % off, charged in
     ' Pagos, must give the sale's discount and total in the items report, sub-total less discount in the product
-    ' summary and in the department report.
+    ' summary and in the department report, whose current cost totals are stock times cost.
     <Fact>
     Public Sub GlobalDiscountCountsOnceInTheReports()
         Dim f = Preparar()
@@ -180,6 +182,9 @@ Public Class RventasTests
         Assert.Equal(My_Formati(25.38, 2, 1), fr.Lreports.lblp6.Text)   ' the sale's total: 18 + 2.88 + 4.50
         f.TodoToolStripMenuItem.PerformClick()
         Assert.Equal(My_Formati(22.5, 2, 1), fr.Lreports.lblp3.Text)
+        Assert.Equal(My_Formati(20, 2, 1), fr.Lreports.lblp5.Text)     ' current cost: stock left times cost, 3 x 4 + 4 x 2
+        f.DepartamentosToolStripMenuItem.PerformClick()
+        Assert.Equal(My_Formati(20, 2, 1), fr.Lreports.lblp5.Text)
         Assert.True(New ReportsAll().Inf_DepMarProv_diario("Itempo", 0))
         Assert.Equal(My_Formati(22.5, 2, 1), fr.Lreports.lblp2.Text)
     End Sub
