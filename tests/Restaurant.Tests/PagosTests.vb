@@ -1,5 +1,5 @@
 Imports MySql.Data.MySqlClient
-' Pagos area (issue 10): charging a quick sale in Pagos, against restaurant_test.
+' Pagos area: charging a quick sale in Pagos, against restaurant_test.
 Public Class PagosTests
     Private Shared Function Valor(sql As String) As Object
         Using cn As New MySqlConnection(CadenaConexion(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal)), cmd As New MySqlCommand(sql, cn)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Financial and administrative reports (issue 17): Rfinanciero's payments and totals by method, BalanceEmpresa's
+''' Financial and administrative reports: Rfinanciero's payments and totals by method, BalanceEmpresa's
 ''' day figures, both in the day's mail (SMTP stand-in on 127.0.0.1:2525 writing /tmp/smtp-mails), the places'
 ''' life report against the by-place report, and the 48-hour check of open places.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports MySql.Data.MySqlClient
 ''' <summary>
-''' Scales (issue 9): Balanzas_all against two network-scale stand-ins, which must be running:
+''' Scales: Balanzas_all against two network-scale stand-ins, which must be running:
 '''   dotnet run --project stubs/scale -- 127.0.0.1 &amp;   dotnet run --project stubs/scale -- 127.0.0.2 &amp;
 ''' and the Departamentos / BalStreCon jobs on restaurant_test.
 ''' </summary>
