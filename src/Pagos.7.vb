@@ -33,8 +33,6 @@ Partial Public Class Pagos
                         DondeBusco = 1
                     End If
                     AjustarPOrdondeBusco(DondeBusco)
-                    objReader.Close()
-                    objReader.Dispose()
                 End Using
             Catch ex As Exception
                 Me.PorRIFToolStripMenuItem.CheckState = CheckState.Checked
