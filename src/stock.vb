@@ -167,6 +167,7 @@ Public Class stock
             grantotal = CDbl(dswqdat.Item(0, i).Value) * lacantidad
             Dim RetCan As Integer = 1
             If Val(dswqdat.Item(4, i).Value) = 4 Then
+                ' A service component has no stock to check.
             ElseIf Set_RellenarExistenciasLocales(dswqdat.Item(1, i).Value) = True Then
                 If mSitio = "EX" Then
                     If grantotal > lexist Then RetCan = 2
