@@ -157,7 +157,7 @@ Partial Public Class RventasNew
                 MyNumFunc = 0
                 ' Non-numeric input leaves 0, which makes the filter ftotal>=0.
                 If IsNumeric(TxtCriterio.Text) Then MyNumFunc = TxtCriterio.Text
-                Fixed = " and ftotal>=" & MyNumFunc.ToString(System.Globalization.CultureInfo.InvariantCulture)
+                Fixed = " and ftotal>=" & PrepararMontosDBLparaDB(MyNumFunc)
             Case Else : Fixed = ""
         End Select
 
