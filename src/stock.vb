@@ -22,7 +22,7 @@ Public Class stock
         Dim Lcompr As String = ""
         Dim Flagok As Boolean
         Dim ModePreCost As Boolean = False
-        MyCommand.CommandText = "select pmedida,pexiste,pdeposito1,pdeposito2,pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10,pcomprometido" & Lcompr & ",pproduce,pmoneydif FROM productos where pcode='" & Replace(laidenti, "'", "''") & "'"
+        MyCommand.CommandText = "select pmedida,pexiste,pdeposito1,pdeposito2,pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10,pcomprometido" & Lcompr & ",pproduce,pmoneydif FROM productos where pcode='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(laidenti) & "'"
         MyAdapter.SelectCommand = MyCommand
         lexist = 0.0
         ldep1 = 0.0
