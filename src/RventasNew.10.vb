@@ -6,10 +6,10 @@ Partial Public Class RventasNew
     ''' when any exception occurs, since the Catch leaves the Boolean at its default.
     ''' </summary>
     Private Function Otr_ReportedeMovtoProdMarcasClasffi(ByVal Nmoneda As String, ByVal MarcaoClassif As Byte) As Boolean
-        Dim GTot_prepoCompra As Double
+        Dim GtotalVentas As Double
         Dim GtotalExistent As Double
-        Dim Gtotalpventa As Double
-        Dim Gtotalpcosto As Double
+        Dim GtotalSalidas As Double
+        Dim GtotalExistencias As Double
         Dim Gtotal_idproductos As Integer
         Dim Nfila As Integer
         Try
@@ -116,7 +116,7 @@ Partial Public Class RventasNew
                 End If
                 ReportPreparing.ProgresoBar(a)
             Next
-            Dim Stotalpventa As Double = 0.0
+            Dim GtotalCostoSalidas As Double = 0.0
             Dim Stotalpcosto As Double = 0.0
             Dim StotalPsalida As Double = 0.0
             Dim Stotalpventa2 As Double = 0.0
@@ -246,16 +246,13 @@ Partial Public Class RventasNew
                                        My_Formati(TotExistTotal, decTot, 1), NdatoFila.NtipoProducto, NdatoFila.Nmedida,
                                        My_Formati(PcosCompra2, decTot, 1),
                                        My_Formati(Pcostounicompra, decTot, 1))
-                ' The grand totals do not match their names: Gtotalpventa sums units (Total
-                ' Salidas), GTot_prepoCompra sums sales, Gtotalpcosto sums current stock, and
-                ' Stotalpventa sums outflow cost.
-                Gtotalpventa = Gtotalpventa + NdatoFila.NTotalSalidas
-                GTot_prepoCompra = GTot_prepoCompra + NdatoFila.NPrecioVenta
-                Gtotalpcosto = Gtotalpcosto + ActualExist
+                GtotalSalidas = GtotalSalidas + NdatoFila.NTotalSalidas
+                GtotalVentas = GtotalVentas + NdatoFila.NPrecioVenta
+                GtotalExistencias = GtotalExistencias + ActualExist
                 ' This adds cost times stock, so Total Costo Actual matches the sum of the
                 ' current cost column.
                 GtotalExistent = GtotalExistent + TotExistTotal
-                Stotalpventa = Stotalpventa + Pcostounicompra
+                GtotalCostoSalidas = GtotalCostoSalidas + Pcostounicompra
                 ' Only products with a non-empty code count toward Total Items.
                 If NCodPrd <> "" Then Gtotal_idproductos = Gtotal_idproductos + 1
                 ' The last group has no following group change to close it, so its totals are
@@ -281,11 +278,11 @@ Partial Public Class RventasNew
             Lreports.lbl5.Text = "Total Costo Actual " & Nmoneda
             Lreports.lbl6.Text = "Total Costos Salida " & Nmoneda
             Lreports.lblp1.Text = CStr(Gtotal_idproductos)
-            Lreports.lblp2.Text = FormatearTotalesenCantidades(My_Formati(Gtotalpventa, 3, 0))
-            Lreports.lblp3.Text = My_Formati(GTot_prepoCompra, decTot, 1)
-            Lreports.lblp4.Text = FormatearTotalesenCantidades(My_Formati(Gtotalpcosto, 3, 0))
+            Lreports.lblp2.Text = FormatearTotalesenCantidades(My_Formati(GtotalSalidas, 3, 0))
+            Lreports.lblp3.Text = My_Formati(GtotalVentas, decTot, 1)
+            Lreports.lblp4.Text = FormatearTotalesenCantidades(My_Formati(GtotalExistencias, 3, 0))
             Lreports.lblp5.Text = My_Formati(GtotalExistent, decTot, 1)
-            Lreports.lblp6.Text = My_Formati(Stotalpventa, decTot, 1)
+            Lreports.lblp6.Text = My_Formati(GtotalCostoSalidas, decTot, 1)
             ReportPreparing.Terminar()
             If Lreports.Dbh.Rows.Count > 0 Then
                 Return True

@@ -124,7 +124,7 @@ Partial Public Class RventasNew
             Next
 
             Dim xPCostoTotSalGeneral As Double = 0.0, xTotVenta As Double = 0.0, totalSalida As Double = 0.0, xPCostoTotSal As Double = 0.0, XTotalExisActuales As Double = 0.0, xtndepo As String = "", xcTot As Integer = 0
-            Dim xTotCostoExtActual As Double, xTotVentaGeneral As Double, xTotExisGeneral As Double, xTotCostoActual As Double, xcItems As Integer, xncnt As Integer
+            Dim xTotSalidasGeneral As Double, xTotVentaGeneral As Double, xTotExisGeneral As Double, xTotCostoActual As Double, xcItems As Integer, xncnt As Integer
             xcTot = xListaProductosallmas.Count
             ' With no products, the progress window closes and the report grid is left as it was.
             If xcTot = 0 Then
@@ -179,7 +179,7 @@ Partial Public Class RventasNew
             End If
             Dim xproductoRec As New NProductoSeal
             Dim xDepartamentanterior As Integer = 0, xNameDepartant As String = ""
-            Dim totalSalidaAbs As Double, xunxexistencia As Double, xEXistenciaOPuesta As Double, xcostoExtOPuesto As Double
+            Dim xcantidadNeta As Double, xcostoUnitario As Double, xcostoExistencia As Double, xexistencia As Double
             Dim FuenteNegrita As New Font("Arial", 10, FontStyle.Bold)
             For Each xproductoRec In xlstPrS
                 Dim xDeptnombre As String = ""
@@ -209,13 +209,11 @@ Partial Public Class RventasNew
                 End If
 
                 If xproductoRec.NtipoProducto = DevTipoProdVendidoSTR(4) Or xproductoRec.NtipoProducto = DevTipoProdSTR(5) Then 'es servicio
-                    xcostoExtOPuesto = 0
-                    xunxexistencia = DevPcostoServicio(xcod)
+                    xexistencia = 0
+                    xcostoUnitario = DevPcostoServicio(xcod)
                 Else
-                    ' Here xcostoExtOPuesto receives the stock quantity and xunxexistencia the
-                    ' unit cost. Services have no stock, so their quantity is 0.
-                    xcostoExtOPuesto = xStock.Get_ExistenceTotal(xcod)
-                    xunxexistencia = DevPcostoProducto(xcod)
+                    xexistencia = xStock.Get_ExistenceTotal(xcod)
+                    xcostoUnitario = DevPcostoProducto(xcod)
                 End If
 
                 If Nmoneda <> Mone.ToString Then
@@ -223,11 +221,11 @@ Partial Public Class RventasNew
                     ' rate.
                     Dim xFactcambioVmov As Double = DevMonedaValorcambioInternaDBL(Nmoneda)
 
-                    xunxexistencia = My_Formati(xunxexistencia / xFactcambioVmov, decTot, 0)
+                    xcostoUnitario = My_Formati(xcostoUnitario / xFactcambioVmov, decTot, 0)
 
                 End If
                 ' Stock value is unit cost times stock on hand. Example: 3.00 x 12 = 36.00.
-                xEXistenciaOPuesta = xunxexistencia * xcostoExtOPuesto
+                xcostoExistencia = xcostoUnitario * xexistencia
 
 
                 ' Only the very first product opens a group header here. Later headers come from
@@ -263,21 +261,20 @@ Partial Public Class RventasNew
                     xPCostoTotSal = 0.0
                 End If
 
-                ' Despite its name, totalSalidaAbs holds the signed net quantity. xcantidadAbs
-                ' holds its absolute value.
-                totalSalidaAbs = xproductoRec.NTotalSalidas
+                ' xcantidadAbs holds the absolute value of the signed net quantity.
+                xcantidadNeta = xproductoRec.NTotalSalidas
                 Dim xPCostoSalida As Double = CDbl(xproductoRec.NPreciocosto)
                 Dim xcostofinalparaSalida As Double = 0
-                Dim xcantidadAbs As Double = totalSalidaAbs
-                If totalSalidaAbs < 0 Then xcantidadAbs = System.Math.Abs(totalSalidaAbs)
+                Dim xcantidadAbs As Double = xcantidadNeta
+                If xcantidadNeta < 0 Then xcantidadAbs = System.Math.Abs(xcantidadNeta)
                 ' Unit cost of sales is total cost over the absolute net quantity. Example: 10.00
                 ' / 4 = 2.50. A net of zero leaves it at 0.
                 If xcantidadAbs > 0 Then
                     xcostofinalparaSalida = xPCostoSalida / xcantidadAbs
                 End If
                 xTotVenta += CDbl(xproductoRec.NPrecioVenta)
-                totalSalida += totalSalidaAbs
-                XTotalExisActuales += xcostoExtOPuesto
+                totalSalida += xcantidadNeta
+                XTotalExisActuales += xexistencia
                 xPCostoTotSal += xPCostoSalida
 
                 ' Average unit price is net sales over the absolute net quantity. Example: 97.44 /
@@ -285,20 +282,20 @@ Partial Public Class RventasNew
                 Dim xpuni As Double = 0
                 If xcantidadAbs > 0 Then xpuni = CDbl(xproductoRec.NPrecioVenta) / xcantidadAbs
                 Lreports.Dbh.Rows.Add(xproductoRec.NCodigo, xproductoRec.NDescripcion, XNacu, _
-                                      My_Formati(totalSalidaAbs, DevFormatoUnidadINT(xproductoRec.Nmedida), 1), _
+                                      My_Formati(xcantidadNeta, DevFormatoUnidadINT(xproductoRec.Nmedida), 1), _
                                      My_Formati(xpuni, decTot, 1),
                                      My_Formati(CDbl(xproductoRec.NPrecioVenta), decTot, 1), _
-                                     My_Formati(xcostoExtOPuesto, DevFormatoUnidadINT(xproductoRec.Nmedida), 1), _
-                                     My_Formati(xEXistenciaOPuesta, decTot, 1), _
+                                     My_Formati(xexistencia, DevFormatoUnidadINT(xproductoRec.Nmedida), 1), _
+                                     My_Formati(xcostoExistencia, decTot, 1), _
                                      xproductoRec.NtipoProducto, _
                                       xproductoRec.Nmedida, _
                                      My_Formati(xcostofinalparaSalida, decTot, 1), _
                                      My_Formati(xPCostoSalida, decTot, 1))
                 ' This sum of net quantities is what lblp2 shows as Total Salidas.
-                xTotCostoExtActual += xproductoRec.NTotalSalidas
+                xTotSalidasGeneral += xproductoRec.NTotalSalidas
                 xTotVentaGeneral += CDbl(xproductoRec.NPrecioVenta)
-                xTotExisGeneral += xcostoExtOPuesto
-                xTotCostoActual += xEXistenciaOPuesta
+                xTotExisGeneral += xexistencia
+                xTotCostoActual += xcostoExistencia
                 xPCostoTotSalGeneral += xPCostoSalida
                 ' Only products with a non-empty code count as items.
                 If xcod <> "" Then xcItems += 1
@@ -334,7 +331,7 @@ Partial Public Class RventasNew
             Lreports.lbl5.Text = "Total Costo Actual " & Nmoneda
             Lreports.lbl6.Text = "Total Costos Salida " & Nmoneda
             Lreports.lblp1.Text = xcItems
-            Lreports.lblp2.Text = FormatearTotalesenCantidades(My_Formati(xTotCostoExtActual, 3, 0))
+            Lreports.lblp2.Text = FormatearTotalesenCantidades(My_Formati(xTotSalidasGeneral, 3, 0))
             Lreports.lblp3.Text = My_Formati(xTotVentaGeneral, decTot, 1)
             Lreports.lblp4.Text = FormatearTotalesenCantidades(My_Formati(xTotExisGeneral, 3, 0))
             Lreports.lblp5.Text = My_Formati(xTotCostoActual, decTot, 1)
