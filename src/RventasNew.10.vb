@@ -120,7 +120,7 @@ Partial Public Class RventasNew
             Dim Stotalpcosto As Double = 0.0
             Dim StotalPsalida As Double = 0.0
             Dim Stotalpventa2 As Double = 0.0
-            Dim Stotalcostoventa2 As Double = 0.0
+            Dim StotalExistencias As Double = 0.0
             Dim Mcabecera As String = ""
             Dim TotReg As Integer = ProductosDIC.Count
             ' With no products, the progress window is closed and the previous report grid is left
@@ -203,9 +203,8 @@ Partial Public Class RventasNew
                 ' header are written before the subtotals are reset. Resetting first would print
                 ' zeros.
                 If Mcabecera <> MClasifOrMarca Then
-                    ' Column 2 repeats the sales subtotal with the currency prefix. Column 6 holds
-                    ' the summed current stock, not a cost.
-                    Lreports.Dbh.Rows.Add("", "Totales " & Mcabecera, Nmoneda & " " & My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(StotalPsalida, 3, 0)), "", My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(Stotalcostoventa2, 3, 0)), "", "", "", "", My_Formati(Stotalpcosto, decTot, 1))
+                    ' Column 2 repeats the sales subtotal with the currency prefix.
+                    Lreports.Dbh.Rows.Add("", "Totales " & Mcabecera, Nmoneda & " " & My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(StotalPsalida, 3, 0)), "", My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(StotalExistencias, 3, 0)), "", "", "", "", My_Formati(Stotalpcosto, decTot, 1))
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightGray)
                     Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
                     Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
@@ -218,48 +217,48 @@ Partial Public Class RventasNew
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightBlue)
                     Stotalpventa2 = 0
                     StotalPsalida = 0
-                    Stotalcostoventa2 = 0
+                    StotalExistencias = 0
                     Stotalpcosto = 0
                 End If
-                Dim Pcostounicompra As Double = NdatoFila.NPreciocosto
-                Dim TotPcostoCompra = NdatoFila.NTotalSalidas
-                Dim PcosCompra2 As Double = 0
-                Dim TotPsalida As Double = TotPcostoCompra
+                Dim CostoTotalSalida As Double = NdatoFila.NPreciocosto
+                Dim CantidadNeta = NdatoFila.NTotalSalidas
+                Dim CostoUniSalida As Double = 0
+                Dim CantidadAbs As Double = CantidadNeta
                 ' The outflow unit cost is total cost over absolute units, so 30 over 3 units
                 ' gives 10. Zero units leaves it at 0.
-                If TotPcostoCompra < 0 Then TotPsalida = Math.Abs(TotPcostoCompra)
-                If TotPsalida > 0 Then
-                    PcosCompra2 = Pcostounicompra / TotPsalida
+                If CantidadNeta < 0 Then CantidadAbs = Math.Abs(CantidadNeta)
+                If CantidadAbs > 0 Then
+                    CostoUniSalida = CostoTotalSalida / CantidadAbs
                 End If
                 Stotalpventa2 += NdatoFila.NPrecioVenta
-                StotalPsalida += TotPcostoCompra
-                Stotalcostoventa2 += ActualExist
-                Stotalpcosto += Pcostounicompra
+                StotalPsalida += CantidadNeta
+                StotalExistencias += ActualExist
+                Stotalpcosto += CostoTotalSalida
                 ' With zero units the average unit sale price is left at 0.
                 Dim PunitPromVenta As Double = 0
-                If TotPsalida > 0 Then PunitPromVenta = NdatoFila.NPrecioVenta / TotPsalida
+                If CantidadAbs > 0 Then PunitPromVenta = NdatoFila.NPrecioVenta / CantidadAbs
                 Lreports.Dbh.Rows.Add(NCodPrd, NdatoFila.NDescripcion, MClasifOrMarca,
-                                       My_Formati(TotPcostoCompra, DevFormatoUnidadINT(NdatoFila.Nmedida), 1),
+                                       My_Formati(CantidadNeta, DevFormatoUnidadINT(NdatoFila.Nmedida), 1),
                                        My_Formati(PunitPromVenta, decTot, 1),
                                        My_Formati(NdatoFila.NPrecioVenta, decTot, 1),
                                        My_Formati(ActualExist, DevFormatoUnidadINT(NdatoFila.Nmedida), 1),
                                        My_Formati(TotExistTotal, decTot, 1), NdatoFila.NtipoProducto, NdatoFila.Nmedida,
-                                       My_Formati(PcosCompra2, decTot, 1),
-                                       My_Formati(Pcostounicompra, decTot, 1))
+                                       My_Formati(CostoUniSalida, decTot, 1),
+                                       My_Formati(CostoTotalSalida, decTot, 1))
                 GtotalSalidas = GtotalSalidas + NdatoFila.NTotalSalidas
                 GtotalVentas = GtotalVentas + NdatoFila.NPrecioVenta
                 GtotalExistencias = GtotalExistencias + ActualExist
                 ' This adds cost times stock, so Total Costo Actual matches the sum of the
                 ' current cost column.
                 GtotalExistent = GtotalExistent + TotExistTotal
-                GtotalCostoSalidas = GtotalCostoSalidas + Pcostounicompra
+                GtotalCostoSalidas = GtotalCostoSalidas + CostoTotalSalida
                 ' Only products with a non-empty code count toward Total Items.
                 If NCodPrd <> "" Then Gtotal_idproductos = Gtotal_idproductos + 1
                 ' The last group has no following group change to close it, so its totals are
                 ' written after its final product row. This needs Nfila to reach TotReg - 1
                 ' exactly once.
                 If Nfila = TotReg - 1 Then
-                    Lreports.Dbh.Rows.Add("", "Totales " & Mcabecera, Nmoneda & " " & My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(StotalPsalida, 3, 0)), "", My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(Stotalcostoventa2, 3, 0)), "", "", "", "", My_Formati(Stotalpcosto, decTot, 1))
+                    Lreports.Dbh.Rows.Add("", "Totales " & Mcabecera, Nmoneda & " " & My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(StotalPsalida, 3, 0)), "", My_Formati(Stotalpventa2, decTot, 1), FormatearTotalesenCantidades(My_Formati(StotalExistencias, 3, 0)), "", "", "", "", My_Formati(Stotalpcosto, decTot, 1))
                     ColorearUnaLinea(Lreports.Dbh, Lreports.Dbh.RowCount - 1, Color.LightGray)
                     Lreports.Dbh.Item(1, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
                     Lreports.Dbh.Item(2, Lreports.Dbh.RowCount - 1).Style.Font = FuenteNegrita
