@@ -143,7 +143,7 @@ Partial Public Class RventasNew
             Next
             '+--------------
 
-            Dim mTotalItem As Double = 0, mTotalVeR As Double = 0, mTotalSal As Double = 0, mTotalCosR As Double = 0, mTotalExis As Double = 0
+            Dim mtotCostoSalidas As Double = 0, mTotalVeR As Double = 0, mTotalSal As Double = 0, mTotalCosR As Double = 0, mTotalExis As Double = 0
             Dim mtotCantSalidas, mtotTotalVeR, mTotalexisR, mtototCostoxexisr As Double
             Dim mTotrenglones, mcontdireg As Integer
             Dim mempleadomayor As String = ""
@@ -260,7 +260,7 @@ Partial Public Class RventasNew
                 mtotTotalVeR += rproducto.NPrecioVenta
                 mTotalexisR += mExisteAct
                 mtototCostoxexisr += mTotalcosto
-                mTotalItem += mTotalcostoSalidas
+                mtotCostoSalidas += mTotalcostoSalidas
                 ' Rows with an empty code are not counted in Total Items.
                 If Not mcod = "" Then mTotrenglones += 1
                 ' Progress is reported before the counter advances, so it runs from 0 to the count
@@ -283,7 +283,7 @@ Partial Public Class RventasNew
             Lreports.lblp3.Text = My_Formati(mtotTotalVeR, decTot, 1)
             Lreports.lblp4.Text = FormatearTotalesenCantidades(My_Formati(mTotalexisR, 3))
             Lreports.lblp5.Text = My_Formati(mtototCostoxexisr, decTot, 1)
-            Lreports.lblp6.Text = My_Formati(mTotalItem, decTot, 1)
+            Lreports.lblp6.Text = My_Formati(mtotCostoSalidas, decTot, 1)
             ReportPreparing.Terminar()
             If Lreports.Dbh.Rows.Count > 0 Then
                 Return True
