@@ -189,4 +189,18 @@ Public Class ProveedorTests
         Assert.Equal(0D, CDec(Sql("SELECT psalidasx FROM productos WHERE pcode='TST-1'")))
         Assert.Equal("1:3.000:11.000|0:3.000:14.000", Sql("SELECT GROUP_CONCAT(CONCAT(mlink, ':', mcantidad, ':', mexistefinal) ORDER BY mid SEPARATOR '|') FROM moveproducts WHERE mcode='TST-1'"))
     End Sub
+
+    ' Fails if a combo with a service component (type 4) is reported unavailable, or if finishing its production logs
+    ' the product component's use under the combo's code.
+    <Fact>
+    Public Sub ComboWithAServiceIsAvailableAndItsProductionIsLoggedPerComponent()
+        Sql("DELETE FROM moveproducts WHERE mcode IN ('TCB', 'TCB-P'); DELETE FROM comboss WHERE ccode1='TCB';" &
+            "REPLACE INTO productos (pcode, pdescribe, pexiste, pproduce) VALUES ('TCB-P', 'Componente', 10, 2);" &
+            "INSERT INTO comboss (ccode1, ccode2, ccosto, cporc1, pdepaid) VALUES ('TCB', 'TCB-P', 3, 2, 0), ('TCB', 'TCB-S', 0, 1, 4)")
+        Restaurant.My.MyProject.Forms.main.LblFecaja.Text = Today.ToShortDateString
+        Dim s As New stock
+        Assert.Equal(1, s.Get_ExisteCombos("TCB", 1, "EX"))
+        Assert.Equal(1, s.Set_ComBO_ProducirFIN("TCB", 1, "lote"))
+        Assert.Equal("TCB-P:2.000", Sql("SELECT GROUP_CONCAT(CONCAT(mcode, ':', mcantidad)) FROM moveproducts WHERE mcode IN ('TCB', 'TCB-P')"))
+    End Sub
 End Class
