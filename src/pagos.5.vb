@@ -76,7 +76,7 @@ Partial Public Class Pagos
             ' ccompras is incremented rather than overwritten, so running this twice for the same
             ' sale counts the amount twice. The match strips dashes from the stored crif only,
             ' while bfind has both dots and dashes removed.
-            If ClienteListo Then If Module1.CrearVarios("Update clientes Set ccompras=ccompras + " & PrepararMontosDBLparaDB(CStr(CDbl(lblfinal.Text))) & ",cfechaulcompra='" & FechaFormatedYMD(main.LblFecaja.Text) & "',cultimacompra=" & PrepararMontosDBLparaDB(CStr(CDbl(lblfinal.Text))) & " where replace(crif,'-','') ='" & RifSql & "';", 0) Then Actualizado = True
+            If ClienteListo Then If Module1.CrearVarios("Update clientes Set ccompras=ccompras + " & PrepararMontosDBLparaDB(CDbl(lblfinal.Text)) & ",cfechaulcompra='" & FechaFormatedYMD(main.LblFecaja.Text) & "',cultimacompra=" & PrepararMontosDBLparaDB(CDbl(lblfinal.Text)) & " where replace(crif,'-','') ='" & RifSql & "';", 0) Then Actualizado = True
             Return Actualizado
         End If
     End Function
