@@ -243,8 +243,7 @@ Partial Public Class BalStreCon
 
     Private Sub Tlkillbalanzas_Click(sender As Object, e As EventArgs) Handles tlkillbalanzas.Click
         If Db2.RowCount = 0 Then Exit Sub
-        ' A result of 7 means the user chose No.
-        Dim resp As Integer = MsgBox("¿Desea eliminar el listado de balanzas?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Eliminar listados") : If resp = 7 Then Exit Sub
+        Dim resp As Integer = MsgBox("¿Desea eliminar el listado de balanzas?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Eliminar listados") : If resp = MsgBoxResult.No Then Exit Sub
         ' Saving the cleared grid writes an empty per-profile file. Later loads then find that
         ' file and no longer fall back to the shared list.
         Db2.Rows.Clear() : Dim saved As Boolean = SaveListBal(Val(LblProfile.Tag)) : tlkillbalanzas.Enabled = False

@@ -282,8 +282,7 @@ b.lyo,b.ltasacambio,b.lmonedeuda,b.ltotaldeuda,b.ltotalpagado from lista_gastos 
             MsgBox("¡No Puede Eliminar un Proveedor con Deuda o Saldo a Favor!", MsgBoxStyle.Exclamation, "Inconsistencia de Datos")
         Else
             Dim op As Integer = MsgBox("¿Desea eliminar al proveedor?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Proveedores")
-            ' A result of 7 is No, which leaves the supplier untouched.
-            If op = 7 Then Exit Sub
+            If op = MsgBoxResult.No Then Exit Sub
             HRespA = False
             Seguro(8, "")
             If HRespA = True Then

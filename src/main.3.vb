@@ -198,10 +198,8 @@ Partial Public Class main
         If LblFecaja.Text = Today.Date.ToString("dd/MM/yyyy") Then
             MsgBox("La fecha del programa es: " & LblFecaja.Text & vbCrLf & "Fecha de computador: " & Today.Date & vbCrLf & "Si Finaliza el día no podrá iniciarlo hasta mañana", MsgBoxStyle.Critical, "Finalizar día")
         End If
-        ' The style 36 is vbYesNo (4) plus vbQuestion (32), and the result 7 is vbNo, so the close
-        ' stops only when the user answers No.
-        Dim sure As Integer = MsgBox("¿Confirme que desea Finalizar el día  " & LblFecaja.Text & "?", 36, "Finalizar dia")
-        If sure = 7 Then Exit Sub
+        Dim sure As Integer = MsgBox("¿Confirme que desea Finalizar el día  " & LblFecaja.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Finalizar dia")
+        If sure = MsgBoxResult.No Then Exit Sub
         If claveendday Then
             ' Cleared first so that only a True set by this Seguro call lets the close go on, and
             ' a True left over from an earlier permission check cannot pass.
