@@ -1,5 +1,5 @@
 ''' <summary>
-''' Progress-bar grid column of the larger program. RventasNew.3.vb only imports this type
+''' Progress-bar grid column of the larger program. RventasNew.CargarDocumentos.vb only imports this type
 ''' (`Imports Restaurant.DataGridViewProgressColumn`) and uses none of its members, so it holds none.
 ''' </summary>
 Public Class DataGridViewProgressColumn

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Grid style helpers of the larger program. RventasNew.3.vb only imports this type
+''' Grid style helpers of the larger program. RventasNew.CargarDocumentos.vb only imports this type
 ''' (`Imports Restaurant.Estilos`) and calls none of its members, so it holds none.
 ''' </summary>
 Public Class Estilos
