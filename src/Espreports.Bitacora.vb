@@ -72,17 +72,17 @@ Partial Public Class Espreports
                 Dim encabezado As String = "<th bgcolor='#CCCCCC' scope='col'>#</th><th bgcolor='#CCCCCC' scope='col'>Concepto</th><th align='right' scope='col' bgcolor='#CCCCCC'>Total</th>"
                 htm.PrintHTM(encabezado, "tr", 0, False, "")
                 Dim fila As String
-                ' Each fund row appears only when its own amount is positive. The row numbers 1, 2
-                ' and 3 stay fixed to the currency, so a skipped currency leaves a gap.
-                If CDbl(datos(22)) > 0 Then
+                ' Each fund row appears only when its own amount is numeric and positive. The row
+                ' numbers 1, 2 and 3 stay fixed to the currency, so a skipped currency leaves a gap.
+                If IsNumeric(datos(22)) AndAlso CDbl(datos(22)) > 0 Then
                     fila = "<td class='ftit5'>1</td> <td class='ftit5'>Efectivo en " & Mone.ToString() & "</td><td class='ftit5'>" & datos(22) & "</td>"
                     htm.PrintHTM(fila, "tr", 0, False, "")
                 End If
-                If CDbl(datos(23)) > 0 Then
+                If IsNumeric(datos(23)) AndAlso CDbl(datos(23)) > 0 Then
                     fila = "<td class='ftit5'>2</td> <td class='ftit5'>Efectivo en " & Monex1.ToString() & "</td><td class='ftit5'>" & datos(23) & "</td>"
                     htm.PrintHTM(fila, "tr", 0, False, "")
                 End If
-                If CDbl(datos(24)) > 0 Then
+                If IsNumeric(datos(24)) AndAlso CDbl(datos(24)) > 0 Then
                     fila = "<td class='ftit5'>3</td> <td class='ftit5'>Efectivo en " & Monex2.ToString() & "</td><td class='ftit5'>" & datos(24) & "</td>"
                     htm.PrintHTM(fila, "tr", 0, False, "")
                 End If
@@ -606,7 +606,7 @@ Partial Public Class Espreports
                     ' The x21 fields map as follows. 1 to 3 are category 1 in Mone, Monex1 and
                     ' Monex2; 4 to 6 category 2; 7 to 9 category 3; 10 to 12 category 4; 13 to 16
                     ' are printed under categories 0, 5, 6 and 7.
-                    If UBound(partes) > 10 Then
+                    If UBound(partes) > 15 Then
                         htm.PrintHTM("<table width=auto border='1'>", "", 0, False, "")
                         htm.PrintHTM("<tr><th bgcolor='#D0DFDF'  scope='col'>#</th><th bgcolor='#D0DFDF' align='left' scope='col'>Concepto</th><th bgcolor='#D0DFDF' align='left' scope='col'>Moneda</th><th bgcolor='#D0DFDF' align='right' scope='col'>Total</th></tr>", "", 0, False, "")
                         Dim nFilas As Integer = 0

@@ -836,7 +836,7 @@ Public Class FctDig_CGImprenta
 
             ' Example with decTot 2: qty 2 and price 50 give 100. A 10 in column 16 takes away 10,
             ' leaving 90. A prdes of 5 takes away 4.5, leaving 85.5. A 16 percent rate then gives
-            ' a tax of 13.68. Both prdes and prRec reduce the net.
+            ' a tax of 13.68. prdes reduces the net and prRec adds to it.
             Dim qty As Double = My_Formati(CDbl(griddet2a(0, i).Value), 3, 0)
             Dim Precio As Double = My_Formati(CDbl(griddet2a(3, i).Value), decTot, 0)
             Dim montoNx As Double = My_Formati(Precio * qty, decTot, 0)
@@ -844,7 +844,7 @@ Public Class FctDig_CGImprenta
             Dim netoArtx As Double = My_Formati(montoNx - NRecargototalsaux, decTot, 0)
             Dim auxDesc As Double = My_Formati(netoArtx * prdes / 100, decTot, 0)
             Dim auxRec As Double = My_Formati(netoArtx * prRec / 100, decTot, 0)
-            netoArtx = My_Formati(netoArtx - (auxDesc + auxRec), decTot, 0)
+            netoArtx = My_Formati(netoArtx - auxDesc + auxRec, decTot, 0)
             Dim NmontoIVA As Double = My_Formati(NRecargototalsaux + auxDesc - auxRec, decTot, 0)
             MontoDctoforItm += auxDesc
             Dim impuestoArt As Double = 0
@@ -882,7 +882,7 @@ Public Class FctDig_CGImprenta
                                 ",""TaxAmountThirdVES"":" & PrepararMontosDBLparaDB(TaxAmountThirds(0)) &
                                 ",""TaxBaseThirdVES"":" & PrepararMontosDBLparaDB(BasesImpoThrids(0)) &
                                 ",""TaxPercentThirdVES"":" & PrepararMontosDBLparaDB(Iva1) &
-                                ",""TotalThirdVES"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalThirds, NtipoMOnedaX)) &
+                                ",""TotalThirdVES"":" & PrepararMontosDBLparaDB(MontoTotalThirds) &
                             ",""IsThird"":" & "true" & ",")
         End If
 
@@ -891,9 +891,9 @@ Public Class FctDig_CGImprenta
         ' twice: converted with LTmonedaCH, and unchanged in the matching VES field, so amounts
         ' must be passed in VES.
         NmensajenotPF.Append("{" & """SerieStrongId"":""" & strongIdTemp & """" & ",""DocumentType"":""" & taxetd & """" &
-                             ",""Number"":""" & Fiscalnumber & """" & ",""EmissionDateAndTime"":""2025 - 2 - 11T16:10:53.249Z""" &
-                             ",""Name"":""" & clinti & """" & ",""FiscalRegistry"":""" & cii & """" &
-                             ",""Address"":""" & Ndireccione & """" & ",""Phone"":""" & Ntelefcliente & """" & ",""EmailTo"":""" & Nemail & """" &
+                             ",""Number"":""" & Fiscalnumber & """" & ",""EmissionDateAndTime"":""" & FechaEmite & "T" & Format(Now, "HH:mm:ss") & """" &
+                             ",""Name"":""" & System.Web.HttpUtility.JavaScriptStringEncode(clinti) & """" & ",""FiscalRegistry"":""" & cii & """" &
+                             ",""Address"":""" & System.Web.HttpUtility.JavaScriptStringEncode(Ndireccione) & """" & ",""Phone"":""" & Ntelefcliente & """" & ",""EmailTo"":""" & Nemail & """" &
                              ",""PaymentType"":""" & det_Pago & """" & ",""Currency"":""" & TipoMoneda & """" &
                              ",""PreviousBalance"":" & 0 & ",""Discount"":" & 0 & ",""ExemptAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) &
                              ",""TaxBase"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(0), NtipoMOnedaX)) & ",""TaxAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, TaxAmount(0), NtipoMOnedaX)) & ",""TaxPercent"":" & PrepararMontosDBLparaDB(Iva1) &
@@ -1019,7 +1019,7 @@ Public Class FctDig_CGImprenta
             Dim netoArtx As Double = My_Formati(montoNx - NRecargototalsaux, decTot, 0)
             Dim auxDesc As Double = My_Formati(netoArtx * prdes / 100, decTot, 0)
             Dim auxRec As Double = My_Formati(netoArtx * prRec / 100, decTot, 0)
-            netoArtx = My_Formati(netoArtx - (auxDesc + auxRec), decTot, 0)
+            netoArtx = My_Formati(netoArtx - auxDesc + auxRec, decTot, 0)
             Dim NmontoIVA As Double = My_Formati(NRecargototalsaux + auxDesc - auxRec, decTot, 0)
             MontoDctoforItm += auxDesc
             Dim impuestoArt As Double = 0
@@ -1039,9 +1039,9 @@ Public Class FctDig_CGImprenta
         ' All header totals are 0 and the exchange rate is 1. Extra carries the origin and
         ' receiving warehouse names and addresses plus the reason text.
         NmensajenotPF.Append("{" & """SerieStrongId"":""" & strongIdTemp & """" & ",""DocumentType"":""" & taxetd & """" &
-                             ",""Number"":""" & Fiscalnumber & """" & ",""EmissionDateAndTime"":""2025 - 2 - 11T16:10:53.249Z""" &
-                             ",""Name"":""" & clinti & """" & ",""FiscalRegistry"":""" & cii & """" &
-                             ",""Address"":""" & Ndireccione & """" & ",""Phone"":""" & Ntelefcliente & """" & ",""EmailTo"":""" & Nemail & """" &
+                             ",""Number"":""" & Fiscalnumber & """" & ",""EmissionDateAndTime"":""" & FechaEmite & "T" & Format(Now, "HH:mm:ss") & """" &
+                             ",""Name"":""" & System.Web.HttpUtility.JavaScriptStringEncode(clinti) & """" & ",""FiscalRegistry"":""" & cii & """" &
+                             ",""Address"":""" & System.Web.HttpUtility.JavaScriptStringEncode(Ndireccione) & """" & ",""Phone"":""" & Ntelefcliente & """" & ",""EmailTo"":""" & Nemail & """" &
                              ",""PaymentType"":""" & det_Pago & """" &
                              ",""TemplateName"":""" & "SandboxGD" & """" &
                              ",""Currency"":""" & TipoMoneda & """" &

@@ -879,11 +879,11 @@ Public Class FctDig_Unidigital
             Dim MontoTotalItemNeto As Double = My_Formati(Montocantitt - DescMontoXItem, decTot, 0)
             Dim MtoDesc As Double = My_Formati(MontoTotalItemNeto * prdes / 100, decTot, 0)
             Dim Mtorecr As Double = My_Formati(MontoTotalItemNeto * prRec / 100, decTot, 0)
-            ' Both the general discount and the surcharge amounts are subtracted here. Example
+            ' The general discount is subtracted here and the surcharge added. Example
             ' with quantity 2, unit price 50, column 16 = 10, prdes 5, prRec 0 and a 16% tax: 100
             ' gross, 90 after the item percentage, 85.5 as Amount, tax 13.68, TotalAmount 99.18.
             ' My_Formati is applied at every step.
-            MontoTotalItemNeto = My_Formati(MontoTotalItemNeto - (MtoDesc + Mtorecr), decTot, 0)
+            MontoTotalItemNeto = My_Formati(MontoTotalItemNeto - MtoDesc + Mtorecr, decTot, 0)
             Dim TotalNeto As Double = My_Formati(DescMontoXItem + MtoDesc - Mtorecr, decTot, 0)
             acumuladoDescItems += MtoDesc
 
@@ -964,7 +964,7 @@ Public Class FctDig_Unidigital
                             """TaxAmountThirdVES"":" & PrepararMontosDBLparaDB(TaxAmountThirds(0)) & "," &
                             """TaxBaseThirdVES"":" & PrepararMontosDBLparaDB(BasesImpoThrids(0)) & "," &
                             """TaxPercentThirdVES"":" & PrepararMontosDBLparaDB(Iva1) & "," &
-                            """TotalThirdVES"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, MontoTotalThirds, NtipoMOnedaX)) & "," &
+                            """TotalThirdVES"":" & PrepararMontosDBLparaDB(MontoTotalThirds) & "," &
                             """IsThird"":true,"
             )
         End If
@@ -980,8 +980,8 @@ Public Class FctDig_Unidigital
         ' BasesImpo is read at 0 general, 1 reduced, 2 sumptuary and 4 exempt, and TaxAmount at 0
         ' to 2 likewise. Converted fields go through LTmonedaCH with ntasaCambioMoneda, while the
         ' VES fields take the same values unconverted.
-        bodyDetail.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & tipofct & """,""Number"":""" & DocNumber & """,""EmissionDateAndTime"":""2025 - 2 - 11T16:10:53.249Z""," &
-                             """Name"":""" & clinti & """,""FiscalRegistryCode"":""" & CodeTaxItemrlx & """,""FiscalRegistry"":""" & BuffIdCostoitem & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """," &
+        bodyDetail.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & tipofct & """,""Number"":""" & DocNumber & """,""EmissionDateAndTime"":""" & FechaEmite & "T" & Format(Now, "HH:mm:ss") & """," &
+                             """Name"":""" & System.Web.HttpUtility.JavaScriptStringEncode(clinti) & """,""FiscalRegistryCode"":""" & CodeTaxItemrlx & """,""FiscalRegistry"":""" & BuffIdCostoitem & """,""Address"":""" & System.Web.HttpUtility.JavaScriptStringEncode(Ndireccione) & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """," &
                              """PaymentType"":""" & det_Pago & """,""Currency"":""" & TipoM & """,""PreviousBalance"":" & 0 & "," &
                              """Discount"":" & 0 & "," &   'si aplica descuento items
                              """ExemptAmount"":" & PrepararMontosDBLparaDB(LTmonedaCH(ntasaCambioMoneda, BasesImpo(4), NtipoMOnedaX)) & "," &
@@ -1147,7 +1147,7 @@ Public Class FctDig_Unidigital
             Dim MontoTotalItemNeto As Double = My_Formati(Montocantitt - DescMontoXItem, decTot, 0)
             Dim MtoDesc As Double = My_Formati(MontoTotalItemNeto * prdes / 100, decTot, 0)
             Dim Mtorecr As Double = My_Formati(MontoTotalItemNeto * prRec / 100, decTot, 0)
-            MontoTotalItemNeto = My_Formati(MontoTotalItemNeto - (MtoDesc + Mtorecr), decTot, 0)
+            MontoTotalItemNeto = My_Formati(MontoTotalItemNeto - MtoDesc + Mtorecr, decTot, 0)
             Dim TotalNeto As Double = My_Formati(DescMontoXItem + MtoDesc - Mtorecr, decTot, 0)
             acumuladoDescItems += MtoDesc
 
@@ -1180,8 +1180,8 @@ Public Class FctDig_Unidigital
         bodyDetail.Length = 0
         ' Unlike the invoice, the customer id goes into FiscalRegistry with its prefix letter and
         ' without FiscalRegistryCode. Extra carries origin, destination and reason.
-        bodyDetail.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & tipofct & """,""Number"":""" & DocNumber & """,""EmissionDateAndTime"":""2025 - 2 - 11T16:10:53.249Z""," &
-                             """Name"":""" & clinti & """,""FiscalRegistry"":""" & cii & """,""Address"":""" & Ndireccione & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """," &
+        bodyDetail.Append("{""SerieStrongId"":""" & strongIdTemp & """,""DocumentType"":""" & tipofct & """,""Number"":""" & DocNumber & """,""EmissionDateAndTime"":""" & FechaEmite & "T" & Format(Now, "HH:mm:ss") & """," &
+                             """Name"":""" & System.Web.HttpUtility.JavaScriptStringEncode(clinti) & """,""FiscalRegistry"":""" & cii & """,""Address"":""" & System.Web.HttpUtility.JavaScriptStringEncode(Ndireccione) & """,""Phone"":""" & Ntelefcliente & """,""EmailTo"":""" & Nemail & """," &
                              """PaymentType"":""" & det_Pago & """,""TemplateName"":""" & "SandboxGD" & """,""Currency"":""" & TipoM & """," &
                              """ExemptAmount"":" & 0 & "," &
                              """TaxBase"":" & 0 & "," &

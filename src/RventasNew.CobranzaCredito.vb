@@ -85,7 +85,7 @@ Partial Public Class RventasNew
                 If Db1.Item(7, i).Value = "CREDITO" Then
                     Dim Total As Double = 0
                     If IsNumeric(Db1.Item(8, i).Value) = True Then Total = Db1.Item(8, i).Value
-                    Lreports.Dbh.Rows.Add(Db1.Item(0, i).Value, Db1.Item(1, i).Value, Db1.Item(3, i).Value, Db1.Item(5, i).Value, Db1.Item(6, i).Value, Db1.Item(7, i).Value, Db1.Item(0, i).Value, My_Formati(Total, decTot, 1))
+                    Lreports.Dbh.Rows.Add(Db1.Item(0, i).Value, Db1.Item(1, i).Value, Db1.Item(3, i).Value, Db1.Item(5, i).Value, Db1.Item(6, i).Value, Db1.Item(7, i).Value, Consultar("select fvence from ventas where fpedid=@p0", Db1.Item(2, i).Value), My_Formati(Total, decTot, 1))
                     Totalventa = Totalventa + Total
                 End If
             Next

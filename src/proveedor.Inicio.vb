@@ -6,7 +6,8 @@ Partial Public Class proveedor
 
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SalirToolStripMenuItem.Click
         Me.Close()
-        Me.Dispose()
+        ' FormClosing keeps the form open while TlSave is enabled; then it is not disposed either.
+        If TlSave.Enabled = False Then Me.Dispose()
     End Sub
 
     Private Sub proveedor_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

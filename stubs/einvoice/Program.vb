@@ -1,9 +1,10 @@
 ' Stand-in for the digital-invoice web service "digitalinvoice-core" used by src/FctDig_CGImprenta.vb,
 ' FctDig_Serdimpre.vb and FctDig_Unidigital.vb, for tests and demos on one machine; it is not the real service.
 ' HTTP on 127.0.0.1, every call a POST under /digitalinvoice-core/: user/login issues a token that the other calls
-' then require (401 without it); series/list answers from its own series; documents/createandapprove gives the next
-' control number of the document's series and keeps the document; documents/serie/{id}/type/{t}/number/{n}/anulled/false
-' answers that control number from what it kept; documents/notified queues an e-mail of a kept document.
+' then require (401 without it); series/list answers from its own series; documents/createandapprove refuses an
+' emission date that is not ISO 8601, else gives the next control number of the document's series and keeps the
+' document; documents/serie/{id}/type/{t}/number/{n}/anulled/false answers that control number from what it kept;
+' documents/notified queues an e-mail of a kept document.
 ' Everything lives in memory (a restart forgets tokens and documents). Bodies never contain "|" (the clients split on it).
 ' Run: dotnet run --project stubs/einvoice [-- port]   (default 8091; settings URL http://127.0.0.1:8091/digitalinvoice-core/)
 Imports System.Net
@@ -79,7 +80,10 @@ Module Program
                 Dim d = JsonDocument.Parse(cuerpo).RootElement
                 Dim serie = Series.FirstOrDefault(Function(s) s.StrongId = d.GetProperty("SerieStrongId").GetString())
                 If serie Is Nothing Then Return New With {.hasErrors = True, .result = CType(Nothing, String), .information = {"Serie no existe"}, .success = New String() {}}
-                Dim tipo = d.GetProperty("DocumentType").GetString(), numero = CLng(d.GetProperty("Number").GetString())
+                Dim tipo = d.GetProperty("DocumentType").GetString(), numero = CLng(d.GetProperty("Number").GetString()), emitido As Date
+                If Not d.GetProperty("EmissionDateAndTime").TryGetDateTime(emitido) Then
+                    Return New With {.hasErrors = True, .result = CType(Nothing, String), .information = {"Fecha de emisión no válida"}, .success = New String() {}}
+                End If
                 If Documentos.Any(Function(x) x.Serie = serie.StrongId AndAlso x.Tipo = tipo AndAlso x.Numero = numero) Then
                     Return New With {.hasErrors = True, .result = CType(Nothing, String), .information = {$"Documento {tipo} {numero} ya existe"}, .success = New String() {}}
                 End If

@@ -15,21 +15,21 @@ Public Class FctDigTests
     End Sub
 
     ' Provider saved as a user does, in the program's folder (where splash puts RutaLocal and RutaMain).
-    Private Sub Guardar(proveedor As String, Optional url As String = Servicio)
+    Private Sub Guardar(proveedor As String, Optional url As String = Servicio, Optional serie As String = "1")
         TestDb.UseTestDatabase()
         RutaLocal.Length = 0 : RutaLocal.Append(Global.Restaurant.My.MyProject.Application.Info.DirectoryPath & "\")
         RutaMain.Length = 0 : RutaMain.Append(RutaLocal.ToString) : Empfolder = ""
         Dim f As Fact_digi_config = Global.Restaurant.My.MyProject.Forms.Fact_digi_config
         f.Show()
         f.CmbProveedor.SelectedItem = proveedor
-        f.TxtDet1.Text = "prueba" : f.TxtDet2.Text = "clave" : f.TxtDet3.Text = "1" : f.TxtDet4Ext.Text = url
+        f.TxtDet1.Text = "prueba" : f.TxtDet2.Text = "clave" : f.TxtDet3.Text = serie : f.TxtDet4Ext.Text = url
         ConRespuestas(Sub() f.BtnGuardar.PerformClick())
         f.Close()
     End Sub
 
     ' A stored invoice whose number was already taken.
-    Private Function Preparar(url As String, proveedor As String, Optional ftipo As String = "FCT") As String
-        Guardar(proveedor, url)
+    Private Function Preparar(url As String, proveedor As String, Optional ftipo As String = "FCT", Optional serie As String = "1") As String
+        Guardar(proveedor, url, serie)
         Dim numero As String = CStr(New Random().Next(100000, 999999))
         Sql("update correlativos set cnumero=@n where letra='" & If(ftipo = "NTE", "d", "a") & "'", numero)
         Sql("insert into ventas (fdate,ftipo,fpedid,fnumero,fclienten,fclienterif,ftotal,fbase1,fiva1) values (curdate(),'" & ftipo & "',@n,@n,'Cliente Prueba','V12345678',116,100,16)", numero)
@@ -66,6 +66,19 @@ Public Class FctDigTests
         Assert.True(Enviar(numero, "NTE"))
         Assert.Equal(NuevoProveedorDigital("Unidigital").ObtenerNroControl("GD", numero), Sql("select fuuid from ventas where ftipo='NTE' and fnumero=@n", numero))
         Assert.Equal(CLng(numero), CLng(Sql("select cnumero from correlativos where letra='d'")))
+    End Sub
+
+    ' Every provider sends the sale's own emission date, and a customer name with quotes and a backslash as valid JSON.
+    <Fact>
+    Public Sub CadaProveedorEnviaLaFechaYUnNombreConComillas()
+        For Each proveedor As String In {"CGImprenta", "Serdimpre", "Unidigital"}
+            ' CGImprenta takes the series' strong id itself, the others its name.
+            Dim numero As String = Preparar(Servicio, proveedor, serie:=If(proveedor = "CGImprenta", "SERIE-A-0001", "1"))
+            Sql("update ventas set fclienten='Cliente ""Prueba"" \\ B' where ftipo='FCT' and fnumero=@n", numero)
+            Dim enviado As Boolean
+            ConRespuestas(Sub() enviado = Enviar(numero))   ' a refused document shows a message
+            Assert.True(enviado, proveedor)
+        Next
     End Sub
 
     <Fact>

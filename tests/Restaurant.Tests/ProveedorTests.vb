@@ -38,8 +38,10 @@ Public Class ProveedorTests
         ConRespuestas(Sub()
                           f.EditarDatosToolStripMenuItem.PerformClick()
                           f.txtproveedor.Text = "PROV EDITADO"
+                          f.SalirToolStripMenuItem.PerformClick()   ' refused while the edit is not saved
                           f.TlSave.PerformClick()
                       End Sub)
+        Assert.False(f.IsDisposed)
         Assert.Equal("PROV EDITADO", Sql("SELECT snombre FROM proveedores WHERE sproid=" & id))
         Assert.True(f.FindProvee(id, 0))
         ConRespuestas(Sub() f.EliminarProveedorToolStripMenuItem.PerformClick())

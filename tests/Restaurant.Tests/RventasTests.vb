@@ -126,6 +126,9 @@ Public Class RventasTests
         Assert.Equal(1, Restaurant.My.MyProject.Forms.Lreports.Dbh.RowCount)
         Assert.True(f.Otr_ReportedeCobranza(1))                       ' Abonos are the PAG documents
         Assert.Equal("P1", Restaurant.My.MyProject.Forms.Lreports.Dbh.Item(1, 0).Value)
+        Sql("UPDATE ventas SET fvence='2001-02-20' WHERE fpedid=9002")
+        Assert.True(f.Otr_ReporteVentasaCredito())                    ' the credit sale F2 with its due date
+        Assert.Equal(New Date(2001, 2, 20), Restaurant.My.MyProject.Forms.Lreports.Dbh.Item(6, 0).Value)
         Dim archivo As String = IO.Path.GetTempFileName() & ".csv"
         Assert.True(ExportarReporteS(f.Db1, "t", archivo, "", vbTab, False))
         Dim lineas = IO.File.ReadAllLines(archivo)
